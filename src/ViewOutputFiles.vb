@@ -1,0 +1,105 @@
+Public Class ViewOutputFiles
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Must be set before the form is shown; it is read only during Load.
+    ''' </summary>
+    Public ShowTrap060Msg As Boolean
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim panelToDisplay As Panel
+        Dim ULCY As Integer = 48
+        Dim ULCX As Integer = 48
+        mainlbl.Text = Pkg.name & " output file was saved to file"
+        Label5.Text = Pkg.name & " output file was saved to file"
+        SSizeSearchPMSSOutputFile.Text = Pkg.name & " output file"
+        MySSizesPMSSOutputFile.Text = Pkg.name & " output file"
+        HtmlOutputFile.Text = Pkg.name & " output file"
+        ' A resume error takes precedence over the selected option. Otherwise userSelection must
+        ' be one of the three options below, or panelToDisplay is never set.
+        If ResumeErrorMsg.Length > 0 Then
+            panelToDisplay = panelErrorMsg
+            ErrorMsg.Text = ResumeErrorMsg
+
+        ElseIf userSelection = PgmOption.ValidatePosteriorApproximation Then
+            panelToDisplay = panelPosteriorApproxValidation
+            Label1.Text = "Validation of the Normal Approximation to the posterior distribution for " & theMonitoredParm()
+            ' Each link's text is its file path, because the click handlers open whatever the text
+            ' says.
+            HtmlOutputFile.Text = Problem.OutputFile
+            PlotOutputFile.Text = Problem.PlotOutputFile
+
+        ElseIf userSelection = PgmOption.MySSizes Then
+            panelToDisplay = panelMySSizes
+            MySSizesPMSSOutputFile.Text = Problem.OutputFile
+        ElseIf userSelection = PgmOption.SSizeDetermination Then
+            panelToDisplay = panelSSizeSearch
+            SSizeSearchPMSSOutputFile.Text = Problem.OutputFile
+        End If
+        panelToDisplay.Visible = True
+        panelToDisplay.Location = New System.Drawing.Point(ULCX, ULCY)
+
+        ' The Exit button sits one ULCY gap below the panel: Y = 96 + panel height, e.g. 224 for
+        ' the 128-high error panel.
+        Ok.Location = New System.Drawing.Point(ULCX, 2 * ULCY + panelToDisplay.Height)
+
+        If ShowTrap060Msg Then
+
+            panelTrap060.Visible = True
+            ' The notice shares the Exit button's top-left corner. The 110 extra pixels in the
+            ' form height below make room for it.
+            panelTrap060.Location = New System.Drawing.Point(Ok.Location.X, Ok.Location.Y)
+
+            lblThisPkg.Text = Pkg.name
+        End If
+
+        ' Height = 3.5*48 + panel height + Exit button height, plus 110 when the notice is shown.
+        ' For panelMySSizes (816x208) with the 56-high button and no notice: 912 wide, 168+208+56
+        ' = 432 high.
+        Me.Size = New System.Drawing.Size(2 * ULCX + panelToDisplay.Width, 3.5 * ULCY + panelToDisplay.Height + Ok.Height + IIf(ShowTrap060Msg, 1, 0) * 110)
+        If Problem.MinPromptWhenDone Then Me.WindowState = FormWindowState.Minimized
+
+    End Sub
+
+    ''' <summary>
+    ''' End stops the whole program, not just this window.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ok.Click
+        End
+
+    End Sub
+
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HtmlOutputFile.LinkClicked
+        System.Diagnostics.Process.Start(HtmlOutputFile.Text)
+    End Sub
+
+    Private Sub PlotOutputFile_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles PlotOutputFile.LinkClicked
+        System.Diagnostics.Process.Start(PlotOutputFile.Text)
+    End Sub
+
+    Private Sub MySSizesPMSSOutputFile_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles MySSizesPMSSOutputFile.LinkClicked
+        System.Diagnostics.Process.Start(MySSizesPMSSOutputFile.Text)
+    End Sub
+
+    Private Sub scatterplot_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles scatterplotMySSizes.LinkClicked
+        System.Diagnostics.Process.Start(scatterplotMySSizes.Text)
+    End Sub
+
+    Private Sub OutcomeHist_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles OutcomeHist.LinkClicked
+        System.Diagnostics.Process.Start(OutcomeHist.Text)
+    End Sub
+
+    Private Sub OutcomeHistMySSizes_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles OutcomeHistMySSizes.LinkClicked
+        System.Diagnostics.Process.Start(OutcomeHistMySSizes.Text)
+    End Sub
+
+    Private Sub ScatterPlotSSizeSearch_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ScatterPlotSSizeSearch.LinkClicked
+        System.Diagnostics.Process.Start(ScatterPlotSSizeSearch.Text)
+    End Sub
+
+    Private Sub SSizeSearchPMSSOutputFile_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SSizeSearchPMSSOutputFile.LinkClicked
+        System.Diagnostics.Process.Start(SSizeSearchPMSSOutputFile.Text)
+    End Sub
+
+
+End Class
