@@ -41,6 +41,8 @@ Public Module Main
         AnalysisBetaPriors = 0
         XMeans = 1
         DesignBetaPriors = 2
+        HPDCriterion = 3
+        SampleSizes = 5
         PostApproxSampleSize = 6
         MCMCChainLength = 9
     End Enum

@@ -66,7 +66,7 @@ Public Class MySampleSizes
                 ErrMsg = "Worst-" & MedianFixedOrWorstCase & " percentage must be numeric."
             Else
                 If ForbiddenDecimalCharacter(numerical_entry, "") Then
-                    AnyCommaInNumericEntryMsg = True
+                    DisplayForbiddenCommaMsg = True
                     allOk = False
                 Else
                     value = CDbl(numerical_entry)

@@ -27,12 +27,12 @@ Partial Public Class ProblemReviewal
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
         ' Setting DialogResult closes this modal dialog. ChangeParm tells the caller which
         ' settings to reopen.
-        ChangeParm = ChangeRegParm.MCMCChainLength
+        ChangeParm = ChangeRegParm.SampleSizes
         Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
-        ChangeParm = ChangeRegParm.DesignBetaPriors
+        ChangeParm = ChangeRegParm.HPDCriterion
         Me.DialogResult = DialogResult.OK
     End Sub
 
@@ -41,7 +41,7 @@ Partial Public Class ProblemReviewal
     End Sub
 
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button4.Click
-        ChangeParm = ChangeRegParm.DesignBetaPriors
+        ChangeParm = ChangeRegParm.HPDCriterion
         Me.DialogResult = DialogResult.OK
     End Sub
 
@@ -92,7 +92,7 @@ Partial Public Class ProblemReviewal
         Register.Enabled = Not outfileDefined
     End Sub
 
-    Private Sub ViewInstructions_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ViewInstructions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem4.Click
         System.Diagnostics.Process.Start(InstructionsManual)
     End Sub
 

@@ -1,0 +1,54 @@
+Public Class RegressionError
+
+    ''' <summary>
+    ''' Main.PriorType.Design or Main.PriorType.Analysis; set before the form is shown.
+    ''' </summary>
+    Public Topic As Integer = Main.PriorType.Design
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+    End Sub
+
+    Private Sub RegressionError_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If Topic = Main.PriorType.Analysis Then
+            lblWhichPrior.Text = "Analysis prior"
+            Me.Text = "(Analysis) Regression error prior distribution"
+        End If
+        ' Bounds already entered (b > 0) are shown again.
+        If Main.Problem.SigmaUnifBound(Topic, 1) > 0 Then
+            a.Text = CStr(Main.Problem.SigmaUnifBound(Topic, 0))
+            b.Text = CStr(Main.Problem.SigmaUnifBound(Topic, 1))
+        End If
+        If Main.ReviewingParms Then Compute.Text = "Back to problem description reviewal >>"
+    End Sub
+
+    Private Sub Compute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Compute.Click
+        Dim msg As String = BoundsError(a.Text, b.Text)
+        If Main.ForbiddenDecimalCharacter(a.Text, b.Text) Then
+            PopUpErrorMsg(True, msg, "Invalid entry", False)
+        ElseIf msg.Length > 0 Then
+            PopUpErrorMsg(False, msg, "Invalid entry", False)
+        Else
+            Main.Problem.SigmaUnifBound(Topic, 0) = CDbl(a.Text)
+            Main.Problem.SigmaUnifBound(Topic, 1) = CDbl(b.Text)
+            Me.DialogResult = DialogResult.OK
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' What is wrong with the bounds a and b of sigma ~ Uniform(a, b); empty when 0 &lt;= a &lt; b.
+    ''' </summary>
+    Public Shared Function BoundsError(ByVal a As String, ByVal b As String) As String
+        If Not IsNumeric(a) Or Not IsNumeric(b) Then Return "Uniform distribution limits for sigma must be numeric."
+        If CDbl(a) < 0 Then Return "Uniform distribution lower limit for sigma must be non-negative."
+        If CDbl(a) >= CDbl(b) Then Return "Uniform distribution upper limit for sigma must be greater than its lower limit."
+        Return String.Empty
+    End Function
+
+    Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
+        Process.Start(Main.InstructionsManual)
+    End Sub
+End Class

@@ -1,0 +1,200 @@
+''' <summary>
+''' The definition forms as the program joins them, for each option, up to the review.
+''' </summary>
+Public Class DefineTests
+
+    Public Shared Sub NewProblem(ByVal opt As PgmOption)
+        StartTests.NewAppDir()
+        RPath = "/usr/bin/R"
+        Assert.True(SetTmpDir(Path.Combine(AppDir, "tmp")))
+        Problem.Parmname = Nothing
+        userSelection = opt
+        RevisitingProblem = False
+        ClearForms()
+    End Sub
+
+    ''' <summary>
+    ''' Fills a grid table: means, then the matrix row by row.
+    ''' </summary>
+    Public Shared Sub Fill(ByVal means As DataTable, ByVal matrix As DataTable, ByVal m() As Double, ByVal s(,) As Double)
+        For i As Integer = 0 To m.Length - 1
+            means.Rows(i)(1) = m(i)
+            For j As Integer = 0 To m.Length - 1
+                matrix.Rows(i)(j + 1) = s(i, j)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Problem (a): linear with intercept, 2 variables, multivariate normal X given by its
+    ''' covariance matrix, ALC.
+    ''' </summary>
+    Public Shared Sub AnswerLinearALC(ByVal d As FormDriver)
+        d.Add(Of RegressionModel)(Sub(f)
+                                      f.rbLinear.Checked = True
+                                      f.cbIntercept.Checked = True
+                                      f.nXVars.Text = "2"
+                                      f.rbMultivNormal.Checked = True
+                                      f.NextForm.PerformClick()
+                                  End Sub)
+        d.Add(Of XVarnames)(Sub(f) f.btnOk.PerformClick())
+        d.Add(Of PrecisionMatrix)(Sub(f)
+                                      Fill(dtXMeans, dtXPrec, {0, 1}, {{1, 0.5}, {0.5, 2}})
+                                      f.Compute.PerformClick()
+                                  End Sub)
+        d.Add(Of PrecisionMatrix)(Sub(f)
+                                      Fill(dtBetaDesignMeans, dtBetaDesignPrec, {1, 0.5, -0.5}, {{0.01, 0, 0}, {0, 0.01, 0}, {0, 0, 0.01}})
+                                      f.Compute.PerformClick()
+                                  End Sub)
+        d.Add(Of RegressionError)(Sub(f)
+                                      f.a.Text = "0.9"
+                                      f.b.Text = "1.1"
+                                      f.Compute.PerformClick()
+                                  End Sub)
+        d.Add(Of MeasurementError)(Sub(f) f.Ok.PerformClick())
+        d.Add(Of Criterion)(Sub(f)
+                                f.ALC.Checked = True
+                                f.hpdlen.Text = "0.8"
+                                f.Compute.PerformClick()
+                            End Sub)
+        d.Add(Of TechSSize)(Sub(f) f.Compute.PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' Problem (b): logistic, 2 variables from R code (the second 0/1), design prior through
+    ''' odds-ratio intervals, the first variable with measurement error, centering values, MBL
+    ''' with an analysis prior, 3 sample sizes.
+    ''' </summary>
+    Public Shared Sub AnswerLogisticSeries(ByVal d As FormDriver)
+        d.Add(Of RegressionModel)(Sub(f)
+                                      f.rbLogistic.Checked = True
+                                      f.nXVars.Text = "2"
+                                      f.rbMyRCode.Checked = True
+                                      f.NextForm.PerformClick()
+                                  End Sub)
+        d.Add(Of XVarnames)(Sub(f)
+                                dtXVarnames.Rows(0)(1) = "age"
+                                dtXVarnames.Rows(1)(1) = "sex"
+                                f.btnOk.PerformClick()
+                            End Sub)
+        d.Add(Of MyGenRCode)(Sub(f)
+                                 f.RCode.Text = "X <- cbind(rnorm(N, 50, 10), rbinom(N, 1, 0.5))" & vbCrLf & "X"
+                                 f.Button1.PerformClick()
+                             End Sub)
+        d.Add(Of PrecisionMatrix)(Sub(f)
+                                      For i As Integer = 0 To 1
+                                          f.OddsRatioSummary.SelectedIndex = i
+                                          f.OddsRatio0.Text = "0.5"
+                                          f.OddsRatio1.Text = "2"
+                                      Next
+                                      f.p00.Text = "0.2"
+                                      f.p01.Text = "0.6"
+                                      f.btnOkThroughOddsRatioIntervals.PerformClick()
+                                  End Sub)
+        d.Add(Of MeasurementError)(Sub(f)
+                                       f.VariablesList.SelectedIndex = 0
+                                       f.rbWithMeasError.Checked = True
+                                       f.a.Text = "0.5"
+                                       f.b.Text = "1"
+                                       f.Ok.PerformClick()
+                                   End Sub)
+        d.Add(Of CenteringValues)(Sub(f)
+                                      f.lbContvars.SelectedIndex = 0
+                                      f.tbCenteringValue.Text = "50"
+                                      f.Ok.PerformClick()
+                                  End Sub)
+        d.Add(Of MySampleSizes)(Sub(f)
+                                    f.MBL.Checked = True
+                                    f.Ok.PerformClick()
+                                End Sub)
+        d.Add(Of nvalues)(Sub(f)
+                              For Each n As String In {"20", "40", "80"}
+                                  f.nbox.Text = n
+                                  f.acceptnewnvalue.PerformClick()
+                              Next
+                              f.Ok.PerformClick()
+                          End Sub)
+        d.Add(Of PrecisionMatrix)(Sub(f) f.Compute.PerformClick())
+        d.Add(Of TechSSize)(Sub(f) f.Compute.PerformClick())
+    End Sub
+
+    Public Shared Sub AnswerReviewOk(ByVal d As FormDriver, ByVal outfile As String)
+        d.Add(Of ProblemReviewal)(Sub(f)
+                                      Problem.Outfile = outfile
+                                      f.lbloutfile.Text = outfile
+                                      f.Ok.PerformClick()
+                                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LinearSampleSizeProblemReachesTheReview()
+        NewProblem(PgmOption.SSizeDetermination)
+        Dim d As New FormDriver
+        AnswerLinearALC(d)
+        AnswerReviewOk(d, Path.Combine(AppDir, "a.html"))
+        d.Run(Sub()
+                  DefineProblem()
+                  ReviewProblem()
+              End Sub)
+        Assert.True(Problem.Linear And Problem.ModelWithIntercept And Problem.xIsMultivNormal)
+        Assert.Equal("x.1 x.2", Problem.XVar(0).name & " " & Problem.XVar(1).name)
+        Assert.True(Problem.XCovMatrixDefinedThroughCovariance)
+        Assert.Equal(2.0, Problem.XCov.x(1, 1))
+        Assert.Equal(0.5, Problem.DesignPrior.PriorMean(1))
+        Assert.Equal(100.0, Problem.DesignPrior.PriorPrecisionMatrix.x(2, 2), 6)
+        Assert.Equal(1.1, Problem.SigmaUnifBound(PriorType.Design, 1))
+        Assert.Equal("ALC", Problem.Criterion)
+        Assert.Equal("0.8", Problem.hpdlen)
+        Assert.True(Problem.RunNow)
+    End Sub
+
+    <Fact>
+    Public Sub LogisticSeriesFromRCodeReachesTheReview()
+        NewProblem(PgmOption.MySSizes)
+        Dim d As New FormDriver
+        AnswerLogisticSeries(d)
+        AnswerReviewOk(d, Path.Combine(AppDir, "b.html"))
+        d.Run(Sub()
+                  DefineProblem()
+                  ReviewProblem()
+              End Sub)
+        Assert.False(Problem.Linear)
+        Assert.True(Problem.ModelWithIntercept)
+        Assert.True(Problem.XVar(0).IsCont)
+        Assert.False(Problem.XVar(1).IsCont)
+        Assert.Equal("X", Problem.MyXObject)
+        Assert.True(Problem.DesignPrior.LogisticBetaPriorDefinedThroughInterval)
+        Assert.Equal("2", Problem.DesignPrior.LogisticBetaPriorInterval(1).UpperLimit)
+        Assert.Equal("0.6", Problem.DesignPrior.LogisticBeta0PriorInterval.UpperLimit)
+        Assert.True(Problem.XVar(0).WithMeasurementError)
+        Assert.Equal("50", Problem.XVar(0).CenteringValue)
+        Assert.True(Problem.MBL)
+        Assert.True(Problem.AnalysisPrior.Defined)
+        Assert.Equal("20 40 80", Problem.NList)
+        Assert.Equal("-1", Problem.OutQuantile)
+    End Sub
+
+    <Fact>
+    Public Sub RCodeCheckRefusesFailuresAndWrongColumnCounts()
+        NewProblem(PgmOption.SSizeDetermination)
+        Problem.nXVars = 2
+        AllocateProblem()
+        Problem.MyRCode = "X <- cbind(rnorm(N), rbinom(N, 1, 0.5))" & vbLf & "X"
+        Assert.Equal("", CheckUserRCode())
+        Assert.True(Problem.XVar(0).IsCont)
+        Assert.False(Problem.XVar(1).IsCont)
+        Problem.MyRCode = "X <- rnorm(N)"
+        Assert.Contains("2 column(s)", CheckUserRCode())
+        Problem.MyRCode = "X <- undefinedFunction(N)"
+        Assert.Contains("undefinedFunction", CheckUserRCode())
+    End Sub
+
+    <Fact>
+    Public Sub SigmaBoundsRefusedUnlessZeroLessOrEqualALessThanB()
+        Assert.Equal("", RegressionError.BoundsError("0", "2"))
+        Assert.NotEqual("", RegressionError.BoundsError("2", "2"))
+        Assert.NotEqual("", RegressionError.BoundsError("-1", "2"))
+        Assert.NotEqual("", RegressionError.BoundsError("a", "2"))
+    End Sub
+
+End Class
