@@ -29,7 +29,7 @@ Public Class DefineTests
     ''' Problem (a): linear with intercept, 2 variables, multivariate normal X given by its
     ''' covariance matrix, ALC.
     ''' </summary>
-    Public Shared Sub AnswerLinearALC(ByVal d As FormDriver)
+    Public Shared Sub AnswerLinearALC(ByVal d As FormDriver, Optional ByVal priorVariance As Double = 0.01)
         d.Add(Of RegressionModel)(Sub(f)
                                       f.rbLinear.Checked = True
                                       f.cbIntercept.Checked = True
@@ -43,7 +43,7 @@ Public Class DefineTests
                                       f.Compute.PerformClick()
                                   End Sub)
         d.Add(Of PrecisionMatrix)(Sub(f)
-                                      Fill(dtBetaDesignMeans, dtBetaDesignPrec, {1, 0.5, -0.5}, {{0.01, 0, 0}, {0, 0.01, 0}, {0, 0, 0.01}})
+                                      Fill(dtBetaDesignMeans, dtBetaDesignPrec, {1, 0.5, -0.5}, {{priorVariance, 0, 0}, {0, priorVariance, 0}, {0, 0, priorVariance}})
                                       f.Compute.PerformClick()
                                   End Sub)
         d.Add(Of RegressionError)(Sub(f)
@@ -57,7 +57,7 @@ Public Class DefineTests
                                 f.hpdlen.Text = "0.8"
                                 f.Compute.PerformClick()
                             End Sub)
-        d.Add(Of TechSSize)(Sub(f) f.Compute.PerformClick())
+        d.Add(Of TechSSize)(AddressOf RunTests.AnswerTechSSize)
     End Sub
 
     ''' <summary>
@@ -115,7 +115,7 @@ Public Class DefineTests
                               f.Ok.PerformClick()
                           End Sub)
         d.Add(Of PrecisionMatrix)(Sub(f) f.Compute.PerformClick())
-        d.Add(Of TechSSize)(Sub(f) f.Compute.PerformClick())
+        d.Add(Of TechSSize)(AddressOf RunTests.AnswerTechSSize)
     End Sub
 
     Public Shared Sub AnswerReviewOk(ByVal d As FormDriver, ByVal outfile As String)
@@ -142,6 +142,7 @@ Public Class DefineTests
         Assert.Equal(2.0, Problem.XCov.x(1, 1))
         Assert.Equal(0.5, Problem.DesignPrior.PriorMean(1))
         Assert.Equal(100.0, Problem.DesignPrior.PriorPrecisionMatrix.x(2, 2), 6)
+        Assert.Equal(200, Problem.BurnIn)
         Assert.Equal(1.1, Problem.SigmaUnifBound(PriorType.Design, 1))
         Assert.Equal("ALC", Problem.Criterion)
         Assert.Equal("0.8", Problem.hpdlen)

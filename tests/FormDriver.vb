@@ -40,7 +40,13 @@ Public Class FormDriver
         Next
         ' A form answered a moment ago may still be on screen: it is answered again only once it
         ' was closed and shown anew.
-        If top Is Nothing OrElse top Is lastAnswered OrElse top.GetType() IsNot steps.Peek().Key Then Exit Sub
+        If top Is Nothing OrElse top Is lastAnswered Then Exit Sub
+        ' An error window that no step waits for is closed, so the test fails instead of waiting.
+        If TypeOf top Is ErrorMsg And steps.Peek().Key IsNot GetType(ErrorMsg) Then
+            Seen.Add("ErrorMsg: " & CType(top, ErrorMsg).logfile.Text)
+            top.Close()
+        End If
+        If top.GetType() IsNot steps.Peek().Key Then Exit Sub
         clock.Stop()
         Seen.Add(top.GetType().Name)
         Dim answer As System.Action(Of Form) = steps.Dequeue().Value

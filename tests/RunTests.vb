@@ -1,0 +1,55 @@
+''' <summary>
+''' Whole runs through the program's own run: forms, R script, R, the WinBUGS stand-in (JAGS), the
+''' html output file and the result window.
+''' </summary>
+Public Class RunTests
+
+    Public Shared ReadOnly Stub As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "WinBUGS", "WinBUGS14.exe"))
+
+    ''' <summary>
+    ''' Small MCMC and search settings typed into TechSSize.
+    ''' </summary>
+    Public Shared Sub AnswerTechSSize(ByVal f As TechSSize)
+        f.BurnIn.Text = "200"
+        f.gibbs.Text = "400"
+        f.XSize.Text = "4"
+        f.WBMemoryClear.Text = "2"
+        f.n0.Text = "10"
+        f.InitialStep.Text = "10"
+        f.maxss.Text = "100"
+        f.NLower.Text = "5"
+        f.Bisectional.Checked = True
+        f.Compute.PerformClick()
+    End Sub
+
+    Public Shared Function Results() As List(Of Double())
+        Return RunResults.Select(Function(r) MySplit(r).Take(2).Select(Function(x) CDbl(x)).ToArray()).ToList()
+    End Function
+
+    <Fact>
+    Public Sub LinearALCFindsTheSmallestSampleSizeMeetingTheTarget()
+        DefineTests.NewProblem(PgmOption.SSizeDetermination)
+        WinBUGSPath = Stub
+        Dim d As New FormDriver
+        DefineTests.AnswerLinearALC(d, 1)
+        DefineTests.AnswerReviewOk(d, Path.Combine(AppDir, "a.html"))
+        Dim shown As ViewOutputFiles = Nothing
+        d.Add(Of ViewOutputFiles)(Sub(f)
+                                      shown = f
+                                      f.Close()
+                                  End Sub)
+        d.Run(AddressOf Dispatch)
+        Dim html As String = File.ReadAllText(Path.Combine(AppDir, "a.html"))
+        Assert.Contains("Complete=True", html)
+        Assert.True(IsNumeric(Problem.OptSSize), Problem.OptSSize & vbLf & String.Join(vbLf, RunResults))
+        Dim nOpt As Integer = CInt(Problem.OptSSize)
+        Dim r As List(Of Double()) = Results()
+        Assert.True(r.Any(Function(x) x(0) = nOpt AndAlso x(1) <= 0.8))
+        Assert.True(r.Any(Function(x) x(0) = nOpt - 1 AndAlso x(1) > 0.8))
+        Assert.Contains("Optimal sample size: n = " & nOpt, html)
+        Assert.Equal(PlotFile("-scatterplot.pdf"), shown.ScatterPlotSSizeSearch.Text)
+        Assert.True(File.Exists(shown.ScatterPlotSSizeSearch.Text))
+        Assert.True(File.Exists(shown.OutcomeHist.Text))
+    End Sub
+
+End Class
