@@ -53,6 +53,7 @@ Partial Module Main
     ''' </summary>
     Public Sub DefineProblem()
         ClearForms()
+        RunResults = New List(Of String)
         Todo = Action.feedingXColumnNames
         ShowModal(New RegressionModel)
         AllocateProblem()

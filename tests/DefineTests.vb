@@ -65,7 +65,7 @@ Public Class DefineTests
     ''' odds-ratio intervals, the first variable with measurement error, centering values, MBL
     ''' with an analysis prior, 3 sample sizes.
     ''' </summary>
-    Public Shared Sub AnswerLogisticSeries(ByVal d As FormDriver)
+    Public Shared Sub AnswerLogisticSeries(ByVal d As FormDriver, Optional ByVal codeStart As String = "")
         d.Add(Of RegressionModel)(Sub(f)
                                       f.rbLogistic.Checked = True
                                       f.nXVars.Text = "2"
@@ -78,7 +78,7 @@ Public Class DefineTests
                                 f.btnOk.PerformClick()
                             End Sub)
         d.Add(Of MyGenRCode)(Sub(f)
-                                 f.RCode.Text = "X <- cbind(rnorm(N, 50, 10), rbinom(N, 1, 0.5))" & vbCrLf & "X"
+                                 f.RCode.Text = codeStart & "X <- cbind(rnorm(N, 50, 10), rbinom(N, 1, 0.5))" & vbCrLf & "X"
                                  f.Button1.PerformClick()
                              End Sub)
         d.Add(Of PrecisionMatrix)(Sub(f)
@@ -108,13 +108,16 @@ Public Class DefineTests
                                     f.Ok.PerformClick()
                                 End Sub)
         d.Add(Of nvalues)(Sub(f)
-                              For Each n As String In {"20", "40", "80"}
+                              For Each n As String In {"10", "40", "160"}
                                   f.nbox.Text = n
                                   f.acceptnewnvalue.PerformClick()
                               Next
                               f.Ok.PerformClick()
                           End Sub)
-        d.Add(Of PrecisionMatrix)(Sub(f) f.Compute.PerformClick())
+        d.Add(Of PrecisionMatrix)(Sub(f)
+                                      Fill(dtBetaAnalysisMeans, dtBetaAnalysisPrec, {0, 0, 0}, {{1, 0, 0}, {0, 1, 0}, {0, 0, 1}})
+                                      f.Compute.PerformClick()
+                                  End Sub)
         d.Add(Of TechSSize)(AddressOf RunTests.AnswerTechSSize)
     End Sub
 
@@ -171,7 +174,7 @@ Public Class DefineTests
         Assert.Equal("50", Problem.XVar(0).CenteringValue)
         Assert.True(Problem.MBL)
         Assert.True(Problem.AnalysisPrior.Defined)
-        Assert.Equal("20 40 80", Problem.NList)
+        Assert.Equal("10 40 160", Problem.NList)
         Assert.Equal("-1", Problem.OutQuantile)
     End Sub
 

@@ -6,6 +6,7 @@ Public Class FormDriver
     Private ReadOnly steps As New Queue(Of KeyValuePair(Of Type, System.Action(Of Form)))
     Private WithEvents clock As New Timer With {.Interval = 150}
     Private lastAnswered As Form
+    Private lastProgress As Date = Now
     Public Seen As New List(Of String)
 
     Public Sub Add(Of T As Form)(ByVal answer As System.Action(Of T))
@@ -16,6 +17,7 @@ Public Class FormDriver
     ''' Runs the program's part with the clock going; fails when steps are left.
     ''' </summary>
     Public Sub Run(ByVal part As System.Action)
+        lastProgress = Now
         clock.Start()
         Try
             part()
@@ -40,19 +42,25 @@ Public Class FormDriver
         Next
         ' A form answered a moment ago may still be on screen: it is answered again only once it
         ' was closed and shown anew.
-        If top Is Nothing OrElse top Is lastAnswered Then Exit Sub
-        ' An error window that no step waits for is closed, so the test fails instead of waiting.
-        If TypeOf top Is ErrorMsg And steps.Peek().Key IsNot GetType(ErrorMsg) Then
-            Seen.Add("ErrorMsg: " & CType(top, ErrorMsg).logfile.Text)
-            top.Close()
+        If top IsNot Nothing AndAlso top IsNot lastAnswered AndAlso top.GetType() Is steps.Peek().Key Then
+            clock.Stop()
+            Seen.Add(top.GetType().Name)
+            Dim answer As System.Action(Of Form) = steps.Dequeue().Value
+            lastAnswered = top
+            lastProgress = Now
+            AddHandler top.VisibleChanged, AddressOf Closed
+            answer(top)
+            clock.Start()
+        ElseIf (Now - lastProgress).TotalSeconds > 120 Then
+            ' A form that no step answers is closed after two minutes, so the test fails instead
+            ' of waiting for ever.
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If f.Visible Then
+                    Seen.Add("closed " & f.GetType().Name)
+                    f.Close()
+                End If
+            Next
+            lastProgress = Now
         End If
-        If top.GetType() IsNot steps.Peek().Key Then Exit Sub
-        clock.Stop()
-        Seen.Add(top.GetType().Name)
-        Dim answer As System.Action(Of Form) = steps.Dequeue().Value
-        lastAnswered = top
-        AddHandler top.VisibleChanged, AddressOf Closed
-        answer(top)
-        clock.Start()
     End Sub
 End Class

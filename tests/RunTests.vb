@@ -52,4 +52,44 @@ Public Class RunTests
         Assert.True(File.Exists(shown.OutcomeHist.Text))
     End Sub
 
+    <Fact>
+    Public Sub LogisticSeriesAverageLengthFallsAsNGrows()
+        DefineTests.NewProblem(PgmOption.MySSizes)
+        WinBUGSPath = Stub
+        Dim d As New FormDriver
+        DefineTests.AnswerLogisticSeries(d)
+        DefineTests.AnswerReviewOk(d, Path.Combine(AppDir, "b.html"))
+        Dim shown As ViewOutputFiles = Nothing
+        d.Add(Of ViewOutputFiles)(Sub(f)
+                                      shown = f
+                                      f.Close()
+                                  End Sub)
+        d.Run(AddressOf Dispatch)
+        Dim r As List(Of Double()) = Results()
+        Assert.Equal({10.0, 40.0, 160.0}, r.Select(Function(x) x(0)))
+        Assert.True(r(0)(1) > r(2)(1), String.Join(vbLf, RunResults))
+        Dim html As String = File.ReadAllText(Path.Combine(AppDir, "b.html"))
+        Assert.Contains("Complete=True", html)
+        Assert.Contains("rbinom(N, 1, 0.5)", html)
+        Assert.True(File.Exists(shown.scatterplotMySSizes.Text))
+    End Sub
+
+    <Fact>
+    Public Sub RCodeFailingDuringTheRunEndsInErrorMsgAndAnIncompleteOutput()
+        DefineTests.NewProblem(PgmOption.MySSizes)
+        WinBUGSPath = Stub
+        Dim d As New FormDriver
+        ' The check of the code runs it with N = 100, the run with the sample sizes.
+        DefineTests.AnswerLogisticSeries(d, "if (N < 100) stop('sample size too small')" & vbCrLf)
+        DefineTests.AnswerReviewOk(d, Path.Combine(AppDir, "b.html"))
+        Dim log As String = Nothing
+        d.Add(Of ErrorMsg)(Sub(f)
+                               log = f.logfile.Text
+                               f.Close()
+                           End Sub)
+        d.Run(AddressOf Dispatch)
+        Assert.Contains("sample size too small", File.ReadAllText(log))
+        Assert.Contains("Complete=False", File.ReadAllText(Path.Combine(AppDir, "b.html")))
+    End Sub
+
 End Class
