@@ -8,6 +8,7 @@ Public Class DefineTests
         RPath = "/usr/bin/R"
         Assert.True(SetTmpDir(Path.Combine(AppDir, "tmp")))
         Problem.Parmname = Nothing
+        RunResults = New List(Of String)
         userSelection = opt
         RevisitingProblem = False
         ClearForms()
