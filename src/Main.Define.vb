@@ -29,7 +29,13 @@ Partial Module Main
         End If
         Select Case userSelection
             Case PgmOption.SSizeDetermination, PgmOption.MySSizes
-                If Not RevisitingProblem Then DefineProblem()
+                If RevisitingProblem Then
+                    ' A finished problem comes back to the review; a change and Ok run it anew.
+                    ClearForms()
+                    RunResults = New List(Of String)
+                Else
+                    DefineProblem()
+                End If
                 ReviewProblem()
                 RunOrRegister()
             Case PgmOption.ValidatePosteriorApproximation

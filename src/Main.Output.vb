@@ -228,8 +228,173 @@ Partial Module Main
         End If
     End Sub
 
+    ''' <summary>
+    ''' Reads back an output file: IsThisPkgOutput tells whether it holds this program's problem
+    ''' block; then every Problem value, the option, the results and whether it is complete. A
+    ''' complete file is revisited (RevisitingProblem, unless it is read for validation); an
+    ''' incomplete one can be resumed. A problem block that cannot be read back leaves its reason
+    ''' in ResumeErrorMsg.
+    ''' </summary>
     Public Sub ReadPreviousOutputFile(ByVal file As String, ByVal forValidation As Boolean)
-        Throw New NotImplementedException("Reading an output file is not done yet.")
+        Dim v As New Dictionary(Of String, String)
+        Dim results As New List(Of String)
+        IsThisPkgOutput = False
+        File2ResumeIsOk = False
+        RevisitingProblem = False
+        Problem.Complete = False
+        ResumeErrorMsg = String.Empty
+        File2Resume = file
+        If Not IO.File.Exists(file) Then Exit Sub
+        FileOpen(1, file, OpenMode.Input)
+        Do While Not EOF(1)
+            Dim line As String = LineInput(1)
+            If line = "<!-- " & Pkg.name & " /problem" Then
+                IsThisPkgOutput = True
+            ElseIf IsThisPkgOutput Then
+                If line = "-->" Then Exit Do
+                Dim k As Integer = line.IndexOf("=")
+                If line.StartsWith("Result=") Then
+                    results.Add(line.Substring(k + 1))
+                ElseIf k > 0 Then
+                    v(line.Substring(0, k)) = line.Substring(k + 1)
+                End If
+            End If
+        Loop
+        FileClose(1)
+        If Not IsThisPkgOutput Then Exit Sub
+        Try
+            SetProblemValues(v)
+            RunResults = results
+            Problem.Complete = CBool(v("Complete"))
+            RevisitingProblem = Problem.Complete And Not forValidation
+            File2ResumeIsOk = True
+        Catch ex As Exception
+            ResumeErrorMsg = "The problem stored in " & file & " cannot be read back (" & ex.Message & ")."
+            File2ResumeIsOk = Not forValidation
+        End Try
     End Sub
+
+    ''' <summary>
+    ''' Sets the problem from the Name=Value lines that ProblemValues writes.
+    ''' </summary>
+    Private Sub SetProblemValues(ByVal v As Dictionary(Of String, String))
+        previousUserSelection = [Enum].Parse(GetType(PgmOption), v("Option"))
+        Problem.Linear = CBool(v("Linear"))
+        Problem.ModelWithIntercept = CBool(v("ModelWithIntercept"))
+        Problem.nXVars = CInt(v("nXVars"))
+        Problem.xIsMultivNormal = CBool(v("xIsMultivNormal"))
+        AllocateProblem()
+        Problem.Parmname = New ArrayList
+        If Problem.ModelWithIntercept Then Problem.Parmname.Add("Intercept")
+        For i As Integer = 0 To Problem.nXVars - 1
+            Dim x() As String = v("XVar(" & i & ")").Split(vbTab)
+            Problem.XVar(i).name = x(0)
+            Problem.XVar(i).IsCont = CBool(x(1))
+            Problem.XVar(i).CenteringValue = x(2)
+            Problem.XVar(i).WithMeasurementError = CBool(x(3))
+            Problem.XVar(i).LowerLimit = x(4)
+            Problem.XVar(i).UpperLimit = x(5)
+            Problem.Parmname.Add(x(0))
+        Next
+        Problem.ClassicalME = CBool(v("ClassicalME"))
+        Problem.MyXObject = v("MyXObject")
+        Problem.RCodeLabel = v("RCodeLabel")
+        Problem.MyRCode = UserRCode(File2Resume)
+        If Problem.xIsMultivNormal Then
+            Problem.XMomentsLabel = v("XMomentsLabel")
+            Problem.XMeans = Numbers(v("XMeans"))
+            Problem.XCovMatrixDefinedThroughCovariance = CBool(v("XCovMatrixDefinedThroughCovariance"))
+            Problem.XCov = ReadMatrix(v, "XCov", Problem.nXVars)
+            Problem.XPrec = ReadMatrix(v, "XPrec", Problem.nXVars)
+        End If
+        Problem.MBL = CBool(v("MBL"))
+        ReadPrior(v, "DesignPrior", Problem.DesignPrior)
+        If Problem.MBL Then ReadPrior(v, "AnalysisPrior", Problem.AnalysisPrior)
+        If Problem.Linear Then
+            For Each t As PriorType In {PriorType.Design, PriorType.Analysis}
+                Dim b() As Double = Numbers(v("SigmaUnifBound(" & t.ToString & ")"))
+                Problem.SigmaUnifBound(t, 0) = b(0)
+                Problem.SigmaUnifBound(t, 1) = b(1)
+            Next
+        End If
+        Problem.Criterion = v("Criterion")
+        CovgIsFixed = CBool(v("CovgIsFixed"))
+        Problem.hpdlen = v("hpdlen")
+        Problem.hpdcovg = v("hpdcovg")
+        Problem.OutQuantile = v("OutQuantile")
+        Problem.Outcome = v("Outcome")
+        Problem.UsingMODWOC = CBool(v("UsingMODWOC"))
+        Problem.MonitoredParm = CInt(v("MonitoredParm"))
+        Problem.ThetaWeight = Numbers(v("ThetaWeight"))
+        Problem.ThetaExpression = v("ThetaExpression")
+        Problem.NList = v("NList")
+        Problem.BurnIn = CInt(v("BurnIn"))
+        Problem.Gibbs = CInt(v("Gibbs"))
+        Problem.InitialStep = CInt(v("InitialStep"))
+        Problem.MaxSSize = CInt(v("MaxSSize"))
+        Problem.InitialSSize = CInt(v("InitialSSize"))
+        Problem.WBMemoryClear = CInt(v("WBMemoryClear"))
+        Problem.XSize = CInt(v("XSize"))
+        Problem.NLower = v("NLower")
+        Problem.BisectionalSearch = CBool(v("BisectionalSearch"))
+        Problem.PosteriorApproxMFRow = v("PosteriorApproxMFRow")
+        Problem.PosteriorApproxMFCol = v("PosteriorApproxMFCol")
+        Problem.PosteriorApproxXSize = v("PosteriorApproxXSize")
+        Problem.PlotOutputFile = v("PlotOutputFile")
+        Problem.OptSSize = v("OptSSize")
+        Problem.OptSSizeRangeMidpoint = CInt(v("OptSSizeRangeMidpoint"))
+    End Sub
+
+    Private Function Numbers(ByVal s As String) As Double()
+        Return MySplit(s).Select(Function(x) CDbl(x)).ToArray()
+    End Function
+
+    Private Function ReadMatrix(ByVal v As Dictionary(Of String, String), ByVal name As String, ByVal K As Integer) As MatrixStructure
+        Dim m As MatrixStructure
+        m.dimension = K
+        ReDim m.x(K - 1, K - 1)
+        For i As Integer = 0 To K - 1
+            Dim r() As Double = Numbers(v(name & "(" & i & ")"))
+            For j As Integer = 0 To K - 1
+                m.x(i, j) = r(j)
+            Next
+        Next
+        Return m
+    End Function
+
+    Private Sub ReadPrior(ByVal v As Dictionary(Of String, String), ByVal name As String, ByRef dp As RegressionParmsPriorStructure)
+        dp.label = v(name & ".label")
+        dp.Defined = True
+        dp.LogisticBetaPriorDefinedThroughInterval = CBool(v(name & ".LogisticBetaPriorDefinedThroughInterval"))
+        If dp.LogisticBetaPriorDefinedThroughInterval And Not Problem.Linear Then
+            dp.LogisticBetaPriorIntervalLabel = v(name & ".LogisticBetaPriorIntervalLabel")
+            Dim b() As String = MySplit(v(name & ".LogisticBeta0PriorInterval"))
+            dp.LogisticBeta0PriorInterval.LowerLimit = b(0)
+            dp.LogisticBeta0PriorInterval.UpperLimit = b(1)
+            For i As Integer = 0 To Problem.nXVars - 1
+                b = MySplit(v(name & ".LogisticBetaPriorInterval(" & i & ")"))
+                dp.LogisticBetaPriorInterval(i).LowerLimit = b(0)
+                dp.LogisticBetaPriorInterval(i).UpperLimit = b(1)
+            Next
+        Else
+            Dim K As Integer = Problem.nXVars + IIf(Problem.ModelWithIntercept, 1, 0)
+            dp.PriorMean = Numbers(v(name & ".PriorMean"))
+            dp.PriorPrecisionCovarianceMatrixDefinedThroughCovariance = CBool(v(name & ".PriorPrecisionCovarianceMatrixDefinedThroughCovariance"))
+            dp.PriorCovarianceMatrix = ReadMatrix(v, name & ".PriorCovarianceMatrix", K)
+            dp.PriorPrecisionMatrix = ReadMatrix(v, name & ".PriorPrecisionMatrix", K)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The user's R code kept in an output file, between its two userRCode lines.
+    ''' </summary>
+    Private Function UserRCode(ByVal file As String) As String
+        Dim lines() As String = IO.File.ReadAllLines(file)
+        Dim marker As String = "<!-- " & Pkg.name & " /userRCode"
+        Dim first As Integer = Array.FindIndex(lines, Function(l) l.StartsWith(marker))
+        If first < 0 Then Return String.Empty
+        Dim last As Integer = Array.FindIndex(lines, first + 1, Function(l) l.StartsWith(marker))
+        Return String.Join(vbCrLf, lines, first + 2, last - first - 2)
+    End Function
 
 End Module

@@ -534,8 +534,19 @@ if (option == 'ValidatePosteriorApproximation') {
         Throw New NotImplementedException("The validation is not done yet.")
     End Sub
 
+    ''' <summary>
+    ''' Goes on with the run of an incomplete output file: the sample sizes whose results it holds
+    ''' are not computed again.
+    ''' </summary>
     Public Sub ResumeRun()
-        Throw New NotImplementedException("Resuming a run is not done yet.")
+        If ResumeErrorMsg.Length > 0 Then
+            Dim v As New ViewOutputFiles
+            v.ShowDialog()
+            Exit Sub
+        End If
+        userSelection = previousUserSelection
+        Problem.OutputFile = File2Resume
+        RunProblem()
     End Sub
 
 End Module

@@ -181,9 +181,9 @@ Public Class MySampleSizes
                 If Problem.hpdlen.Length Then
 
                     ' default length-fixed direct coverage-target case
-                    If Problem.OutQuantile.Length Then
+                    If Problem.OutQuantile <> "-1" Then
                         ' only possible cases are .5,  -1 (and implicitly >0 in fully generic code)
-                        If Problem.OutQuantile = "50" Then
+                        If Problem.OutQuantile = "0.5" Then
                             medcovg.Checked = True
                         ElseIf (Problem.OutQuantile > 0) Then
                             'worst-case one
@@ -194,15 +194,15 @@ Public Class MySampleSizes
                         End If
                     Else
                         avgcovg.Checked = True
-                    End If  ' If Problem.OutQuantile.Length Then
+                    End If  ' If Problem.OutQuantile <> "-1" Then
                     Target.Text = Problem.hpdlen  ' not sure : hpdcovg is .9998, may produce some rouding error.
 
                 Else
                     'ie coverage is fixed, and revisited problem is reviewal 
 
-                    If Problem.OutQuantile.Length Then
+                    If Problem.OutQuantile <> "-1" Then
                         ' only 2 cases : .5,  -1 (and implicitly >0 in fully generic code)
-                        If Problem.OutQuantile = "50" Then
+                        If Problem.OutQuantile = "0.5" Then
                             medlen.Checked = True
                         ElseIf (Problem.OutQuantile > 0) Then
                             'worst-case one

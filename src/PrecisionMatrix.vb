@@ -471,6 +471,7 @@ Partial Public Class PrecisionMatrix
                         For i = 0 To K - 1
                             For l = i To K - 1
                                 dtPrec.Rows(i)(l + 1) = Main.Problem.XPrec.x(i, l)
+                                If i <> l Then dtPrec.Rows(l)(i + 1) = Main.Problem.XPrec.x(i, l)
                                 j += 1
                             Next l
                         Next i

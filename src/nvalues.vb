@@ -89,10 +89,10 @@ Public Class nvalues
             'list sample sizes already entered
             If (RevisitingProblem Or Len(Problem.NList)) Then
                 nlist.Text = MySeparatedList(Problem.NList)
-                nGivenN = nTokens(Problem.NList)
+                nGivenN = nTokens(Problem.NList) - 1
                 ReDim NL(nGivenN - 1)
                 NL = Split(Problem.NList.Trim, " ")
-                For i = 0 To nGivenN - 1
+                For i = 0 To nGivenN
                     GivenN(i) = NL(i)
                 Next
 

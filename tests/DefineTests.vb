@@ -83,11 +83,12 @@ Public Class DefineTests
                                  f.Button1.PerformClick()
                              End Sub)
         d.Add(Of PrecisionMatrix)(Sub(f)
-                                      For i As Integer = 0 To 1
-                                          f.OddsRatioSummary.SelectedIndex = i
-                                          f.OddsRatio0.Text = "0.5"
-                                          f.OddsRatio1.Text = "2"
-                                      Next
+                                      f.OddsRatioSummary.SelectedIndex = 0
+                                      f.OddsRatio0.Text = "0.8"
+                                      f.OddsRatio1.Text = "1.25"
+                                      f.OddsRatioSummary.SelectedIndex = 1
+                                      f.OddsRatio0.Text = "0.5"
+                                      f.OddsRatio1.Text = "2"
                                       f.p00.Text = "0.2"
                                       f.p01.Text = "0.6"
                                       f.btnOkThroughOddsRatioIntervals.PerformClick()
