@@ -86,17 +86,22 @@ Partial Module Main
         File.WriteAllText(Path.Combine(RunDir, "model.txt"), BugsModel())
         File.WriteAllText(Path.Combine(RunDir, "x.R"), Problem.MyRCode & vbLf)
         File.WriteAllText(Path.Combine(RunDir, "run.R"), RScript())
-        Problem.Complete = False
-        WriteOutputFile(Problem.OutputFile, False)
+        ' A validation leaves the output file of the problem it validates as it is.
+        Dim validation As Boolean = userSelection = PgmOption.ValidatePosteriorApproximation
+        If Not validation Then
+            Problem.Complete = False
+            WriteOutputFile(Problem.OutputFile, False)
+        End If
         Dim code As Integer = RunR(RunDir, "run.R", "run.Rout")
         Dim results As String = Path.Combine(RunDir, "results.txt")
         If File.Exists(results) Then
             RunResults = New List(Of String)(File.ReadAllLines(results))
         End If
         If code <> 0 Or RunResults.Count = 0 Then
-            WriteOutputFile(Problem.OutputFile, False)
+            If Not validation Then WriteOutputFile(Problem.OutputFile, False)
             Return False
         End If
+        If validation Then Return True
         If userSelection = PgmOption.SSizeDetermination Then
             Dim opt() As String = File.ReadAllLines(Path.Combine(RunDir, "opt.txt"))
             Problem.OptSSize = opt(0)
@@ -425,7 +430,8 @@ run.wb <- function(n, S) {
   if (!file.exists('cCODAindex.txt')) stop('WinBUGS gave no results; see ', f(sprintf('wblog%d.txt', n)))
   index <- read.table('cCODAindex.txt', as.is = TRUE)
   chain <- read.table('cCODAchain1.txt')[, 2]
-  lapply(1:S, function(s) { r <- index[index[, 1] == sprintf('theta[%d]', s), ]; chain[r[1, 2]:r[1, 3]] })
+  # A single data set's theta is a scalar node for JAGS.
+  lapply(1:S, function(s) { r <- index[index[, 1] %in% c(sprintf('theta[%d]', s), if (S == 1) 'theta'), ]; chain[r[1, 2]:r[1, 3]] })
 }
 
 prior.theta <- function(m) {
@@ -492,10 +498,12 @@ if (option == 'SSizeDetermination') {
 
 if (option == 'ValidatePosteriorApproximation') {
   ext <- tolower(sub('.*[.]', '', plotfile))
-  if (ext == 'pdf') pdf(plotfile) else { if (ext == 'eps') setEPS(); postscript(plotfile) }
+  # .eps and .ps files get PostScript, all pages in the one file.
+  if (ext == 'pdf') pdf(plotfile) else postscript(plotfile, horizontal = FALSE)
   par(mfrow = mfrow)
   for (n in nlist) {
-    draws <- run.wb(n, validationsize)
+    draws <- list(); left <- validationsize
+    while (left > 0) { S <- min(left, wbclear); draws <- c(draws, run.wb(n, S)); left <- left - S }
     for (s in seq_along(draws)) {
       x <- draws[[s]]
       h <- hist(x, plot = FALSE)
@@ -530,8 +538,17 @@ if (option == 'ValidatePosteriorApproximation') {
         Throw New NotImplementedException("Running scripts is not done yet.")
     End Sub
 
+    ''' <summary>
+    ''' The settings of a validation of the Normal approximation for a problem read from its
+    ''' output file: sample sizes (the optimal one first), MCMC settings, histograms per page and
+    ''' plot file.
+    ''' </summary>
     Public Sub DefineValidation()
-        Throw New NotImplementedException("The validation is not done yet.")
+        ClearForms()
+        RunResults = New List(Of String)
+        If previousUserSelection = PgmOption.SSizeDetermination Then Problem.NList = String.Empty
+        ShowNValues()
+        ShowTechSSize()
     End Sub
 
     ''' <summary>
