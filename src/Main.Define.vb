@@ -18,13 +18,14 @@ Partial Module Main
     Private frmTech As TechSSize
     Private frmPAV As PosteriorApproxValidation
     Public frmReview As ProblemReviewal
+    Public frmWelcome As Welcome
 
     ''' <summary>
     ''' Goes on with the option chosen on Welcome.
     ''' </summary>
     Public Sub Dispatch()
         If Problem.RunFromScripts Then
-            RunScripts()
+            RunScripts(frmWelcome.ScriptsList)
             Exit Sub
         End If
         Select Case userSelection

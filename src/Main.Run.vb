@@ -53,8 +53,14 @@ Partial Module Main
     ''' Runs the problem now: the output file is written incomplete, R runs the computation, and
     ''' the output file is rewritten with its results. Then the result window, or ErrorMsg.
     ''' </summary>
-    Public Sub RunProblem(Optional ByVal scriptLabel As String = "")
-        Dim ok As Boolean = ComputeProblem()
+    Public Sub RunProblem()
+        ShowRunEnd(ComputeProblem(), String.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' The end of a run: the result window, or ErrorMsg (naming the script it was run from).
+    ''' </summary>
+    Public Sub ShowRunEnd(ByVal ok As Boolean, ByVal scriptLabel As String)
         If ok Then
             Dim v As New ViewOutputFiles
             v.ShowTrap060Msg = WinBUGSLogSays("trap 060")
@@ -530,12 +536,44 @@ if (option == 'ValidatePosteriorApproximation') {
 
 #End Region
 
+    ''' <summary>
+    ''' Registers the reviewed problem to be run later: a template html at its output file (not
+    ''' for a validation, whose output file is the analysed problem's) and a script file, the same
+    ''' html with the script's label, entry date, output file and kind, in the scripts folder.
+    ''' </summary>
     Public Sub RegisterProblem()
-        Throw New NotImplementedException("Registering a problem is not done yet.")
+        Dim validation As Boolean = userSelection = PgmOption.ValidatePosteriorApproximation
+        Problem.Complete = False
+        If Not validation Then WriteOutputFile(Problem.OutputFile, False)
+        Dim extra As New List(Of String)
+        extra.Add("ScriptLabel=" & Problem.ScriptLabel)
+        extra.Add("EntryDate=" & Now.ToString("yyyy-MM-dd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture))
+        extra.Add("OutputFile=" & Problem.OutputFile)
+        extra.Add("ForValidation=" & validation)
+        WriteOutputFile(Path.Combine(ScriptsDir, "s" & Now.Ticks & ".html"), False, extra)
     End Sub
 
-    Public Sub RunScripts()
-        Throw New NotImplementedException("Running scripts is not done yet.")
+    ''' <summary>
+    ''' Runs the scripts selected in the script list, in the order shown, each to its output
+    ''' file; a script is deleted after its run when asked. A failure shows ErrorMsg naming the
+    ''' script; after the last one, its result window.
+    ''' </summary>
+    Public Sub RunScripts(ByVal list As ScriptsList)
+        Dim selected As New List(Of Integer)
+        For Each ns As Integer In list.ScriptsListBox.SelectedIndices
+            selected.Add(ns)
+        Next
+        selected.Sort()
+        For Each ns As Integer In selected
+            Dim s As ScriptStructure = script(scriptindex(ns))
+            ReadPreviousOutputFile(s.fname, s.IsForPosteriorApproxValidation)
+            userSelection = previousUserSelection
+            Problem.OutputFile = s.HtmlOutfile
+            RunResults = New List(Of String)
+            Dim ok As Boolean = ComputeProblem()
+            If ok And Problem.DeleteScriptsAfterSubmission Then File.Delete(s.fname)
+            If Not ok Or ns = selected(selected.Count - 1) Then ShowRunEnd(ok, s.lbl)
+        Next
     End Sub
 
     ''' <summary>

@@ -52,8 +52,8 @@ Partial Module Main
         End If
 
         ReadScriptsList()
-        Dim w As New Welcome
-        If w.ShowDialog() <> DialogResult.OK Then End
+        frmWelcome = New Welcome
+        If frmWelcome.ShowDialog() <> DialogResult.OK Then End
         Dispatch()
     End Sub
 

@@ -14,6 +14,16 @@ Public Class FormDriver
     End Sub
 
     ''' <summary>
+    ''' A message box is expected next: its title is kept in Seen and it is closed.
+    ''' </summary>
+    Public Sub AddMessageBox()
+        steps.Enqueue(New KeyValuePair(Of Type, System.Action(Of Form))(GetType(MessageBox), Sub(f)
+                                                                                                Seen.Add(f.Text)
+                                                                                                f.Close()
+                                                                                            End Sub))
+    End Sub
+
+    ''' <summary>
     ''' Runs the program's part with the clock going; fails when steps are left.
     ''' </summary>
     Public Sub Run(ByVal part As System.Action)
@@ -23,6 +33,7 @@ Public Class FormDriver
             part()
         Finally
             clock.Stop()
+            clock = Nothing
         End Try
         Assert.True(steps.Count = 0, "forms not shown: " & String.Join(", ", steps.Select(Function(s) s.Key.Name)) & "; seen: " & String.Join(", ", Seen))
     End Sub
@@ -42,15 +53,21 @@ Public Class FormDriver
         Next
         ' A form answered a moment ago may still be on screen: it is answered again only once it
         ' was closed and shown anew.
-        If top IsNot Nothing AndAlso top IsNot lastAnswered AndAlso top.GetType() Is steps.Peek().Key Then
-            clock.Stop()
+        ' The clock goes on while a step runs, so that a form or message box it opens is answered
+        ' too.
+        If top IsNot Nothing AndAlso top IsNot lastAnswered AndAlso (top.GetType() Is steps.Peek().Key Or
+                top.GetType().Name = "MessageBoxForm" And steps.Peek().Key Is GetType(MessageBox)) Then
             Seen.Add(top.GetType().Name)
             Dim answer As System.Action(Of Form) = steps.Dequeue().Value
             lastAnswered = top
             lastProgress = Now
             AddHandler top.VisibleChanged, AddressOf Closed
-            answer(top)
+            ' A new clock, since a timer does not tick again while its own handler runs.
+            Dim running As Timer = clock
+            clock = New Timer With {.Interval = running.Interval}
             clock.Start()
+            running.Stop()
+            answer(top)
         ElseIf (Now - lastProgress).TotalSeconds > 120 Then
             ' A form that no step answers is closed after two minutes, so the test fails instead
             ' of waiting for ever.
