@@ -9,6 +9,7 @@ Public Class DefineTests
         Assert.True(SetTmpDir(Path.Combine(AppDir, "tmp")))
         Problem.Parmname = Nothing
         RunResults = New List(Of String)
+        Problem.RunFromScripts = False
         userSelection = opt
         RevisitingProblem = False
         ClearForms()
