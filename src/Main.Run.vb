@@ -89,6 +89,7 @@ Partial Module Main
     ''' </summary>
     Public Function ComputeProblem() As Boolean
         RunDir = NewRunFolder()
+        SaveLibraries()
         File.WriteAllText(Path.Combine(RunDir, "model.txt"), BugsModel())
         File.WriteAllText(Path.Combine(RunDir, "x.R"), Problem.MyRCode & vbLf)
         File.WriteAllText(Path.Combine(RunDir, "run.R"), RScript())
@@ -107,6 +108,7 @@ Partial Module Main
             If Not validation Then WriteOutputFile(Problem.OutputFile, False)
             Return False
         End If
+        SaveNValues(RunResults.Select(Function(r) MySplit(r)(0)).Where(Function(n) n <> "0"))
         If validation Then Return True
         If userSelection = PgmOption.SSizeDetermination Then
             Dim opt() As String = File.ReadAllLines(Path.Combine(RunDir, "opt.txt"))
