@@ -315,7 +315,7 @@ Partial Public Class Criterion
     End Sub
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
-        System.Diagnostics.Process.Start(InstructionsManual)
+        OpenDocument(InstructionsManual)
     End Sub
 
     Private Sub MCC_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MCC.CheckedChanged

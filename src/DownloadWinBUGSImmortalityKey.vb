@@ -8,6 +8,6 @@ Public Class DownloadWinBUGSImmortalityKey
     End Sub
 
     Private Sub Link2WinBUGSImmortalityKey_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Link2WinBUGSImmortalityKey.LinkClicked
-        Process.Start("http://www.mrc-bsu.cam.ac.uk/bugs/winbugs/contents.shtml")
+        OpenDocument("http://www.mrc-bsu.cam.ac.uk/bugs/winbugs/contents.shtml")
     End Sub
 End Class

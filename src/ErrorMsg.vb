@@ -6,7 +6,7 @@ Public Class ErrorMsg
     ''' The label text is opened as a path, so callers must set it to the full file path.
     ''' </summary>
     Private Sub logfile_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles logfile.LinkClicked
-        Process.Start(logfile.Text)
+        OpenDocument(logfile.Text)
     End Sub
 
     Private Sub Ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ok.Click
@@ -14,7 +14,7 @@ Public Class ErrorMsg
     End Sub
 
     Private Sub MainOutputFile_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles MainOutputFile.LinkClicked
-        Process.Start(MainOutputFile.Text)
+        OpenDocument(MainOutputFile.Text)
     End Sub
 
     ''' <summary>

@@ -333,6 +333,20 @@ Public Module Main
         Return Path.ChangeExtension(file, ext)
     End Function
 
+    ''' <summary>
+    ''' Opens a document or a link with the desktop's program: through the shell on Windows,
+    ''' through xdg-open elsewhere.
+    ''' </summary>
+    Public Sub OpenDocument(ByVal target As String)
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then
+            Process.Start(target)
+        Else
+            Dim psi As New ProcessStartInfo("xdg-open", """" & target & """")
+            psi.UseShellExecute = False
+            Process.Start(psi)
+        End If
+    End Sub
+
     Public Function IsWritableDirectory(ByVal dir As String) As Boolean
         Try
             Dim probe As String = Path.Combine(dir, "~" & Pkg.name & ".tmp")

@@ -229,7 +229,7 @@ Public Class MeasurementError
     End Sub
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
-        System.Diagnostics.Process.Start(InstructionsManual)
+        OpenDocument(InstructionsManual)
     End Sub
 
     Private Sub VariablesList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles VariablesList.SelectedIndexChanged

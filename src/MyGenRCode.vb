@@ -90,7 +90,7 @@ Public Class MyGenRCode
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
         'open the instructions pdf file
-        System.Diagnostics.Process.Start(InstructionsManual)
+        OpenDocument(InstructionsManual)
     End Sub
 
     Private Sub mnuLoadRCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuLoadRCode.Click

@@ -319,7 +319,7 @@ Public Class MySampleSizes
 
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
-        System.Diagnostics.Process.Start(InstructionsManual)
+        OpenDocument(InstructionsManual)
     End Sub
 
     Function WithLeadingZero(ByVal strnumber As String) As String

@@ -17,7 +17,7 @@ Public Class NewVersionAvailable
     End Sub
 
     Private Sub LJWebsite_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LJWebsite.LinkClicked
-        System.Diagnostics.Process.Start(Main.Pkg.webpage)
+        OpenDocument(Main.Pkg.webpage)
     End Sub
 
     Private Sub Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -26,7 +26,7 @@ Public Class NewVersionAvailable
     End Sub
 
     Private Sub link2ChangeLog_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles link2ChangeLog.LinkClicked
-        System.Diagnostics.Process.Start(Main.Pkg.ChangeLog)
+        OpenDocument(Main.Pkg.ChangeLog)
     End Sub
 
 End Class

@@ -40,7 +40,7 @@ Public Class PosteriorApproxValidation
 
     Private Sub OutputFile_LinkClicked(ByVal sender As System.Object, _
     ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles OutputFile.LinkClicked
-        Process.Start(OutputFile.Text)
+        OpenDocument(OutputFile.Text)
 
     End Sub
 
@@ -65,7 +65,7 @@ Public Class PosteriorApproxValidation
 
     Private Sub ViewInstructions_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles ViewInstructions.Click
-        Process.Start(Main.InstructionsManual)
+        OpenDocument(Main.InstructionsManual)
     End Sub
 
     Private Sub Ok_Click(ByVal sender As System.Object, _

@@ -1135,7 +1135,7 @@ Partial Public Class PrecisionMatrix
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
-        System.Diagnostics.Process.Start(Main.InstructionsManual)
+        OpenDocument(Main.InstructionsManual)
     End Sub
 
 

@@ -56,7 +56,7 @@ Public Class ProblemLabel
     End Function
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
-        Process.Start(Main.InstructionsManual)
+        OpenDocument(Main.InstructionsManual)
     End Sub
 
 

@@ -93,7 +93,7 @@ Partial Public Class ProblemReviewal
     End Sub
 
     Private Sub ViewInstructions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem4.Click
-        System.Diagnostics.Process.Start(InstructionsManual)
+        OpenDocument(InstructionsManual)
     End Sub
 
     Private Sub ChangePosteriorApproxSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ChangePosteriorApproxSettings.Click
@@ -108,7 +108,7 @@ Partial Public Class ProblemReviewal
 
     Private Sub htmlOut_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles htmlOut.LinkClicked
         ' Process.Start opens the output path with the shell's default program for that file type.
-        System.Diagnostics.Process.Start(htmlOut.Text)
+        OpenDocument(htmlOut.Text)
     End Sub
 
     ''' <summary>

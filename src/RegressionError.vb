@@ -49,6 +49,6 @@ Public Class RegressionError
     End Function
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
-        Process.Start(Main.InstructionsManual)
+        OpenDocument(Main.InstructionsManual)
     End Sub
 End Class

@@ -96,7 +96,7 @@ Partial Public Class ScriptsList
         ' Converts the display position to the script slot.
         i = Main.scriptindex(ScriptsListBox.SelectedIndex)
         If IO.File.Exists(script(i).HtmlOutfile) Then
-            System.Diagnostics.Process.Start(script(i).HtmlOutfile)
+            OpenDocument(script(i).HtmlOutfile)
         Else
             msge = "Sorry. The temporary Html Output File corresponding to this script cannot be found: hence this script cannot be viewed." & vbCrLf
             msge &= "However, it can still be run."
@@ -105,7 +105,7 @@ Partial Public Class ScriptsList
     End Sub
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
-        System.Diagnostics.Process.Start(Main.InstructionsManual)
+        OpenDocument(Main.InstructionsManual)
     End Sub
 
     Private Sub Sort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Sort.Click

@@ -216,7 +216,7 @@ Public Class TechSSize
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
         ' Process.Start with a file path opens it in the program associated with its type.
-        System.Diagnostics.Process.Start(InstructionsManual)
+        OpenDocument(InstructionsManual)
     End Sub
 
     Private Sub SeeMore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeeMore.Click

@@ -70,35 +70,35 @@ Public Class ViewOutputFiles
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HtmlOutputFile.LinkClicked
-        System.Diagnostics.Process.Start(HtmlOutputFile.Text)
+        OpenDocument(HtmlOutputFile.Text)
     End Sub
 
     Private Sub PlotOutputFile_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles PlotOutputFile.LinkClicked
-        System.Diagnostics.Process.Start(PlotOutputFile.Text)
+        OpenDocument(PlotOutputFile.Text)
     End Sub
 
     Private Sub MySSizesPMSSOutputFile_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles MySSizesPMSSOutputFile.LinkClicked
-        System.Diagnostics.Process.Start(MySSizesPMSSOutputFile.Text)
+        OpenDocument(MySSizesPMSSOutputFile.Text)
     End Sub
 
     Private Sub scatterplot_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles scatterplotMySSizes.LinkClicked
-        System.Diagnostics.Process.Start(scatterplotMySSizes.Text)
+        OpenDocument(scatterplotMySSizes.Text)
     End Sub
 
     Private Sub OutcomeHist_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles OutcomeHist.LinkClicked
-        System.Diagnostics.Process.Start(OutcomeHist.Text)
+        OpenDocument(OutcomeHist.Text)
     End Sub
 
     Private Sub OutcomeHistMySSizes_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles OutcomeHistMySSizes.LinkClicked
-        System.Diagnostics.Process.Start(OutcomeHistMySSizes.Text)
+        OpenDocument(OutcomeHistMySSizes.Text)
     End Sub
 
     Private Sub ScatterPlotSSizeSearch_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ScatterPlotSSizeSearch.LinkClicked
-        System.Diagnostics.Process.Start(ScatterPlotSSizeSearch.Text)
+        OpenDocument(ScatterPlotSSizeSearch.Text)
     End Sub
 
     Private Sub SSizeSearchPMSSOutputFile_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SSizeSearchPMSSOutputFile.LinkClicked
-        System.Diagnostics.Process.Start(SSizeSearchPMSSOutputFile.Text)
+        OpenDocument(SSizeSearchPMSSOutputFile.Text)
     End Sub
 
 

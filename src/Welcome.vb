@@ -18,11 +18,11 @@ Public Class Welcome
     End Sub
 
     Private Sub www_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles www.LinkClicked
-        Process.Start("http://www.bayes-software.example/author")
+        OpenDocument("http://www.bayes-software.example/author")
     End Sub
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
-        Process.Start(InstructionsManual)
+        OpenDocument(InstructionsManual)
     End Sub
 
     Private Sub ViewList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RunFromScript.Click

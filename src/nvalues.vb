@@ -274,7 +274,7 @@ Public Class nvalues
     End Sub
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
-        System.Diagnostics.Process.Start(InstructionsManual)
+        OpenDocument(InstructionsManual)
     End Sub
 
     Private Sub noteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles noteButton.Click
