@@ -62,7 +62,7 @@ Partial Module Main
     ''' </summary>
     Public Sub InitializeSettings(ByVal appFolder As String)
         Pkg.name = "SampleSizeRegression"
-        Pkg.Title = "Bayesian sample size determination for regression parameters"
+        Pkg.Title = "Sample size calculations for accuracy in regression parameter estimation"
         Dim v As Version = Reflection.Assembly.GetExecutingAssembly().GetName().Version
         Pkg.CurrentVersion = v.Major & "." & v.Minor
         Pkg.webpage = "http://www.bayes-software.example/SampleSizeRegression"
