@@ -17,7 +17,7 @@ Partial Module Main
     Private frmNValues As nvalues
     Private frmTech As TechSSize
     Private frmPAV As PosteriorApproxValidation
-    Public frmReview As ProblemReviewal
+    Private frmReview As ProblemReviewal
     Public frmWelcome As Welcome
 
     ''' <summary>
