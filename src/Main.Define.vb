@@ -67,11 +67,7 @@ Partial Module Main
 
         dtXVarnames = New DataTable("XVarnames")
         ShowModal(New XVarnames)
-        Problem.Parmname = New ArrayList
-        If Problem.ModelWithIntercept Then Problem.Parmname.Add("Intercept")
-        For i As Integer = 0 To Problem.nXVars - 1
-            Problem.Parmname.Add(Problem.XVar(i).name)
-        Next
+        SetParmnames()
 
         DefineXDistribution()
         ShowDesignPrior()
@@ -134,6 +130,17 @@ Partial Module Main
         Problem.DesignPrior.LogisticBeta0PriorInterval.UpperLimit = String.Empty
         Problem.AnalysisPrior.LogisticBeta0PriorInterval.LowerLimit = String.Empty
         Problem.AnalysisPrior.LogisticBeta0PriorInterval.UpperLimit = String.Empty
+    End Sub
+
+    ''' <summary>
+    ''' Parameter names: "Intercept" when the model has one, then the variable names.
+    ''' </summary>
+    Public Sub SetParmnames()
+        Problem.Parmname = New ArrayList
+        If Problem.ModelWithIntercept Then Problem.Parmname.Add("Intercept")
+        For i As Integer = 0 To Problem.nXVars - 1
+            Problem.Parmname.Add(Problem.XVar(i).name)
+        Next
     End Sub
 
     ''' <summary>

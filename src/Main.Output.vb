@@ -284,8 +284,6 @@ Partial Module Main
         Problem.nXVars = CInt(v("nXVars"))
         Problem.xIsMultivNormal = CBool(v("xIsMultivNormal"))
         AllocateProblem()
-        Problem.Parmname = New ArrayList
-        If Problem.ModelWithIntercept Then Problem.Parmname.Add("Intercept")
         For i As Integer = 0 To Problem.nXVars - 1
             Dim x() As String = v("XVar(" & i & ")").Split(vbTab)
             Problem.XVar(i).name = x(0)
@@ -294,8 +292,8 @@ Partial Module Main
             Problem.XVar(i).WithMeasurementError = CBool(x(3))
             Problem.XVar(i).LowerLimit = x(4)
             Problem.XVar(i).UpperLimit = x(5)
-            Problem.Parmname.Add(x(0))
         Next
+        SetParmnames()
         Problem.ClassicalME = CBool(v("ClassicalME"))
         Problem.MyXObject = v("MyXObject")
         Problem.RCodeLabel = v("RCodeLabel")
