@@ -24,9 +24,12 @@ Partial Module Main
     ''' Goes on with the option chosen on Welcome.
     ''' </summary>
     Public Sub Dispatch()
+        ' The scripts run only when the script list was closed with OK.
         If Problem.RunFromScripts Then
-            RunScripts(frmWelcome.ScriptsList)
-            Exit Sub
+            If frmWelcome.ScriptsList.DialogResult = DialogResult.OK Then
+                RunScripts(frmWelcome.ScriptsList)
+                Exit Sub
+            End If
         End If
         Select Case userSelection
             Case PgmOption.SSizeDetermination, PgmOption.MySSizes
@@ -174,8 +177,8 @@ Partial Module Main
     ''' </summary>
     Public Function CheckUserRCode() As String
         Dim dir As String = NewRunFolder()
-        File.WriteAllText(Path.Combine(dir, "x.R"), Problem.MyRCode & vbLf)
-        File.WriteAllText(Path.Combine(dir, "check.R"), _
+        WriteTextFile(Path.Combine(dir, "x.R"), Problem.MyRCode & vbLf)
+        WriteTextFile(Path.Combine(dir, "check.R"), _
             "N <- 100" & vbLf & _
             "X <- as.matrix(source('x.R', local = TRUE)$value)" & vbLf & _
             "if (!is.numeric(X) || ncol(X) != " & Problem.nXVars & ") stop('the last line of the code must give a numeric matrix of " & Problem.nXVars & " column(s)')" & vbLf & _
@@ -183,7 +186,7 @@ Partial Module Main
         If RunR(dir, "check.R", "check.Rout") <> 0 Or Not File.Exists(Path.Combine(dir, "dichotomous.txt")) Then
             Return "Your R code failed:" & vbCrLf & RErrorMessage(Path.Combine(dir, "check.Rout"))
         End If
-        Dim dichotomous() As String = File.ReadAllLines(Path.Combine(dir, "dichotomous.txt"))
+        Dim dichotomous() As String = ReadTextLines(Path.Combine(dir, "dichotomous.txt"))
         For i As Integer = 0 To Problem.nXVars - 1
             Problem.XVar(i).IsCont = Not CBool(dichotomous(i))
         Next

@@ -10,9 +10,9 @@ Partial Module Main
     ''' </summary>
     Public Sub SaveLibraries()
         Dim stamp As String = Now.ToString("yyyy-MM-dd HH:mm")
-        Dim names As New List(Of String)
+        Dim names(Problem.nXVars - 1) As String
         For i As Integer = 0 To Problem.nXVars - 1
-            names.Add(Problem.XVar(i).name)
+            names(i) = Problem.XVar(i).name
         Next
         If userSelection <> PgmOption.ValidatePosteriorApproximation Then
             If Problem.xIsMultivNormal Then
@@ -33,13 +33,20 @@ Partial Module Main
     End Sub
 
     ''' <summary>
-    ''' Replaces the sample sizes offered by nvalues with those of the run (at most max.nlen):
-    ''' one line after the header, separated by commas, with no line end after them.
+    ''' Replaces the sample sizes offered by nvalues with those of the run, the first value of each
+    ''' result (n = 0 aside, at most max.nlen): one line after the header, separated by commas,
+    ''' with no line end after them.
     ''' </summary>
-    Public Sub SaveNValues(ByVal sampleSizes As IEnumerable(Of String))
+    Public Sub SaveNValues(ByVal results As IEnumerable(Of String))
+        Dim list As String = String.Empty
+        For Each r As String In results
+            Dim n As String = MySplit(r)(0)
+            If n <> "0" And nTokens(list) < max.nlen Then list &= "," & n
+        Next
+
         FileOpen(1, Previous.NValues, OpenMode.Output)
         PrintLine(1, "Sample sizes of the last run")
-        Print(1, String.Join(",", sampleSizes.Distinct().Take(max.nlen)))
+        Print(1, Mid(list, 2))
         FileClose(1)
     End Sub
 
@@ -48,21 +55,21 @@ Partial Module Main
     ''' matrix row by row, then one name per line; the file starts with a header line.
     ''' </summary>
     Private Sub AppendMoments(ByVal libfile As String, ByVal label As String, ByVal means() As Double, _
-                              ByVal isCov As Boolean, ByVal m As MatrixStructure, ByVal names As List(Of String))
-        Dim scale As New List(Of Double)
+                              ByVal isCov As Boolean, ByVal m As MatrixStructure, ByVal names() As String)
+        Dim scale As String = String.Empty
         For i As Integer = 0 To means.Length - 1
             For j As Integer = i To means.Length - 1
-                scale.Add(m.x(i, j))
+                scale &= " " & m.x(i, j)
             Next
         Next
         Dim isNew As Boolean = Not File.Exists(libfile)
         FileOpen(1, libfile, OpenMode.Append)
         If isNew Then PrintLine(1, Pkg.name & " library")
         PrintLine(1, label)
-        PrintLine(1, names.Count)
+        PrintLine(1, names.Length)
         PrintLine(1, String.Join(" ", means))
         PrintLine(1, isCov)
-        PrintLine(1, String.Join(" ", scale))
+        PrintLine(1, scale.Trim)
         For Each name As String In names
             PrintLine(1, name)
         Next
@@ -74,20 +81,22 @@ Partial Module Main
     ''' Previous.LogitIntervals: label, number of variables, "Intercept lower upper", then
     ''' "name lower upper" per variable (names without spaces only).
     ''' </summary>
-    Private Sub AppendPrior(ByVal libfile As String, ByVal dp As RegressionParmsPriorStructure, ByVal stamp As String, ByVal names As List(Of String))
+    Private Sub AppendPrior(ByVal libfile As String, ByVal dp As RegressionParmsPriorStructure, ByVal stamp As String, ByVal names() As String)
         If Problem.Linear Or Not dp.LogisticBetaPriorDefinedThroughInterval Then
             AppendMoments(libfile, IIf(Len(dp.label) > 0, dp.label, stamp), dp.PriorMean, dp.PriorPrecisionCovarianceMatrixDefinedThroughCovariance, _
                           IIf(dp.PriorPrecisionCovarianceMatrixDefinedThroughCovariance, dp.PriorCovarianceMatrix, dp.PriorPrecisionMatrix), names)
             Exit Sub
         End If
-        If names.Any(Function(n) n.Contains(" ")) Then Exit Sub
+        For Each name As String In names
+            If name.Contains(" ") Then Exit Sub
+        Next
         Dim isNew As Boolean = Not File.Exists(Previous.LogitIntervals)
         FileOpen(1, Previous.LogitIntervals, OpenMode.Append)
         If isNew Then PrintLine(1, Pkg.name & " library")
         PrintLine(1, IIf(Len(dp.LogisticBetaPriorIntervalLabel) > 0, dp.LogisticBetaPriorIntervalLabel, stamp))
-        PrintLine(1, names.Count)
+        PrintLine(1, names.Length)
         PrintLine(1, "Intercept " & dp.LogisticBeta0PriorInterval.LowerLimit.Trim & " " & dp.LogisticBeta0PriorInterval.UpperLimit.Trim)
-        For i As Integer = 0 To names.Count - 1
+        For i As Integer = 0 To names.Length - 1
             PrintLine(1, names(i) & " " & dp.LogisticBetaPriorInterval(i).LowerLimit.Trim & " " & dp.LogisticBetaPriorInterval(i).UpperLimit.Trim)
         Next
         FileClose(1)

@@ -9,7 +9,7 @@ Partial Module Main
     ''' the user's R code in comment blocks for ReadPreviousOutputFile. extra lines go into the
     ''' problem block too (a registered script's label, date and output file).
     ''' </summary>
-    Public Sub WriteOutputFile(ByVal file As String, ByVal complete As Boolean, Optional ByVal extra As List(Of String) = Nothing)
+    Public Sub WriteOutputFile(ByVal file As String, ByVal complete As Boolean, Optional ByVal extra() As String = Nothing)
         FileOpen(1, file, OpenMode.Output)
         PrintLine(1, "<html><head><title>" & Pkg.name & " output</title></head><body>")
         PrintLine(1, "<h1>" & Pkg.name & " " & Pkg.CurrentVersion & "</h1>")
@@ -20,21 +20,18 @@ Partial Module Main
         Next
         PrintLine(1, "</ul>")
         If RunResults.Count > 0 Then
-            Dim what As String = IIf(userSelection = PgmOption.ValidatePosteriorApproximation, "data sets", StatisticName() & " HPD " & IIf(CovgIsFixed, "length", "coverage"))
-            PrintLine(1, "<h2>Results</h2><table border=""1""><tr><th>n</th><th>" & what & "</th><th>criterion met</th></tr>")
+            ' A series of sample sizes has no criterion to meet.
+            Dim search As Boolean = userSelection = PgmOption.SSizeDetermination
+            PrintLine(1, "<h2>Results</h2><table border=""1""><tr><th>n</th><th>" & StatisticText() & "</th>" & IIf(search, "<th>criterion met</th>", "") & "</tr>")
             For Each r As String In RunResults
                 Dim v() As String = MySplit(r)
-                PrintLine(1, "<tr><td>" & v(0) & "</td><td>" & v(1) & "</td><td>" & v(2) & "</td></tr>")
+                PrintLine(1, "<tr><td>" & v(0) & "</td><td>" & v(1) & "</td>" & IIf(search, "<td>" & v(2) & "</td>", "") & "</tr>")
             Next
             PrintLine(1, "</table>")
         End If
         If complete Then
             If userSelection = PgmOption.SSizeDetermination Then PrintLine(1, "<p>" & OptimalSampleSizeSentence() & "</p>")
-            If userSelection = PgmOption.ValidatePosteriorApproximation Then
-                PrintLine(1, "<p>Histograms with normal densities: <a href=""" & Problem.PlotOutputFile & """>" & Problem.PlotOutputFile & "</a></p>")
-            Else
-                PrintLine(1, "<p>Plots: <a href=""" & PlotFile("-scatterplot.pdf") & """>scatterplot</a>, <a href=""" & PlotFile("-Hist.pdf") & """>histograms</a></p>")
-            End If
+            PrintLine(1, "<p>Plots: <a href=""" & PlotFile("-scatterplot.pdf") & """>scatterplot</a>, <a href=""" & PlotFile("-Hist.pdf") & """>histograms</a></p>")
         End If
         PrintLine(1, "<!-- " & Pkg.name & " /problem")
         For Each line As String In ProblemValues()
@@ -106,9 +103,6 @@ Partial Module Main
             l.Add(UCFirst(Outcome(Problem.OutQuantile)) & " of HPD regions of fixed " & FixedParm(True) & " " & FixedParm(False) & " for sample sizes " & MySeparatedList(Problem.NList))
         End If
         l.Add("MCMC: burn-in " & Problem.BurnIn & ", " & Problem.Gibbs & " monitored iterations, preposterior sample size " & Problem.XSize & ", " & Problem.WBMemoryClear & " data sets per WinBUGS run")
-        If userSelection = PgmOption.ValidatePosteriorApproximation Then
-            l.Add("Validation of the Normal approximation on " & Problem.PosteriorApproxXSize & " data sets per sample size, " & Problem.PosteriorApproxMFRow & " x " & Problem.PosteriorApproxMFCol & " plots per page")
-        End If
         Return l
     End Function
 
@@ -236,7 +230,7 @@ Partial Module Main
     ''' in ResumeErrorMsg.
     ''' </summary>
     Public Sub ReadPreviousOutputFile(ByVal file As String, ByVal forValidation As Boolean)
-        Dim v As New Dictionary(Of String, String)
+        Dim v As New Collection
         Dim results As New List(Of String)
         IsThisPkgOutput = False
         File2ResumeIsOk = False
@@ -256,7 +250,7 @@ Partial Module Main
                 If line.StartsWith("Result=") Then
                     results.Add(line.Substring(k + 1))
                 ElseIf k > 0 Then
-                    v(line.Substring(0, k)) = line.Substring(k + 1)
+                    If Not v.Contains(line.Substring(0, k)) Then v.Add(line.Substring(k + 1), line.Substring(0, k))
                 End If
             End If
         Loop
@@ -277,15 +271,15 @@ Partial Module Main
     ''' <summary>
     ''' Sets the problem from the Name=Value lines that ProblemValues writes.
     ''' </summary>
-    Private Sub SetProblemValues(ByVal v As Dictionary(Of String, String))
-        previousUserSelection = [Enum].Parse(GetType(PgmOption), v("Option"))
+    Private Sub SetProblemValues(ByVal v As Collection)
+        previousUserSelection = [Enum].Parse(GetType(PgmOption), CStr(v("Option")))
         Problem.Linear = CBool(v("Linear"))
         Problem.ModelWithIntercept = CBool(v("ModelWithIntercept"))
         Problem.nXVars = CInt(v("nXVars"))
         Problem.xIsMultivNormal = CBool(v("xIsMultivNormal"))
         AllocateProblem()
         For i As Integer = 0 To Problem.nXVars - 1
-            Dim x() As String = v("XVar(" & i & ")").Split(vbTab)
+            Dim x() As String = CStr(v("XVar(" & i & ")")).Split(vbTab)
             Problem.XVar(i).name = x(0)
             Problem.XVar(i).IsCont = CBool(x(1))
             Problem.XVar(i).CenteringValue = x(2)
@@ -344,10 +338,15 @@ Partial Module Main
     End Sub
 
     Private Function Numbers(ByVal s As String) As Double()
-        Return MySplit(s).Select(Function(x) CDbl(x)).ToArray()
+        Dim t() As String = MySplit(s)
+        Dim x(t.Length - 1) As Double
+        For i As Integer = 0 To t.Length - 1
+            x(i) = CDbl(t(i))
+        Next
+        Return x
     End Function
 
-    Private Function ReadMatrix(ByVal v As Dictionary(Of String, String), ByVal name As String, ByVal K As Integer) As MatrixStructure
+    Private Function ReadMatrix(ByVal v As Collection, ByVal name As String, ByVal K As Integer) As MatrixStructure
         Dim m As MatrixStructure
         m.dimension = K
         ReDim m.x(K - 1, K - 1)
@@ -360,7 +359,7 @@ Partial Module Main
         Return m
     End Function
 
-    Private Sub ReadPrior(ByVal v As Dictionary(Of String, String), ByVal name As String, ByRef dp As RegressionParmsPriorStructure)
+    Private Sub ReadPrior(ByVal v As Collection, ByVal name As String, ByRef dp As RegressionParmsPriorStructure)
         dp.label = v(name & ".label")
         dp.Defined = True
         dp.LogisticBetaPriorDefinedThroughInterval = CBool(v(name & ".LogisticBetaPriorDefinedThroughInterval"))
@@ -387,12 +386,19 @@ Partial Module Main
     ''' The user's R code kept in an output file, between its two userRCode lines.
     ''' </summary>
     Private Function UserRCode(ByVal file As String) As String
-        Dim lines() As String = IO.File.ReadAllLines(file)
-        Dim marker As String = "<!-- " & Pkg.name & " /userRCode"
-        Dim first As Integer = Array.FindIndex(lines, Function(l) l.StartsWith(marker))
-        If first < 0 Then Return String.Empty
-        Dim last As Integer = Array.FindIndex(lines, first + 1, Function(l) l.StartsWith(marker))
-        Return String.Join(vbCrLf, lines, first + 2, last - first - 2)
+        Dim lines() As String = ReadTextLines(file)
+        Dim first As Integer = -1
+        For i As Integer = 0 To lines.Length - 1
+            If lines(i).StartsWith("<!-- " & Pkg.name & " /userRCode") Then
+                If first >= 0 Then
+                    Dim code(i - first - 3) As String
+                    Array.Copy(lines, first + 2, code, 0, code.Length)
+                    Return Join(code, vbCrLf)
+                End If
+                first = i
+            End If
+        Next
+        Return String.Empty
     End Function
 
 End Module

@@ -25,17 +25,34 @@ Partial Module Main
     End Function
 
     ''' <summary>
-    ''' Runs "R CMD BATCH --vanilla script log" in dir and waits; returns R's exit code.
+    ''' Runs "R CMD BATCH --vanilla script log" in dir and waits; returns R's exit code. With
+    ''' keepOutputFile the output file takes each result R adds, so that a stopped run can resume.
     ''' </summary>
-    Public Function RunR(ByVal dir As String, ByVal script As String, ByVal log As String) As Integer
+    Public Function RunR(ByVal dir As String, ByVal script As String, ByVal log As String, Optional ByVal keepOutputFile As Boolean = False) As Integer
         Dim psi As New ProcessStartInfo(RPath, "CMD BATCH --vanilla " & script & " " & log)
         psi.UseShellExecute = False
         psi.CreateNoWindow = True
         psi.WorkingDirectory = dir
-        Using p As Process = Process.Start(psi)
-            p.WaitForExit()
-            Return p.ExitCode
-        End Using
+        Dim p As Process = Process.Start(psi)
+        Do Until p.WaitForExit(1000)
+            If keepOutputFile Then
+                If ReadRunResults() Then WriteOutputFile(Problem.OutputFile, False)
+            End If
+        Loop
+        RunR = p.ExitCode
+        p.Close()
+    End Function
+
+    ''' <summary>
+    ''' Takes the results that R has written to the run folder; True when there are new ones.
+    ''' </summary>
+    Private Function ReadRunResults() As Boolean
+        Dim results As String = Path.Combine(RunDir, "results.txt")
+        If Not File.Exists(results) Then Return False
+        Dim lines() As String = ReadTextLines(results)
+        If lines.Length = RunResults.Count Then Return False
+        RunResults = New List(Of String)(lines)
+        Return True
     End Function
 
     ''' <summary>
@@ -43,7 +60,7 @@ Partial Module Main
     ''' </summary>
     Public Function RErrorMessage(ByVal log As String) As String
         If Not File.Exists(log) Then Return "R did not start (" & RPath & ")."
-        Dim text As String = File.ReadAllText(log)
+        Dim text As String = Join(ReadTextLines(log), vbCrLf)
         Dim k As Integer = text.IndexOf("Error")
         If k < 0 Then Return text
         Return Regex.Replace(text.Substring(k), "\s*Execution halted\s*$", String.Empty)
@@ -58,7 +75,9 @@ Partial Module Main
     End Sub
 
     ''' <summary>
-    ''' The end of a run: the result window, or ErrorMsg (naming the script it was run from).
+    ''' The end of a run: the result window with its links, or ErrorMsg (naming the script it was
+    ''' run from).
+
     ''' </summary>
     Public Sub ShowRunEnd(ByVal ok As Boolean, ByVal scriptLabel As String)
         If ok Then
@@ -68,6 +87,17 @@ Partial Module Main
             v.scatterplotMySSizes.Text = v.ScatterPlotSSizeSearch.Text
             v.OutcomeHist.Text = PlotFile("-Hist.pdf")
             v.OutcomeHistMySSizes.Text = v.OutcomeHist.Text
+            v.lblScatterPlotSSizeSearch.Text = "Plot of " & StatisticText() & " vs Sample size:"
+            v.lblscatterplotMySSizes.Text = v.lblScatterPlotSSizeSearch.Text
+            v.lblHist.Text = "Histograms of HPD " & IIf(CovgIsFixed, "lengths", "coverages") & " by Sample size:"
+            v.lblHistMySSizes.Text = v.lblHist.Text
+            For Each c As Control In v.panelSSizeSearch.Controls
+                c.Visible = True
+            Next
+            For Each c As Control In v.panelMySSizes.Controls
+                c.Visible = True
+            Next
+
             v.ShowDialog()
         Else
             If WinBUGSLogSays("educational version") Then
@@ -90,28 +120,26 @@ Partial Module Main
     Public Function ComputeProblem() As Boolean
         RunDir = NewRunFolder()
         SaveLibraries()
-        File.WriteAllText(Path.Combine(RunDir, "model.txt"), BugsModel())
-        File.WriteAllText(Path.Combine(RunDir, "x.R"), Problem.MyRCode & vbLf)
-        File.WriteAllText(Path.Combine(RunDir, "run.R"), RScript())
+        WriteTextFile(Path.Combine(RunDir, "model.txt"), BugsModel())
+        WriteTextFile(Path.Combine(RunDir, "x.R"), Problem.MyRCode & vbLf)
+        WriteTextFile(Path.Combine(RunDir, "run.R"), RScript())
         ' A validation leaves the output file of the problem it validates as it is.
         Dim validation As Boolean = userSelection = PgmOption.ValidatePosteriorApproximation
         If Not validation Then
             Problem.Complete = False
             WriteOutputFile(Problem.OutputFile, False)
         End If
-        Dim code As Integer = RunR(RunDir, "run.R", "run.Rout")
-        Dim results As String = Path.Combine(RunDir, "results.txt")
-        If File.Exists(results) Then
-            RunResults = New List(Of String)(File.ReadAllLines(results))
-        End If
+        Dim code As Integer = RunR(RunDir, "run.R", "run.Rout", Not validation)
+        ReadRunResults()
         If code <> 0 Or RunResults.Count = 0 Then
             If Not validation Then WriteOutputFile(Problem.OutputFile, False)
             Return False
         End If
-        SaveNValues(RunResults.Select(Function(r) MySplit(r)(0)).Where(Function(n) n <> "0"))
+        SaveNValues(RunResults)
+
         If validation Then Return True
         If userSelection = PgmOption.SSizeDetermination Then
-            Dim opt() As String = File.ReadAllLines(Path.Combine(RunDir, "opt.txt"))
+            Dim opt() As String = ReadTextLines(Path.Combine(RunDir, "opt.txt"))
             Problem.OptSSize = opt(0)
             Problem.OptSSizeRangeMidpoint = CInt(opt(1))
         End If
@@ -128,9 +156,9 @@ Partial Module Main
     End Function
 
     Private Function WinBUGSLogSays(ByVal what As String) As Boolean
-        If RunDir Is Nothing OrElse Not Directory.Exists(RunDir) Then Return False
+        If Not Directory.Exists(RunDir) Then Return False
         For Each f As String In Directory.GetFiles(RunDir, "wblog*.txt")
-            If File.ReadAllText(f).ToLower.Contains(what) Then Return True
+            If Join(ReadTextLines(f), vbLf).ToLower.Contains(what) Then Return True
         Next
         Return False
     End Function
@@ -179,16 +207,21 @@ Partial Module Main
         Return x.ToString("R", Globalization.CultureInfo.InvariantCulture)
     End Function
 
-    Private Function RVector(ByVal v As IEnumerable(Of Double)) As String
-        Return "c(" & String.Join(", ", v.Select(Function(x) RNum(x))) & ")"
+    Private Function RVector(ByVal v() As Double) As String
+        Dim s(v.Length - 1) As String
+        For i As Integer = 0 To v.Length - 1
+            s(i) = RNum(v(i))
+        Next
+        Return "c(" & Join(s, ", ") & ")"
     End Function
 
     Private Function RMatrix(ByVal m(,) As Double) As String
         Dim r As Integer = m.GetLength(0)
-        Dim v As New List(Of Double)
+        Dim c As Integer = m.GetLength(1)
+        Dim v(r * c - 1) As Double
         For i As Integer = 0 To r - 1
-            For j As Integer = 0 To m.GetLength(1) - 1
-                v.Add(m(i, j))
+            For j As Integer = 0 To c - 1
+                v(i * c + j) = m(i, j)
             Next
         Next
         Return "matrix(" & RVector(v) & ", " & r & ", byrow = TRUE)"
@@ -214,10 +247,13 @@ Partial Module Main
     ''' <summary>
     ''' Variables measured with error (0-based).
     ''' </summary>
-    Private Function MEVars() As List(Of Integer)
-        Dim l As New List(Of Integer)
+    Private Function MEVars() As Integer()
+        Dim l(-1) As Integer
         For i As Integer = 0 To Problem.nXVars - 1
-            If Problem.XVar(i).WithMeasurementError Then l.Add(i)
+            If Problem.XVar(i).WithMeasurementError Then
+                ReDim Preserve l(l.Length)
+                l(l.Length - 1) = i
+            End If
         Next
         Return l
     End Function
@@ -228,121 +264,129 @@ Partial Module Main
     ''' values.
     ''' </summary>
     Public Function BugsModel() As String
-        Dim m As New Text.StringBuilder
-        Dim withError As List(Of Integer) = MEVars()
+        Dim withError() As Integer = MEVars()
         Dim offset As Integer = IIf(Problem.ModelWithIntercept, 1, 0)
-        m.AppendLine("model {")
-        m.AppendLine("  for (s in 1:S) {")
-        m.AppendLine("    for (i in 1:n) {")
+        Dim m As String = "model {" & vbLf
+        m &= "  for (s in 1:S) {" & vbLf
+        m &= "    for (i in 1:n) {" & vbLf
         If Problem.Linear Then
-            m.AppendLine("      y[s, i] ~ dnorm(mu[s, i], tau[s])")
-            m.AppendLine("      mu[s, i] <- inprod(X[s, i, ], beta[s, ])")
+            m &= "      y[s, i] ~ dnorm(mu[s, i], tau[s])" & vbLf
+            m &= "      mu[s, i] <- inprod(X[s, i, ], beta[s, ])" & vbLf
         Else
-            m.AppendLine("      y[s, i] ~ dbern(pr[s, i])")
-            m.AppendLine("      logit(pr[s, i]) <- inprod(X[s, i, ], beta[s, ])")
+            m &= "      y[s, i] ~ dbern(pr[s, i])" & vbLf
+            m &= "      logit(pr[s, i]) <- inprod(X[s, i, ], beta[s, ])" & vbLf
         End If
-        For k As Integer = 0 To withError.Count - 1
+        For k As Integer = 0 To withError.Length - 1
             Dim c As Integer = withError(k) + 1 + offset
             If Problem.ClassicalME Then
-                m.AppendLine("      xo[s, i, " & k + 1 & "] ~ dnorm(X[s, i, " & c & "], metau[s, " & k + 1 & "])")
-                m.AppendLine("      X[s, i, " & c & "] ~ dnorm(xmu[" & k + 1 & "], xtau[" & k + 1 & "])")
+                m &= "      xo[s, i, " & k + 1 & "] ~ dnorm(X[s, i, " & c & "], metau[s, " & k + 1 & "])" & vbLf
+                m &= "      X[s, i, " & c & "] ~ dnorm(xmu[" & k + 1 & "], xtau[" & k + 1 & "])" & vbLf
             Else
-                m.AppendLine("      X[s, i, " & c & "] ~ dnorm(xo[s, i, " & k + 1 & "], metau[s, " & k + 1 & "])")
+                m &= "      X[s, i, " & c & "] ~ dnorm(xo[s, i, " & k + 1 & "], metau[s, " & k + 1 & "])" & vbLf
             End If
         Next
-        m.AppendLine("    }")
-        m.AppendLine("    beta[s, 1:K] ~ dmnorm(amean[], aprec[, ])")
+        m &= "    }" & vbLf
+        m &= "    beta[s, 1:K] ~ dmnorm(amean[], aprec[, ])" & vbLf
         If Problem.Linear Then
-            m.AppendLine("    sigma[s] ~ dunif(asig[1], asig[2])")
-            m.AppendLine("    tau[s] <- 1 / (sigma[s] * sigma[s])")
+            m &= "    sigma[s] ~ dunif(asig[1], asig[2])" & vbLf
+            m &= "    tau[s] <- 1 / (sigma[s] * sigma[s])" & vbLf
         End If
-        For k As Integer = 1 To withError.Count
-            m.AppendLine("    mesd[s, " & k & "] ~ dunif(melo[" & k & "], mehi[" & k & "])")
-            m.AppendLine("    metau[s, " & k & "] <- 1 / (mesd[s, " & k & "] * mesd[s, " & k & "])")
+        For k As Integer = 1 To withError.Length
+            m &= "    mesd[s, " & k & "] ~ dunif(melo[" & k & "], mehi[" & k & "])" & vbLf
+            m &= "    metau[s, " & k & "] <- 1 / (mesd[s, " & k & "] * mesd[s, " & k & "])" & vbLf
         Next
         If MonitoredIndex() = 0 Then
-            m.AppendLine("    theta[s] <- inprod(w[], beta[s, ])")
+            m &= "    theta[s] <- inprod(w[], beta[s, ])" & vbLf
         ElseIf Problem.Linear Then
-            m.AppendLine("    theta[s] <- beta[s, " & MonitoredIndex() & "]")
+            m &= "    theta[s] <- beta[s, " & MonitoredIndex() & "]" & vbLf
         Else
-            m.AppendLine("    theta[s] <- exp(beta[s, " & MonitoredIndex() & "])")
+            m &= "    theta[s] <- exp(beta[s, " & MonitoredIndex() & "])" & vbLf
         End If
-        m.AppendLine("  }")
-        m.AppendLine("}")
-        Return m.ToString.Replace(vbCrLf, vbLf)
+        m &= "  }" & vbLf
+        m &= "}" & vbLf
+        Return m
     End Function
 
     ''' <summary>
     ''' The R script of the run: the problem's settings, then the computation (RBody).
     ''' </summary>
     Public Function RScript() As String
-        Dim s As New Text.StringBuilder
         Dim dmean(), dcov(,), amean(), acov(,) As Double
         BetaPriorMoments(Problem.DesignPrior, dmean, dcov)
         BetaPriorMoments(AnalysisPriorInUse(), amean, acov)
         Dim p As Integer = Problem.nXVars
-        Dim withError As List(Of Integer) = MEVars()
-        Dim w As New List(Of Double)
-        If Problem.ModelWithIntercept Then w.Add(0)
-        w.AddRange(Problem.ThetaWeight)
-        Dim center As New List(Of Double)
-        Dim iscont As New List(Of String)
+        Dim offset As Integer = IIf(Problem.ModelWithIntercept, 1, 0)
+        Dim withError() As Integer = MEVars()
+        Dim w(p - 1 + offset) As Double
+        Array.Copy(Problem.ThetaWeight, 0, w, offset, p)
+        Dim center(p - 1) As Double
+        Dim iscont(p - 1) As String
         For i As Integer = 0 To p - 1
-            iscont.Add(RBool(Problem.XVar(i).IsCont))
-            center.Add(IIf(Problem.XVar(i).IsCont And Val(Problem.XVar(i).CenteringValue & String.Empty) <> 0, Val(Problem.XVar(i).CenteringValue & String.Empty), 0))
+            iscont(i) = RBool(Problem.XVar(i).IsCont)
+            If Problem.XVar(i).IsCont Then center(i) = Val(Problem.XVar(i).CenteringValue & String.Empty)
         Next
-        s.AppendLine("# " & Pkg.name & " run")
-        s.AppendLine("wb <- " & RString(WinBUGSPath))
-        s.AppendLine("option <- " & RString(userSelection.ToString))
-        s.AppendLine("linear <- " & RBool(Problem.Linear))
-        s.AppendLine("intercept <- " & RBool(Problem.ModelWithIntercept))
-        s.AppendLine("p <- " & p)
-        s.AppendLine("xmvn <- " & RBool(Problem.xIsMultivNormal))
+        Dim mej(withError.Length - 1) As String
+        Dim melo(withError.Length - 1), mehi(withError.Length - 1) As Double
+        For k As Integer = 0 To withError.Length - 1
+            mej(k) = CStr(withError(k) + 1)
+            melo(k) = Val(Problem.XVar(withError(k)).LowerLimit)
+            mehi(k) = Val(Problem.XVar(withError(k)).UpperLimit)
+        Next
+        Dim previous(RunResults.Count - 1) As String
+        For i As Integer = 0 To RunResults.Count - 1
+            previous(i) = RString(RunResults(i))
+        Next
+        Dim s As String = "# " & Pkg.name & " run" & vbLf
+        s &= "wb <- " & RString(WinBUGSPath) & vbLf
+        s &= "option <- " & RString(userSelection.ToString) & vbLf
+        s &= "linear <- " & RBool(Problem.Linear) & vbLf
+        s &= "intercept <- " & RBool(Problem.ModelWithIntercept) & vbLf
+        s &= "p <- " & p & vbLf
+        s &= "xmvn <- " & RBool(Problem.xIsMultivNormal) & vbLf
         If Problem.xIsMultivNormal Then
-            s.AppendLine("xmean <- " & RVector(Problem.XMeans))
-            s.AppendLine("xcov <- " & RMatrix(Problem.XCov.x))
+            s &= "xmean <- " & RVector(Problem.XMeans) & vbLf
+            s &= "xcov <- " & RMatrix(Problem.XCov.x) & vbLf
         End If
-        s.AppendLine("iscont <- c(" & String.Join(", ", iscont) & ")")
-        s.AppendLine("center <- " & RVector(center))
-        s.AppendLine("dmean <- " & RVector(dmean))
-        s.AppendLine("dcov <- " & RMatrix(dcov))
-        s.AppendLine("amean <- " & RVector(amean))
-        s.AppendLine("acov <- " & RMatrix(acov))
+        s &= "iscont <- c(" & Join(iscont, ", ") & ")" & vbLf
+        s &= "center <- " & RVector(center) & vbLf
+        s &= "dmean <- " & RVector(dmean) & vbLf
+        s &= "dcov <- " & RMatrix(dcov) & vbLf
+        s &= "amean <- " & RVector(amean) & vbLf
+        s &= "acov <- " & RMatrix(acov) & vbLf
         If Problem.Linear Then
-            s.AppendLine("dsig <- c(" & RNum(Problem.SigmaUnifBound(PriorType.Design, 0)) & ", " & RNum(Problem.SigmaUnifBound(PriorType.Design, 1)) & ")")
+            s &= "dsig <- c(" & RNum(Problem.SigmaUnifBound(PriorType.Design, 0)) & ", " & RNum(Problem.SigmaUnifBound(PriorType.Design, 1)) & ")" & vbLf
             Dim t As PriorType = IIf(Problem.MBL, PriorType.Analysis, PriorType.Design)
-            s.AppendLine("asig <- c(" & RNum(Problem.SigmaUnifBound(t, 0)) & ", " & RNum(Problem.SigmaUnifBound(t, 1)) & ")")
+            s &= "asig <- c(" & RNum(Problem.SigmaUnifBound(t, 0)) & ", " & RNum(Problem.SigmaUnifBound(t, 1)) & ")" & vbLf
         End If
-        s.AppendLine("mej <- c(" & String.Join(", ", withError.Select(Function(j) CStr(j + 1))) & ")")
-        s.AppendLine("melo <- " & RVector(withError.Select(Function(j) Val(Problem.XVar(j).LowerLimit))))
-        s.AppendLine("mehi <- " & RVector(withError.Select(Function(j) Val(Problem.XVar(j).UpperLimit))))
-        s.AppendLine("classical <- " & RBool(Problem.ClassicalME))
-        s.AppendLine("w <- " & RVector(w))
-        s.AppendLine("monitored <- " & MonitoredIndex())
-        s.AppendLine("covgfixed <- " & RBool(CovgIsFixed))
-        s.AppendLine("hpdlen <- " & RNum(Val(Problem.hpdlen & String.Empty)))
-        s.AppendLine("hpdcovg <- " & RNum(Val(Problem.hpdcovg & String.Empty)))
-        s.AppendLine("stat <- " & RString(StatisticName()))
-        s.AppendLine("q <- " & RNum(Val(Problem.OutQuantile & String.Empty)))
-        s.AppendLine("burnin <- " & Problem.BurnIn)
-        s.AppendLine("gibbs <- " & Problem.Gibbs)
-        s.AppendLine("xsize <- " & Problem.XSize)
-        s.AppendLine("wbclear <- " & Problem.WBMemoryClear)
-        s.AppendLine("n0 <- " & Problem.InitialSSize)
-        s.AppendLine("step0 <- " & Problem.InitialStep)
-        s.AppendLine("nmax <- " & Problem.MaxSSize)
-        s.AppendLine("nlower <- " & Val(Problem.NLower & String.Empty))
-        s.AppendLine("bisectional <- " & RBool(Problem.BisectionalSearch))
-        s.AppendLine("nlist <- c(" & String.Join(", ", MySplit(Problem.NList)) & ")")
-        s.AppendLine("previous <- c(" & String.Join(", ", RunResults.Select(Function(r) RString(r))) & ")")
-        s.AppendLine("scatterfile <- " & RString(PlotFile("-scatterplot.pdf")))
-        s.AppendLine("histfile <- " & RString(PlotFile("-Hist.pdf")))
-        s.AppendLine("plotfile <- " & RString(Problem.PlotOutputFile))
-        s.AppendLine("mfrow <- c(" & Val(Problem.PosteriorApproxMFRow & String.Empty) & ", " & Val(Problem.PosteriorApproxMFCol & String.Empty) & ")")
-        s.AppendLine("validationsize <- " & Val(Problem.PosteriorApproxXSize & String.Empty))
-        s.AppendLine("thetaname <- " & RString(theMonitoredParm()))
-        s.Append(RBody)
-        Return s.ToString.Replace(vbCrLf, vbLf)
+        s &= "mej <- c(" & Join(mej, ", ") & ")" & vbLf
+        s &= "melo <- " & RVector(melo) & vbLf
+        s &= "mehi <- " & RVector(mehi) & vbLf
+        s &= "classical <- " & RBool(Problem.ClassicalME) & vbLf
+        s &= "w <- " & RVector(w) & vbLf
+        s &= "monitored <- " & MonitoredIndex() & vbLf
+        s &= "covgfixed <- " & RBool(CovgIsFixed) & vbLf
+        s &= "hpdlen <- " & RNum(Val(Problem.hpdlen & String.Empty)) & vbLf
+        s &= "hpdcovg <- " & RNum(Val(Problem.hpdcovg & String.Empty)) & vbLf
+        s &= "stat <- " & RString(StatisticName()) & vbLf
+        s &= "q <- " & RNum(Val(Problem.OutQuantile & String.Empty)) & vbLf
+        s &= "burnin <- " & Problem.BurnIn & vbLf
+        s &= "gibbs <- " & Problem.Gibbs & vbLf
+        s &= "xsize <- " & Problem.XSize & vbLf
+        s &= "wbclear <- " & Problem.WBMemoryClear & vbLf
+        s &= "n0 <- " & Problem.InitialSSize & vbLf
+        s &= "step0 <- " & Problem.InitialStep & vbLf
+        s &= "nmax <- " & Problem.MaxSSize & vbLf
+        s &= "nlower <- " & Val(Problem.NLower & String.Empty) & vbLf
+        s &= "bisectional <- " & RBool(Problem.BisectionalSearch) & vbLf
+        s &= "nlist <- c(" & Join(MySplit(Problem.NList), ", ") & ")" & vbLf
+        s &= "previous <- c(" & Join(previous, ", ") & ")" & vbLf
+        s &= "scatterfile <- " & RString(PlotFile("-scatterplot.pdf")) & vbLf
+        s &= "histfile <- " & RString(PlotFile("-Hist.pdf")) & vbLf
+        s &= "plotfile <- " & RString(Problem.PlotOutputFile) & vbLf
+        s &= "mfrow <- c(" & Val(Problem.PosteriorApproxMFRow & String.Empty) & ", " & Val(Problem.PosteriorApproxMFCol & String.Empty) & ")" & vbLf
+        s &= "validationsize <- " & Val(Problem.PosteriorApproxXSize & String.Empty) & vbLf
+        s &= "thetaname <- " & RString(theMonitoredParm()) & vbLf
+        Return s & Replace(RBody, vbCrLf, vbLf)
     End Function
 
     ''' <summary>
@@ -358,6 +402,13 @@ Partial Module Main
         If Val(Problem.OutQuantile & String.Empty) = -1 Then Return "mean"
         If Val(Problem.OutQuantile & String.Empty) = 0.5 Then Return "median"
         Return "quantile"
+    End Function
+
+    ''' <summary>
+    ''' The statistic of the run in words, such as "mean HPD length".
+    ''' </summary>
+    Public Function StatisticText() As String
+        Return StatisticName() & " HPD " & IIf(CovgIsFixed, "length", "coverage")
     End Function
 
     ''' <summary>
@@ -490,8 +541,11 @@ search <- function() {
     if (new == n || !is.na(stats[as.character(new)])) { n <- new; settled <- TRUE; break }
     n <- new; evaluate(n)
   }
-  ns <- as.numeric(names(stats)); ok <- mets[ns > 0]; ns <- ns[ns > 0]
   if (settled && evaluate(n)) return(c(n, n))
+  # While no size meets the criterion, larger ones are tried, the step doubling, up to nmax.
+  n <- max(as.numeric(names(stats))); step <- step0
+  while (!any(mets[names(stats) != '0']) && n < nmax) { n <- clamp(n + step); step <- 2 * step; evaluate(n) }
+  ns <- as.numeric(names(stats)); ok <- mets[ns > 0]; ns <- ns[ns > 0]
   if (!any(ok)) return(c(paste0('>', nmax), 0))
   hi <- min(ns[ok]); lo <- suppressWarnings(max(ns[!ok & ns < hi]))
   if (!is.finite(lo)) return(c(hi, hi))
@@ -547,35 +601,42 @@ if (option == 'ValidatePosteriorApproximation') {
         Dim validation As Boolean = userSelection = PgmOption.ValidatePosteriorApproximation
         Problem.Complete = False
         If Not validation Then WriteOutputFile(Problem.OutputFile, False)
-        Dim extra As New List(Of String)
-        extra.Add("ScriptLabel=" & Problem.ScriptLabel)
-        extra.Add("EntryDate=" & Now.ToString("yyyy-MM-dd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture))
-        extra.Add("OutputFile=" & Problem.OutputFile)
-        extra.Add("ForValidation=" & validation)
+        Dim extra() As String = {"ScriptLabel=" & Problem.ScriptLabel, _
+            "EntryDate=" & Now.ToString("yyyy-MM-dd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture), _
+            "OutputFile=" & Problem.OutputFile, "ForValidation=" & validation}
         WriteOutputFile(Path.Combine(ScriptsDir, "s" & Now.Ticks & ".html"), False, extra)
     End Sub
 
     ''' <summary>
     ''' Runs the scripts selected in the script list, in the order shown, each to its output
-    ''' file; a script is deleted after its run when asked. A failure shows ErrorMsg naming the
-    ''' script; after the last one, its result window.
+    ''' file; a script is deleted after its run when asked. When every one has run, ErrorMsg of
+    ''' the first that failed, naming its script, or the result window of the last.
     ''' </summary>
     Public Sub RunScripts(ByVal list As ScriptsList)
-        Dim selected As New List(Of Integer)
+        Dim failedLabel, failedRunDir, failedOutputFile As String
+        Dim failed As Boolean = False
         For Each ns As Integer In list.ScriptsListBox.SelectedIndices
-            selected.Add(ns)
-        Next
-        selected.Sort()
-        For Each ns As Integer In selected
             Dim s As ScriptStructure = script(scriptindex(ns))
             ReadPreviousOutputFile(s.fname, s.IsForPosteriorApproxValidation)
             userSelection = previousUserSelection
             Problem.OutputFile = s.HtmlOutfile
             RunResults = New List(Of String)
-            Dim ok As Boolean = ComputeProblem()
-            If ok And Problem.DeleteScriptsAfterSubmission Then File.Delete(s.fname)
-            If Not ok Or ns = selected(selected.Count - 1) Then ShowRunEnd(ok, s.lbl)
+            If ComputeProblem() Then
+                If Problem.DeleteScriptsAfterSubmission Then File.Delete(s.fname)
+            ElseIf Not failed Then
+                failed = True
+                failedLabel = s.lbl
+                failedRunDir = RunDir
+                failedOutputFile = Problem.OutputFile
+            End If
         Next
+        If failed Then
+            RunDir = failedRunDir
+            Problem.OutputFile = failedOutputFile
+            ShowRunEnd(False, failedLabel)
+        Else
+            ShowRunEnd(True, String.Empty)
+        End If
     End Sub
 
     ''' <summary>

@@ -53,7 +53,7 @@ Partial Module Main
     ''' </summary>
     Public Function IsTemplate(ByVal file As String) As Boolean
         If Not IO.File.Exists(file) Then Return False
-        For Each line As String In IO.File.ReadAllLines(file)
+        For Each line As String In ReadTextLines(file)
             If line = "Complete=False" Then Return True
         Next
         Return False

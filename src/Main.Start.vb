@@ -200,7 +200,7 @@ Partial Module Main
     ''' </summary>
     Public Function SetTmpDir(ByVal dir As String) As Boolean
         For Each d As String In New String() {dir, AltTempDir.location}
-            If Len(d) > 0 AndAlso d.Length < AltTempDir.lmax Then
+            If Len(d) > 0 And Len(d) < AltTempDir.lmax Then
                 Try
                     Directory.CreateDirectory(d)
                 Catch
@@ -224,9 +224,9 @@ Partial Module Main
             If LatestVersionFile.StartsWith("http") Then
                 Dim req As HttpWebRequest = CType(WebRequest.Create(LatestVersionFile), HttpWebRequest)
                 req.Timeout = 3000
-                Using r As New StreamReader(req.GetResponse().GetResponseStream())
-                    latest = r.ReadLine()
-                End Using
+                Dim r As New StreamReader(req.GetResponse().GetResponseStream())
+                latest = r.ReadLine()
+                r.Close()
             Else
                 FileOpen(1, LatestVersionFile, OpenMode.Input)
                 latest = LineInput(1)

@@ -270,11 +270,13 @@ Public Module Main
     Public Function ForbiddenDecimalCharacter(ByVal x As String, Optional ByVal y As String = "") As Boolean
         Dim forbidden As String = IIf(ItalianStyle, "\.", ",")
         If Regex.IsMatch(x & String.Empty, forbidden) Then Return True
-        Return Len(y) > 0 AndAlso Regex.IsMatch(y, forbidden)
+        If Len(y) > 0 Then Return Regex.IsMatch(y, forbidden)
+        Return False
     End Function
 
     Public Function IsIntegerStr(ByVal x As String) As Boolean
-        Return IsNumeric(x) AndAlso CDbl(x) Mod 1 = 0
+        If Not IsNumeric(x) Then Return False
+        Return CDbl(x) Mod 1 = 0
     End Function
 
     ''' <summary>
@@ -347,10 +349,33 @@ Public Module Main
         End If
     End Sub
 
+    ''' <summary>
+    ''' Writes text to file as it is.
+    ''' </summary>
+    Public Sub WriteTextFile(ByVal file As String, ByVal text As String)
+        FileOpen(1, file, OpenMode.Output)
+        Print(1, text)
+        FileClose(1)
+    End Sub
+
+    ''' <summary>
+    ''' The lines of a text file.
+    ''' </summary>
+    Public Function ReadTextLines(ByVal file As String) As String()
+        Dim lines(-1) As String
+        FileOpen(1, file, OpenMode.Input)
+        Do While Not EOF(1)
+            ReDim Preserve lines(lines.Length)
+            lines(lines.Length - 1) = LineInput(1)
+        Loop
+        FileClose(1)
+        Return lines
+    End Function
+
     Public Function IsWritableDirectory(ByVal dir As String) As Boolean
         Try
             Dim probe As String = Path.Combine(dir, "~" & Pkg.name & ".tmp")
-            File.WriteAllText(probe, Pkg.name)
+            WriteTextFile(probe, Pkg.name)
             File.Delete(probe)
             Return True
         Catch
@@ -458,9 +483,8 @@ Public Module Main
     ''' f 0 serves PrecisionMatrix and 1 ProblemReviewal.
     ''' </summary>
     Public Sub DefineColumnTypes(ByVal kind As Integer)
-        If MyColumnType Is Nothing OrElse MyColumnType.GetUpperBound(3) <> Problem.nXVars + 1 Then
-            ReDim MyColumnType(1, 2, 1, Problem.nXVars + 1)
-        End If
+        If MyColumnType Is Nothing Then ReDim MyColumnType(1, 2, 1, Problem.nXVars + 1)
+        If MyColumnType.GetUpperBound(3) <> Problem.nXVars + 1 Then ReDim MyColumnType(1, 2, 1, Problem.nXVars + 1)
         For f As Integer = 0 To 1
             For j As Integer = 1 To Problem.nXVars
                 MyColumnType(f, kind, 1, j).name = "b(" & Problem.XVar(j - 1).name & ")"

@@ -107,7 +107,7 @@ Partial Public Class ProblemReviewal
     End Sub
 
     Private Sub htmlOut_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles htmlOut.LinkClicked
-        ' Process.Start opens the output path with the shell's default program for that file type.
+        ' OpenDocument opens the output path with the desktop's program for that file type.
         OpenDocument(htmlOut.Text)
     End Sub
 

@@ -26,7 +26,15 @@ Public Class RegressionError
     End Sub
 
     Private Sub Compute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Compute.Click
-        Dim msg As String = BoundsError(a.Text, b.Text)
+        ' sigma ~ Uniform(a, b) needs 0 <= a < b.
+        Dim msg As String = String.Empty
+        If Not IsNumeric(a.Text) Or Not IsNumeric(b.Text) Then
+            msg = "Uniform distribution limits for sigma must be numeric."
+        ElseIf CDbl(a.Text) < 0 Then
+            msg = "Uniform distribution lower limit for sigma must be non-negative."
+        ElseIf CDbl(a.Text) >= CDbl(b.Text) Then
+            msg = "Uniform distribution upper limit for sigma must be greater than its lower limit."
+        End If
         If Main.ForbiddenDecimalCharacter(a.Text, b.Text) Then
             PopUpErrorMsg(True, msg, "Invalid entry", False)
         ElseIf msg.Length > 0 Then
@@ -37,16 +45,6 @@ Public Class RegressionError
             Me.DialogResult = DialogResult.OK
         End If
     End Sub
-
-    ''' <summary>
-    ''' What is wrong with the bounds a and b of sigma ~ Uniform(a, b); empty when 0 &lt;= a &lt; b.
-    ''' </summary>
-    Public Shared Function BoundsError(ByVal a As String, ByVal b As String) As String
-        If Not IsNumeric(a) Or Not IsNumeric(b) Then Return "Uniform distribution limits for sigma must be numeric."
-        If CDbl(a) < 0 Then Return "Uniform distribution lower limit for sigma must be non-negative."
-        If CDbl(a) >= CDbl(b) Then Return "Uniform distribution upper limit for sigma must be greater than its lower limit."
-        Return String.Empty
-    End Function
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
         OpenDocument(Main.InstructionsManual)

@@ -17,7 +17,9 @@ Public Class RegressionModel
     End Sub
 
     Private Sub NextForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextForm.Click
-        If Not IsIntegerStr(nXVars.Text) OrElse CInt(nXVars.Text) < 1 OrElse CInt(nXVars.Text) > Main.max.P Then
+        Dim ok As Boolean = IsIntegerStr(nXVars.Text)
+        If ok Then ok = CInt(nXVars.Text) >= 1 And CInt(nXVars.Text) <= Main.max.P
+        If Not ok Then
             PopUpErrorMsg(False, "The number of independent variables must be an integer from 1 to " & Main.max.P & ".", "Invalid entry", False)
             Exit Sub
         End If

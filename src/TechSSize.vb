@@ -215,7 +215,7 @@ Public Class TechSSize
     End Sub
 
     Private Sub ViewInstructions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewInstructions.Click
-        ' Process.Start with a file path opens it in the program associated with its type.
+        ' OpenDocument opens the file in the desktop's program for its type.
         OpenDocument(InstructionsManual)
     End Sub
 

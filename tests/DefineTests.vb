@@ -1,5 +1,5 @@
 ''' <summary>
-''' The definition forms as the program joins them, for each option, up to the review.
+''' The definition forms answered as a user would, for the tests of each option; the R code check.
 ''' </summary>
 Public Class DefineTests
 
@@ -7,9 +7,7 @@ Public Class DefineTests
         StartTests.NewAppDir()
         RPath = "/usr/bin/R"
         Assert.True(SetTmpDir(Path.Combine(AppDir, "tmp")))
-        Problem.Parmname = Nothing
         RunResults = New List(Of String)
-        Problem.RunFromScripts = False
         userSelection = opt
         RevisitingProblem = False
         ClearForms()
@@ -33,32 +31,32 @@ Public Class DefineTests
     ''' </summary>
     Public Shared Sub AnswerLinearALC(ByVal d As FormDriver, Optional ByVal priorVariance As Double = 0.01)
         d.Add(Of RegressionModel)(Sub(f)
-                                      f.rbLinear.Checked = True
-                                      f.cbIntercept.Checked = True
-                                      f.nXVars.Text = "2"
-                                      f.rbMultivNormal.Checked = True
-                                      f.NextForm.PerformClick()
-                                  End Sub)
+            f.rbLinear.Checked = True
+            f.cbIntercept.Checked = True
+            f.nXVars.Text = "2"
+            f.rbMultivNormal.Checked = True
+            f.NextForm.PerformClick()
+        End Sub)
         d.Add(Of XVarnames)(Sub(f) f.btnOk.PerformClick())
         d.Add(Of PrecisionMatrix)(Sub(f)
-                                      Fill(dtXMeans, dtXPrec, {0, 1}, {{1, 0.5}, {0.5, 2}})
-                                      f.Compute.PerformClick()
-                                  End Sub)
+            Fill(dtXMeans, dtXPrec, {0, 1}, {{1, 0.5}, {0.5, 2}})
+            f.Compute.PerformClick()
+        End Sub)
         d.Add(Of PrecisionMatrix)(Sub(f)
-                                      Fill(dtBetaDesignMeans, dtBetaDesignPrec, {1, 0.5, -0.5}, {{priorVariance, 0, 0}, {0, priorVariance, 0}, {0, 0, priorVariance}})
-                                      f.Compute.PerformClick()
-                                  End Sub)
+            Fill(dtBetaDesignMeans, dtBetaDesignPrec, {1, 0.5, -0.5}, {{priorVariance, 0, 0}, {0, priorVariance, 0}, {0, 0, priorVariance}})
+            f.Compute.PerformClick()
+        End Sub)
         d.Add(Of RegressionError)(Sub(f)
-                                      f.a.Text = "0.9"
-                                      f.b.Text = "1.1"
-                                      f.Compute.PerformClick()
-                                  End Sub)
+            f.a.Text = "0.9"
+            f.b.Text = "1.1"
+            f.Compute.PerformClick()
+        End Sub)
         d.Add(Of MeasurementError)(Sub(f) f.Ok.PerformClick())
         d.Add(Of Criterion)(Sub(f)
-                                f.ALC.Checked = True
-                                f.hpdlen.Text = "0.8"
-                                f.Compute.PerformClick()
-                            End Sub)
+            f.ALC.Checked = True
+            f.hpdlen.Text = "0.8"
+            f.Compute.PerformClick()
+        End Sub)
         d.Add(Of TechSSize)(AddressOf RunTests.AnswerTechSSize)
     End Sub
 
@@ -67,118 +65,80 @@ Public Class DefineTests
     ''' odds-ratio intervals, the first variable with measurement error, centering values, MBL
     ''' with an analysis prior, 3 sample sizes.
     ''' </summary>
-    Public Shared Sub AnswerLogisticSeries(ByVal d As FormDriver, Optional ByVal codeStart As String = "")
+    Public Shared Sub AnswerLogisticSeries(ByVal d As FormDriver, Optional ByVal codeStart As String = "", Optional ByVal median As Boolean = False)
         d.Add(Of RegressionModel)(Sub(f)
-                                      f.rbLogistic.Checked = True
-                                      f.nXVars.Text = "2"
-                                      f.rbMyRCode.Checked = True
-                                      f.NextForm.PerformClick()
-                                  End Sub)
+            f.rbLogistic.Checked = True
+            f.nXVars.Text = "2"
+            f.rbMyRCode.Checked = True
+            f.NextForm.PerformClick()
+        End Sub)
         d.Add(Of XVarnames)(Sub(f)
-                                dtXVarnames.Rows(0)(1) = "age"
-                                dtXVarnames.Rows(1)(1) = "sex"
-                                f.btnOk.PerformClick()
-                            End Sub)
+            dtXVarnames.Rows(0)(1) = "age"
+            dtXVarnames.Rows(1)(1) = "sex"
+            f.btnOk.PerformClick()
+        End Sub)
         d.Add(Of MyGenRCode)(Sub(f)
-                                 f.RCode.Text = codeStart & "X <- cbind(rnorm(N, 50, 10), rbinom(N, 1, 0.5))" & vbCrLf & "X"
-                                 f.Button1.PerformClick()
-                             End Sub)
+            f.RCode.Text = codeStart & "X <- cbind(rnorm(N, 50, 10), rbinom(N, 1, 0.5))" & vbCrLf & "X"
+            f.Button1.PerformClick()
+        End Sub)
         d.Add(Of PrecisionMatrix)(Sub(f)
-                                      f.OddsRatioSummary.SelectedIndex = 0
-                                      f.OddsRatio0.Text = "0.8"
-                                      f.OddsRatio1.Text = "1.25"
-                                      f.OddsRatioSummary.SelectedIndex = 1
-                                      f.OddsRatio0.Text = "0.5"
-                                      f.OddsRatio1.Text = "2"
-                                      f.p00.Text = "0.2"
-                                      f.p01.Text = "0.6"
-                                      f.btnOkThroughOddsRatioIntervals.PerformClick()
-                                  End Sub)
+            f.OddsRatioSummary.SelectedIndex = 0
+            f.OddsRatio0.Text = "0.8"
+            f.OddsRatio1.Text = "1.25"
+            f.OddsRatioSummary.SelectedIndex = 1
+            f.OddsRatio0.Text = "0.5"
+            f.OddsRatio1.Text = "2"
+            f.p00.Text = "0.2"
+            f.p01.Text = "0.6"
+            f.btnOkThroughOddsRatioIntervals.PerformClick()
+        End Sub)
         d.Add(Of MeasurementError)(Sub(f)
-                                       f.VariablesList.SelectedIndex = 0
-                                       f.rbWithMeasError.Checked = True
-                                       f.a.Text = "0.5"
-                                       f.b.Text = "1"
-                                       f.Ok.PerformClick()
-                                   End Sub)
+            f.VariablesList.SelectedIndex = 0
+            f.rbWithMeasError.Checked = True
+            f.a.Text = "0.5"
+            f.b.Text = "1"
+            f.Ok.PerformClick()
+        End Sub)
         d.Add(Of CenteringValues)(Sub(f)
-                                      f.lbContvars.SelectedIndex = 0
-                                      f.tbCenteringValue.Text = "50"
-                                      f.Ok.PerformClick()
-                                  End Sub)
+            f.lbContvars.SelectedIndex = 0
+            f.tbCenteringValue.Text = "50"
+            f.Ok.PerformClick()
+        End Sub)
         d.Add(Of MySampleSizes)(Sub(f)
-                                    f.MBL.Checked = True
-                                    f.Ok.PerformClick()
-                                End Sub)
+            f.MBL.Checked = True
+            f.medlen.Checked = median
+            f.Ok.PerformClick()
+        End Sub)
         d.Add(Of nvalues)(Sub(f)
-                              For Each n As String In {"10", "40", "160"}
-                                  f.nbox.Text = n
-                                  f.acceptnewnvalue.PerformClick()
-                              Next
-                              f.Ok.PerformClick()
-                          End Sub)
+            For Each n As String In {"10", "40", "160"}
+                f.nbox.Text = n
+                f.acceptnewnvalue.PerformClick()
+            Next
+            f.Ok.PerformClick()
+        End Sub)
         d.Add(Of PrecisionMatrix)(Sub(f)
-                                      Fill(dtBetaAnalysisMeans, dtBetaAnalysisPrec, {0, 0, 0}, {{1, 0, 0}, {0, 1, 0}, {0, 0, 1}})
-                                      f.Compute.PerformClick()
-                                  End Sub)
+            Fill(dtBetaAnalysisMeans, dtBetaAnalysisPrec, {0, 0, 0}, {{1, 0, 0}, {0, 1, 0}, {0, 0, 1}})
+            f.Compute.PerformClick()
+        End Sub)
         d.Add(Of TechSSize)(AddressOf RunTests.AnswerTechSSize)
     End Sub
 
-    Public Shared Sub AnswerReviewOk(ByVal d As FormDriver, ByVal outfile As String)
+    ''' <summary>
+    ''' As the program goes on after its start: Welcome, then the option chosen there.
+    ''' </summary>
+    Public Shared Sub FromWelcome()
+        ReadScriptsList()
+        frmWelcome = New Welcome
+        If frmWelcome.ShowDialog() = DialogResult.OK Then Dispatch()
+    End Sub
+
+    Public Shared Sub AnswerReviewOk(ByVal d As FormDriver, ByVal outfile As String, Optional ByVal look As System.Action(Of ProblemReviewal) = Nothing)
         d.Add(Of ProblemReviewal)(Sub(f)
-                                      Problem.Outfile = outfile
-                                      f.lbloutfile.Text = outfile
-                                      f.Ok.PerformClick()
-                                  End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub LinearSampleSizeProblemReachesTheReview()
-        NewProblem(PgmOption.SSizeDetermination)
-        Dim d As New FormDriver
-        AnswerLinearALC(d)
-        AnswerReviewOk(d, Path.Combine(AppDir, "a.html"))
-        d.Run(Sub()
-                  DefineProblem()
-                  ReviewProblem()
-              End Sub)
-        Assert.True(Problem.Linear And Problem.ModelWithIntercept And Problem.xIsMultivNormal)
-        Assert.Equal("x.1 x.2", Problem.XVar(0).name & " " & Problem.XVar(1).name)
-        Assert.True(Problem.XCovMatrixDefinedThroughCovariance)
-        Assert.Equal(2.0, Problem.XCov.x(1, 1))
-        Assert.Equal(0.5, Problem.DesignPrior.PriorMean(1))
-        Assert.Equal(100.0, Problem.DesignPrior.PriorPrecisionMatrix.x(2, 2), 6)
-        Assert.Equal(200, Problem.BurnIn)
-        Assert.Equal(1.1, Problem.SigmaUnifBound(PriorType.Design, 1))
-        Assert.Equal("ALC", Problem.Criterion)
-        Assert.Equal("0.8", Problem.hpdlen)
-        Assert.True(Problem.RunNow)
-    End Sub
-
-    <Fact>
-    Public Sub LogisticSeriesFromRCodeReachesTheReview()
-        NewProblem(PgmOption.MySSizes)
-        Dim d As New FormDriver
-        AnswerLogisticSeries(d)
-        AnswerReviewOk(d, Path.Combine(AppDir, "b.html"))
-        d.Run(Sub()
-                  DefineProblem()
-                  ReviewProblem()
-              End Sub)
-        Assert.False(Problem.Linear)
-        Assert.True(Problem.ModelWithIntercept)
-        Assert.True(Problem.XVar(0).IsCont)
-        Assert.False(Problem.XVar(1).IsCont)
-        Assert.Equal("X", Problem.MyXObject)
-        Assert.True(Problem.DesignPrior.LogisticBetaPriorDefinedThroughInterval)
-        Assert.Equal("2", Problem.DesignPrior.LogisticBetaPriorInterval(1).UpperLimit)
-        Assert.Equal("0.6", Problem.DesignPrior.LogisticBeta0PriorInterval.UpperLimit)
-        Assert.True(Problem.XVar(0).WithMeasurementError)
-        Assert.Equal("50", Problem.XVar(0).CenteringValue)
-        Assert.True(Problem.MBL)
-        Assert.True(Problem.AnalysisPrior.Defined)
-        Assert.Equal("10 40 160", Problem.NList)
-        Assert.Equal("-1", Problem.OutQuantile)
+            If look IsNot Nothing Then look(f)
+            Problem.Outfile = outfile
+            f.lbloutfile.Text = outfile
+            f.Ok.PerformClick()
+        End Sub)
     End Sub
 
     <Fact>
@@ -196,12 +156,5 @@ Public Class DefineTests
         Assert.Contains("undefinedFunction", CheckUserRCode())
     End Sub
 
-    <Fact>
-    Public Sub SigmaBoundsRefusedUnlessZeroLessOrEqualALessThanB()
-        Assert.Equal("", RegressionError.BoundsError("0", "2"))
-        Assert.NotEqual("", RegressionError.BoundsError("2", "2"))
-        Assert.NotEqual("", RegressionError.BoundsError("-1", "2"))
-        Assert.NotEqual("", RegressionError.BoundsError("a", "2"))
-    End Sub
 
 End Class

@@ -14,13 +14,33 @@ Public Class FormDriver
     End Sub
 
     ''' <summary>
-    ''' A message box is expected next: its title is kept in Seen and it is closed.
+    ''' A message box is expected next: its title is kept in Seen and it is closed, or answered
+    ''' with the button of that text.
     ''' </summary>
-    Public Sub AddMessageBox()
+    Public Sub AddMessageBox(Optional ByVal button As String = Nothing)
         steps.Enqueue(New KeyValuePair(Of Type, System.Action(Of Form))(GetType(MessageBox), Sub(f)
-                                                                                                Seen.Add(f.Text)
-                                                                                                f.Close()
-                                                                                            End Sub))
+            Seen.Add(f.Text)
+            If button Is Nothing Then
+                f.Close()
+            Else
+                f.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
+            End If
+        End Sub))
+    End Sub
+
+    ''' <summary>
+    ''' A file dialog is expected next (Mono shows it as a form of type name "DialogForm"): the
+    ''' file is typed in its name box and Open (or Save) is clicked; Nothing cancels it.
+    ''' </summary>
+    Public Sub AddFileDialog(ByVal file As String)
+        steps.Enqueue(New KeyValuePair(Of Type, System.Action(Of Form))(GetType(FileDialog), Sub(f)
+            If file Is Nothing Then
+                f.CancelButton.PerformClick()
+            Else
+                f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                f.AcceptButton.PerformClick()
+            End If
+        End Sub))
     End Sub
 
     ''' <summary>
@@ -56,7 +76,8 @@ Public Class FormDriver
         ' The clock goes on while a step runs, so that a form or message box it opens is answered
         ' too.
         If top IsNot Nothing AndAlso top IsNot lastAnswered AndAlso (top.GetType() Is steps.Peek().Key Or
-                top.GetType().Name = "MessageBoxForm" And steps.Peek().Key Is GetType(MessageBox)) Then
+                top.GetType().Name = "MessageBoxForm" And steps.Peek().Key Is GetType(MessageBox) Or
+                top.GetType().Name = "DialogForm" And steps.Peek().Key Is GetType(FileDialog)) Then
             Seen.Add(top.GetType().Name)
             Dim answer As System.Action(Of Form) = steps.Dequeue().Value
             lastAnswered = top

@@ -8,9 +8,9 @@ Public Class LibraryTests
         answer(d)
         DefineTests.AnswerReviewOk(d, Path.Combine(AppDir, "l.html"))
         d.Run(Sub()
-                  DefineProblem()
-                  ReviewProblem()
-              End Sub)
+            DefineProblem()
+            ReviewProblem()
+        End Sub)
     End Sub
 
     <Fact>
@@ -25,48 +25,57 @@ Public Class LibraryTests
 
         Dim d2 As New FormDriver
         d2.Add(Of RegressionModel)(Sub(f)
-                                       f.nXVars.Text = "2"
-                                       f.NextForm.PerformClick()
-                                   End Sub)
+            f.nXVars.Text = "2"
+            f.NextForm.PerformClick()
+        End Sub)
         d2.Add(Of XVarnames)(Sub(f)
-                                 Assert.Equal(2, f.lbPreviousXVarnames.Items.Count)
-                                 f.btnOk.PerformClick()
-                             End Sub)
+            Assert.Equal(2, f.lbPreviousXVarnames.Items.Count)
+            f.btnOk.PerformClick()
+        End Sub)
         d2.Add(Of PrecisionMatrix)(Sub(f)
-                                       Assert.Equal(1, f.PreviousDistrns.Items.Count)
-                                       f.PreviousDistrns.SelectedIndex = 0
-                                       Assert.Equal(0.5, CDbl(dtXPrec.Rows(1)(1)))
-                                       Assert.Equal(1.0, CDbl(dtXMeans.Rows(1)(1)))
-                                       f.Compute.PerformClick()
-                                   End Sub)
+            Assert.Equal(1, f.PreviousDistrns.Items.Count)
+            f.PreviousDistrns.SelectedIndex = 0
+            Assert.Equal(0.5, CDbl(dtXPrec.Rows(1)(1)))
+            Assert.Equal(1.0, CDbl(dtXMeans.Rows(1)(1)))
+            f.Compute.PerformClick()
+        End Sub)
         d2.Add(Of PrecisionMatrix)(Sub(f)
-                                       Assert.Equal(1, f.PreviousDistrns.Items.Count)
-                                       f.PreviousDistrns.SelectedIndex = 0
-                                       Assert.Equal(-0.5, CDbl(dtBetaDesignMeans.Rows(2)(1)))
-                                       f.Compute.PerformClick()
-                                   End Sub)
+            Assert.Equal(1, f.PreviousDistrns.Items.Count)
+            f.PreviousDistrns.SelectedIndex = 0
+            Assert.Equal(-0.5, CDbl(dtBetaDesignMeans.Rows(2)(1)))
+            f.Compute.PerformClick()
+        End Sub)
+        ' Bounds with a >= b are refused and the form stays open.
         d2.Add(Of RegressionError)(Sub(f)
-                                       f.a.Text = "1"
-                                       f.b.Text = "2"
-                                       f.Compute.PerformClick()
-                                   End Sub)
+            f.a.Text = "2"
+            f.b.Text = "1"
+            f.Compute.PerformClick()
+        End Sub)
+        d2.AddMessageBox()
+        d2.Add(Of RegressionError)(Sub(f)
+            f.a.Text = "1"
+            f.b.Text = "2"
+            f.Compute.PerformClick()
+        End Sub)
         d2.Add(Of MeasurementError)(Sub(f) f.Ok.PerformClick())
         d2.Add(Of Criterion)(Sub(f)
-                                 f.ALC.Checked = True
-                                 f.hpdlen.Text = "1"
-                                 f.Compute.PerformClick()
-                             End Sub)
+            f.ALC.Checked = True
+            f.hpdlen.Text = "1"
+            f.Compute.PerformClick()
+        End Sub)
         d2.Add(Of TechSSize)(Sub(f)
-                                 f.BurnIn.Text = "777"
-                                 f.SaveAsDefault.Checked = True
-                                 f.Compute.PerformClick()
-                             End Sub)
+            f.BurnIn.Text = "777"
+            f.SaveAsDefault.Checked = True
+            f.Compute.PerformClick()
+        End Sub)
         DefineTests.AnswerReviewOk(d2, Path.Combine(AppDir, "l2.html"))
         d2.Run(Sub()
-                   DefineProblem()
-                   ReviewProblem()
-               End Sub)
+            DefineProblem()
+            ReviewProblem()
+        End Sub)
+        Assert.Contains("Invalid entry", d2.Seen)
         Assert.Equal(1.0, Problem.XMeans(1))
+
         Assert.Equal(0.5, Problem.DesignPrior.PriorMean(1))
 
         ' The defaults saved are those of the next start.
@@ -89,46 +98,46 @@ Public Class LibraryTests
 
         Dim d As New FormDriver
         d.Add(Of RegressionModel)(Sub(f)
-                                      f.rbLogistic.Checked = True
-                                      f.nXVars.Text = "2"
-                                      f.rbMyRCode.Checked = True
-                                      f.NextForm.PerformClick()
-                                  End Sub)
+            f.rbLogistic.Checked = True
+            f.nXVars.Text = "2"
+            f.rbMyRCode.Checked = True
+            f.NextForm.PerformClick()
+        End Sub)
         d.Add(Of XVarnames)(Sub(f)
-                                dtXVarnames.Rows(0)(1) = "age"
-                                dtXVarnames.Rows(1)(1) = "sex"
-                                f.btnOk.PerformClick()
-                            End Sub)
+            dtXVarnames.Rows(0)(1) = "age"
+            dtXVarnames.Rows(1)(1) = "sex"
+            f.btnOk.PerformClick()
+        End Sub)
         d.Add(Of MyGenRCode)(Sub(f)
-                                 Assert.Equal({"ages and sexes"}, f.MyPreviousRCodeListBox.Items.Cast(Of String))
-                                 f.MyPreviousRCodeListBox.SelectedIndex = 0
-                                 Assert.Contains("rbinom(N, 1, 0.5)", f.RCode.Text)
-                                 f.Button1.PerformClick()
-                             End Sub)
+            Assert.Equal({"ages and sexes"}, f.MyPreviousRCodeListBox.Items.Cast(Of String))
+            f.MyPreviousRCodeListBox.SelectedIndex = 0
+            Assert.Contains("rbinom(N, 1, 0.5)", f.RCode.Text)
+            f.Button1.PerformClick()
+        End Sub)
         d.Add(Of PrecisionMatrix)(Sub(f)
-                                      Assert.Equal(1, f.lbPreviousLogitIntervals.Items.Count)
-                                      f.lbPreviousLogitIntervals.SelectedIndex = 0
-                                      Assert.Equal("0.6", f.p01.Text)
-                                      f.btnOkThroughOddsRatioIntervals.PerformClick()
-                                  End Sub)
+            Assert.Equal(1, f.lbPreviousLogitIntervals.Items.Count)
+            f.lbPreviousLogitIntervals.SelectedIndex = 0
+            Assert.Equal("0.6", f.p01.Text)
+            f.btnOkThroughOddsRatioIntervals.PerformClick()
+        End Sub)
         d.Add(Of MeasurementError)(Sub(f) f.Ok.PerformClick())
         d.Add(Of CenteringValues)(Sub(f)
-                                      f.lbContvars.SelectedIndex = 0
-                                      f.tbCenteringValue.Text = "50"
-                                      f.Ok.PerformClick()
-                                  End Sub)
+            f.lbContvars.SelectedIndex = 0
+            f.tbCenteringValue.Text = "50"
+            f.Ok.PerformClick()
+        End Sub)
         d.Add(Of MySampleSizes)(Sub(f) f.Ok.PerformClick())
         d.Add(Of nvalues)(Sub(f)
-                              Assert.Equal({10, 40, 160}, f.nbox.Items.Cast(Of Integer))
-                              f.nbox.SelectedIndex = 1
-                              f.Ok.PerformClick()
-                          End Sub)
+            Assert.Equal({10, 40, 160}, f.nbox.Items.Cast(Of Integer))
+            f.nbox.SelectedIndex = 1
+            f.Ok.PerformClick()
+        End Sub)
         d.Add(Of TechSSize)(Sub(f) f.Compute.PerformClick())
         DefineTests.AnswerReviewOk(d, Path.Combine(AppDir, "l2.html"))
         d.Run(Sub()
-                  DefineProblem()
-                  ReviewProblem()
-              End Sub)
+            DefineProblem()
+            ReviewProblem()
+        End Sub)
         Assert.Equal("1.25", Problem.DesignPrior.LogisticBetaPriorInterval(0).UpperLimit)
         Assert.Equal("40", Problem.NList)
     End Sub

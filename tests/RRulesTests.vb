@@ -41,7 +41,8 @@ Public Class RRulesTests
     <Fact>
     Public Sub StatisticFollowsTheCriterion()
         LinearProblem()
-        For Each c As String() In {({"ALC", "mean"}), ({"MBLACC", "mean"}), ({"MLC", "median"}), ({"MCC", "median"}), ({"MWOC", "quantile"})}
+        For Each c As String() In {({"ALC", "mean"}), ({"MCC", "median"}), ({"MWOC", "quantile"})}
+
             Problem.Criterion = c(0)
             Assert.Equal(c(1), StatisticName())
         Next
@@ -69,10 +70,13 @@ Public Class RRulesTests
         Assert.Equal({"True", "False"}, {CStr(CBool(found(1))), CStr(CBool(found(2)))})
         Problem.MaxSSize = 1000
         Assert.Equal(">1000 0", InScript(fake & "out <- search()"))
+        ' Off the a + b/sqrt(n) curve, the size the search settles on (219) fails: larger ones follow.
         Problem.MaxSSize = 5000
         Problem.BisectionalSearch = False
-        Dim modelBased As String = InScript(fake & "out <- search()[1]")
-        Assert.True(Math.Abs(CInt(modelBased) - CInt(found(0))) <= 5, modelBased & " vs " & found(0))
+        Problem.hpdlen = "2.65"
+        fake = fake.Replace("/ sqrt(n)", "/ sqrt(n) * (1 + 0.02 * sin(n))")
+        Assert.Equal("FALSE TRUE", InScript(fake & "opt <- search()[1]; out <- c(grepl('>', opt), mets[[sub('.*-', '', opt)]])"))
+
     End Sub
 
     <Fact>

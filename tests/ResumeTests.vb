@@ -1,71 +1,67 @@
 ''' <summary>
-''' Output files read back: revisiting a finished problem, resuming an unfinished run, refusals.
+''' Output files read back through Welcome's Run > Resume/repeat: revisiting a finished problem,
+''' resuming an unfinished run, refusals.
 ''' </summary>
 Public Class ResumeTests
 
-    Private Shared Sub RoundTrip(ByVal opt As PgmOption, ByVal answer As System.Action(Of FormDriver))
+    ''' <summary>
+    ''' Defines a problem through the forms and writes it as the finished output file p.html,
+    ''' changed first when asked; then forgets it. Returns its values, its R code last.
+    ''' </summary>
+    Public Shared Function Finished(ByVal opt As PgmOption, ByVal answer As System.Action(Of FormDriver), Optional ByVal change As System.Action = Nothing) As List(Of String)
         DefineTests.NewProblem(opt)
+        WinBUGSPath = RunTests.Stub
         Dim d As New FormDriver
         answer(d)
         DefineTests.AnswerReviewOk(d, Path.Combine(AppDir, "p.html"))
         d.Run(Sub()
-                  DefineProblem()
-                  ReviewProblem()
-              End Sub)
-        Dim written As List(Of String) = ProblemValues()
-        Dim code As String = Problem.MyRCode
+            DefineProblem()
+            ReviewProblem()
+        End Sub)
+        If change IsNot Nothing Then change()
         WriteOutputFile(Problem.Outfile, True)
+        Dim written As List(Of String) = Values()
         AllocateProblem()
         Problem.MyRCode = String.Empty
-        ReadPreviousOutputFile(Path.Combine(AppDir, "p.html"), False)
-        Assert.True(IsThisPkgOutput And File2ResumeIsOk And RevisitingProblem)
-        Assert.Equal(written, ProblemValues())
-        Assert.Equal(code.Replace(vbCrLf, vbLf).Trim, Problem.MyRCode.Replace(vbCrLf, vbLf).Trim)
-        Assert.Equal(opt, previousUserSelection)
-    End Sub
+        Return written
+    End Function
 
-    <Fact>
-    Public Sub LinearProblemComesBackWithEveryValue()
-        RoundTrip(PgmOption.SSizeDetermination, Sub(d) DefineTests.AnswerLinearALC(d))
-    End Sub
+    Private Shared Function Values() As List(Of String)
+        Dim l As List(Of String) = ProblemValues()
+        l.Add(Problem.MyRCode.Replace(vbCrLf, vbLf).Trim)
+        Return l
+    End Function
 
-    <Fact>
-    Public Sub LogisticProblemComesBackWithEveryValue()
-        RoundTrip(PgmOption.MySSizes, Sub(d) DefineTests.AnswerLogisticSeries(d))
+    ''' <summary>
+    ''' Run > Resume/repeat... on Welcome, file chosen in the dialog.
+    ''' </summary>
+    Private Shared Sub ResumeFrom(ByVal d As FormDriver, ByVal file As String)
+        d.Add(Of Welcome)(Sub(f) f.ResumePreviousOutput.PerformClick())
+        d.AddFileDialog(file)
     End Sub
 
     <Fact>
     Public Sub RevisitedProblemIsChangedAndRunAnew()
-        DefineTests.NewProblem(PgmOption.SSizeDetermination)
-        WinBUGSPath = RunTests.Stub
-        Dim d As New FormDriver
-        DefineTests.AnswerLinearALC(d, 1)
-        DefineTests.AnswerReviewOk(d, Path.Combine(AppDir, "a.html"))
-        d.Add(Of ViewOutputFiles)(Sub(f) f.Close())
-        d.Run(AddressOf Dispatch)
-
-        ReadPreviousOutputFile(Path.Combine(AppDir, "a.html"), False)
-        userSelection = previousUserSelection
-        DefineAllColumnTypes()
+        Dim written As List(Of String) = Finished(PgmOption.SSizeDetermination, Sub(d) DefineTests.AnswerLinearALC(d, 1))
+        Dim back As List(Of String) = Nothing
+        Dim shownTarget As String = Nothing
         Dim r As New FormDriver
+        ResumeFrom(r, Path.Combine(AppDir, "p.html"))
         r.Add(Of ProblemReviewal)(Sub(f)
-                                      f.MenuIndexDropDownList.Text = "Sample size criterion"
-                                      f.Button4.PerformClick()
-                                  End Sub)
+            back = Values()
+            f.MenuIndexDropDownList.Text = "Sample size criterion"
+            f.Button4.PerformClick()
+        End Sub)
         r.Add(Of Criterion)(Sub(f)
-                                Assert.True(f.ALC.Checked)
-                                Assert.Equal("0.8", f.hpdlen.Text)
-                                f.hpdlen.Text = "1.2"
-                                f.Compute.PerformClick()
-                            End Sub)
-        r.Add(Of ProblemReviewal)(Sub(f)
-                                      Assert.Equal("HPD average length: 1.2", f.lblhpdf.Text)
-                                      Problem.Outfile = Path.Combine(AppDir, "a2.html")
-                                      f.lbloutfile.Text = Problem.Outfile
-                                      f.Ok.PerformClick()
-                                  End Sub)
+            shownTarget = IIf(f.ALC.Checked, f.hpdlen.Text, "")
+            f.hpdlen.Text = "1.2"
+            f.Compute.PerformClick()
+        End Sub)
+        DefineTests.AnswerReviewOk(r, Path.Combine(AppDir, "a2.html"), Sub(f) shownTarget &= " " & f.lblhpdf.Text)
         r.Add(Of ViewOutputFiles)(Sub(f) f.Close())
-        r.Run(AddressOf Dispatch)
+        r.Run(AddressOf DefineTests.FromWelcome)
+        Assert.Equal(written, back)
+        Assert.Equal("0.8 HPD average length: 1.2", shownTarget)
         Dim html As String = File.ReadAllText(Path.Combine(AppDir, "a2.html"))
         Assert.Contains("target length 1.2", html)
         Assert.Contains("Complete=True", html)
@@ -73,67 +69,57 @@ Public Class ResumeTests
 
     <Fact>
     Public Sub RevisitedSeriesKeepsItsMedianAndSampleSizes()
-        RoundTrip(PgmOption.MySSizes, Sub(d) DefineTests.AnswerLogisticSeries(d))
-        Problem.OutQuantile = "0.5"
-        Problem.OutputFile = Path.Combine(AppDir, "p.html")
-        WriteOutputFile(Problem.OutputFile, True)
-        ReadPreviousOutputFile(Problem.OutputFile, False)
-        userSelection = previousUserSelection
-        DefineAllColumnTypes()
-        WinBUGSPath = RunTests.Stub
+        Dim written As List(Of String) = Finished(PgmOption.MySSizes, Sub(d) DefineTests.AnswerLogisticSeries(d, median:=True))
+        Dim back As List(Of String) = Nothing
+        Dim median As Boolean
+        Dim shownSizes As String = Nothing
         Dim r As New FormDriver
+        ResumeFrom(r, Path.Combine(AppDir, "p.html"))
         r.Add(Of ProblemReviewal)(Sub(f)
-                                      f.MenuIndexDropDownList.Text = "Outcome & Sample Sizes"
-                                      f.Button3.PerformClick()
-                                  End Sub)
+            back = Values()
+            f.MenuIndexDropDownList.Text = "Outcome & Sample Sizes"
+            f.Button3.PerformClick()
+        End Sub)
         r.Add(Of MySampleSizes)(Sub(f)
-                                    Assert.True(f.medlen.Checked)
-                                    f.Ok.PerformClick()
-                                End Sub)
+            median = f.medlen.Checked
+            f.Ok.PerformClick()
+        End Sub)
         r.Add(Of ProblemReviewal)(Sub(f) f.Button2.PerformClick())
         r.Add(Of nvalues)(Sub(f)
-                              f.nbox.Text = "20"
-                              f.acceptnewnvalue.PerformClick()
-                              f.Ok.PerformClick()
-                          End Sub)
-        r.Add(Of ProblemReviewal)(Sub(f)
-                                      Assert.Equal("for sample size(s): 10, 20, 40, 160", f.lblForMySSizes.Text)
-                                      Problem.Outfile = Path.Combine(AppDir, "p2.html")
-                                      f.lbloutfile.Text = Problem.Outfile
-                                      f.Ok.PerformClick()
-                                  End Sub)
+            f.nbox.Text = "20"
+            f.acceptnewnvalue.PerformClick()
+            f.Ok.PerformClick()
+        End Sub)
+        DefineTests.AnswerReviewOk(r, Path.Combine(AppDir, "p2.html"), Sub(f) shownSizes = f.lblForMySSizes.Text)
         r.Add(Of ViewOutputFiles)(Sub(f) f.Close())
-        r.Run(AddressOf Dispatch)
+        r.Run(AddressOf DefineTests.FromWelcome)
+        Assert.Equal(written, back)
+        Assert.True(median)
+        Assert.Equal("for sample size(s): 10, 20, 40, 160", shownSizes)
         Assert.Equal(4, RunResults.Count)
     End Sub
 
     <Fact>
     Public Sub RevisitedXPrecisionMatrixIsShownWhole()
-        RoundTrip(PgmOption.SSizeDetermination, Sub(d) DefineTests.AnswerLinearALC(d))
-        Problem.XCovMatrixDefinedThroughCovariance = False
-        Problem.XPrec.x = {{8 / 7, -2 / 7}, {-2 / 7, 4 / 7}}
-        Problem.OutputFile = Path.Combine(AppDir, "p.html")
-        WriteOutputFile(Problem.OutputFile, True)
-        ReadPreviousOutputFile(Problem.OutputFile, False)
-        userSelection = previousUserSelection
-        DefineAllColumnTypes()
+        Finished(PgmOption.SSizeDetermination, Sub(d) DefineTests.AnswerLinearALC(d), Sub()
+            Problem.XCovMatrixDefinedThroughCovariance = False
+            Problem.XPrec.x = {{8 / 7, -2 / 7}, {-2 / 7, 4 / 7}}
+        End Sub)
+        Dim lowerCell As Double
         Dim r As New FormDriver
+        ResumeFrom(r, Path.Combine(AppDir, "p.html"))
         r.Add(Of ProblemReviewal)(Sub(f)
-                                      f.MenuIndexDropDownList.Text = "Independent data distribution"
-                                      f.ChangeXDistrn.PerformClick()
-                                  End Sub)
+            f.MenuIndexDropDownList.Text = "Independent data distribution"
+            f.ChangeXDistrn.PerformClick()
+        End Sub)
         r.Add(Of PrecisionMatrix)(Sub(f)
-                                      Assert.Equal(-2 / 7, CDbl(dtXPrec.Rows(1)(1)), 10)
-                                      f.Compute.PerformClick()
-                                  End Sub)
-        r.Add(Of ProblemReviewal)(Sub(f)
-                                      Problem.Outfile = Path.Combine(AppDir, "p2.html")
-                                      f.lbloutfile.Text = Problem.Outfile
-                                      f.Ok.PerformClick()
-                                  End Sub)
+            lowerCell = CDbl(dtXPrec.Rows(1)(1))
+            f.Compute.PerformClick()
+        End Sub)
+        DefineTests.AnswerReviewOk(r, Path.Combine(AppDir, "p2.html"))
         r.Add(Of ViewOutputFiles)(Sub(f) f.Close())
-        WinBUGSPath = RunTests.Stub
-        r.Run(AddressOf Dispatch)
+        r.Run(AddressOf DefineTests.FromWelcome)
+        Assert.Equal(-2 / 7, lowerCell, 10)
         Assert.Equal(0.5, Problem.XCov.x(0, 1), 10)
     End Sub
 
@@ -141,41 +127,65 @@ Public Class ResumeTests
     Public Sub UnfinishedRunGoesOnWithoutRecomputingSavedSampleSizes()
         DefineTests.NewProblem(PgmOption.MySSizes)
         WinBUGSPath = RunTests.Stub
+        Dim out As String = Path.Combine(AppDir, "b.html")
         Dim d As New FormDriver
         DefineTests.AnswerLogisticSeries(d)
-        DefineTests.AnswerReviewOk(d, Path.Combine(AppDir, "b.html"))
-        d.Run(Sub()
-                  DefineProblem()
-                  ReviewProblem()
-              End Sub)
-        ' As a run stopped after its first sample size would leave it.
-        Problem.OutputFile = Problem.Outfile
-        RunResults = New List(Of String) From {"10 9.87654 FALSE"}
-        WriteOutputFile(Problem.OutputFile, False)
+        DefineTests.AnswerReviewOk(d, out)
+        d.Add(Of ViewOutputFiles)(Sub(f) f.Close())
+        ' While R runs, the output file holds each result as soon as R has it: what it holds then
+        ' is what a run stopped at that moment leaves.
+        Dim stopped As String = Nothing
+        Dim running As Boolean = True
+        Dim watch As New Threading.Thread(Sub()
+            Do While running And stopped Is Nothing
+                Threading.Thread.Sleep(100)
+                Try
+                    Dim text As String = File.ReadAllText(out)
+                    If text.Contains("Result=10 ") And text.Contains("</html>") Then stopped = text
+                Catch ex As IOException
+                End Try
+            Loop
+        End Sub)
+        watch.Start()
+        d.Run(AddressOf Dispatch)
+        running = False
+        watch.Join()
+        Assert.Contains("Complete=False", stopped)
+        File.WriteAllText(out, stopped)
 
-        ReadPreviousOutputFile(Problem.OutputFile, False)
-        Assert.True(File2ResumeIsOk)
-        Assert.False(RevisitingProblem)
-        userSelection = PgmOption.ResumePreviousProblem
         Dim r As New FormDriver
+        ResumeFrom(r, out)
         r.Add(Of ViewOutputFiles)(Sub(f) f.Close())
-        r.Run(AddressOf Dispatch)
-        Assert.Equal({"10 9.87654 FALSE", "40", "160"}, RunResults.Select(Function(x, i) If(i = 0, x.Trim, MySplit(x)(0))))
-        Assert.Contains("Complete=True", File.ReadAllText(Problem.OutputFile))
+        r.Run(AddressOf DefineTests.FromWelcome)
+        Dim saved As String() = stopped.Split(vbLf).Where(Function(l) l.StartsWith("Result=")).Select(Function(l) l.Substring(7).Trim).ToArray()
+        Assert.Equal(saved, RunResults.Take(saved.Length).Select(Function(x) x.Trim))
+        Assert.Equal({"10", "40", "160"}, RunResults.Select(Function(x) MySplit(x)(0)))
+        Assert.Contains("Complete=True", File.ReadAllText(out))
     End Sub
 
     <Fact>
-    Public Sub ForeignOrBrokenFilesAreRefused()
+    Public Sub WrongForeignOrBrokenFilesAreRefused()
         StartTests.NewAppDir()
+        Dim wrong As String = Path.Combine(AppDir, "out.txt")
         Dim other As String = Path.Combine(AppDir, "other.html")
+        Dim broken As String = Path.Combine(AppDir, "broken.html")
+        File.WriteAllText(wrong, "")
         File.WriteAllText(other, "<html>just a page</html>")
-        ReadPreviousOutputFile(other, False)
-        Assert.False(IsThisPkgOutput)
-        File.WriteAllText(other, "<!-- " & Pkg.name & " /problem" & vbLf & "Option=MySSizes" & vbLf & "-->")
-        ReadPreviousOutputFile(other, False)
-        Assert.True(IsThisPkgOutput)
-        Assert.NotEqual("", ResumeErrorMsg)
-        Assert.False(RevisitingProblem)
+        File.WriteAllText(broken, "<!-- " & Pkg.name & " /problem" & vbLf & "Option=MySSizes" & vbLf & "-->")
+        Dim shownError As String = Nothing
+        Dim d As New FormDriver
+        ResumeFrom(d, wrong)
+        d.AddMessageBox()
+        ResumeFrom(d, other)
+        d.AddMessageBox()
+        ResumeFrom(d, broken)
+        d.Add(Of ViewOutputFiles)(Sub(f)
+            shownError = f.ErrorMsg.Text
+            f.Close()
+        End Sub)
+        d.Run(AddressOf DefineTests.FromWelcome)
+        Assert.Equal({"Invalid  file type", "Invalid  file"}, d.Seen.Where(Function(s) s.StartsWith("Invalid")))
+        Assert.Contains("cannot be read back", shownError)
     End Sub
 
 End Class

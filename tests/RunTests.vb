@@ -34,11 +34,14 @@ Public Class RunTests
         DefineTests.AnswerLinearALC(d, 1)
         DefineTests.AnswerReviewOk(d, Path.Combine(AppDir, "a.html"))
         Dim shown As ViewOutputFiles = Nothing
+        Dim visible As Boolean
         d.Add(Of ViewOutputFiles)(Sub(f)
-                                      shown = f
-                                      f.Close()
-                                  End Sub)
+            shown = f
+            visible = f.lblScatterPlotSSizeSearch.Visible And f.ScatterPlotSSizeSearch.Visible And f.lblHist.Visible And f.OutcomeHist.Visible
+            f.Close()
+        End Sub)
         d.Run(AddressOf Dispatch)
+        Assert.Equal(1.1, Problem.SigmaUnifBound(PriorType.Design, 1))
         Dim html As String = File.ReadAllText(Path.Combine(AppDir, "a.html"))
         Assert.Contains("Complete=True", html)
         Assert.True(IsNumeric(Problem.OptSSize), Problem.OptSSize & vbLf & String.Join(vbLf, RunResults))
@@ -48,8 +51,9 @@ Public Class RunTests
         Assert.True(r.Any(Function(x) x(0) = nOpt - 1 AndAlso x(1) > 0.8))
         Assert.Contains("Optimal sample size: n = " & nOpt, html)
         Assert.Equal(PlotFile("-scatterplot.pdf"), shown.ScatterPlotSSizeSearch.Text)
-        Assert.True(File.Exists(shown.ScatterPlotSSizeSearch.Text))
-        Assert.True(File.Exists(shown.OutcomeHist.Text))
+        Assert.True(visible)
+        Assert.True(File.Exists(shown.ScatterPlotSSizeSearch.Text) And File.Exists(shown.OutcomeHist.Text))
+        Assert.Equal("Plot of mean HPD length vs Sample size:", shown.lblScatterPlotSSizeSearch.Text)
     End Sub
 
     <Fact>
@@ -60,18 +64,26 @@ Public Class RunTests
         DefineTests.AnswerLogisticSeries(d)
         DefineTests.AnswerReviewOk(d, Path.Combine(AppDir, "b.html"))
         Dim shown As ViewOutputFiles = Nothing
+        Dim visible As Boolean
         d.Add(Of ViewOutputFiles)(Sub(f)
-                                      shown = f
-                                      f.Close()
-                                  End Sub)
+            shown = f
+            visible = f.lblscatterplotMySSizes.Visible And f.scatterplotMySSizes.Visible And f.lblHistMySSizes.Visible And f.OutcomeHistMySSizes.Visible
+            f.Close()
+        End Sub)
         d.Run(AddressOf Dispatch)
+        Assert.Equal("X", Problem.MyXObject)
+        Assert.True(Problem.XVar(0).WithMeasurementError)
+        Assert.Equal("50", Problem.XVar(0).CenteringValue)
+        Assert.True(Problem.AnalysisPrior.Defined)
         Dim r As List(Of Double()) = Results()
         Assert.Equal({10.0, 40.0, 160.0}, r.Select(Function(x) x(0)))
         Assert.True(r(0)(1) > r(2)(1), String.Join(vbLf, RunResults))
         Dim html As String = File.ReadAllText(Path.Combine(AppDir, "b.html"))
         Assert.Contains("Complete=True", html)
         Assert.Contains("rbinom(N, 1, 0.5)", html)
-        Assert.True(File.Exists(shown.scatterplotMySSizes.Text))
+        Assert.DoesNotContain("criterion met", html)
+        Assert.True(visible)
+        Assert.True(File.Exists(shown.scatterplotMySSizes.Text) And File.Exists(shown.OutcomeHistMySSizes.Text))
     End Sub
 
     <Fact>
@@ -84,9 +96,9 @@ Public Class RunTests
         DefineTests.AnswerReviewOk(d, Path.Combine(AppDir, "b.html"))
         Dim log As String = Nothing
         d.Add(Of ErrorMsg)(Sub(f)
-                               log = f.logfile.Text
-                               f.Close()
-                           End Sub)
+            log = f.logfile.Text
+            f.Close()
+        End Sub)
         d.Run(AddressOf Dispatch)
         Assert.Contains("sample size too small", File.ReadAllText(log))
         Assert.Contains("Complete=False", File.ReadAllText(Path.Combine(AppDir, "b.html")))

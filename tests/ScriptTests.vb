@@ -4,66 +4,95 @@
 Public Class ScriptTests
 
     ''' <summary>
-    ''' Registers problem (a) under label (after a refused one, when given) with output file out.
+    ''' Problem (a) defined and registered under label (after a refused one, when given) with
+    ''' output file out.
     ''' </summary>
-    Private Shared Sub Register(ByVal label As String, ByVal out As String, Optional ByVal refused As String = Nothing)
-        Dim d As New FormDriver
+    Private Shared Sub AnswerRegister(ByVal d As FormDriver, ByVal label As String, ByVal out As String, Optional ByVal refused As String = Nothing)
         DefineTests.AnswerLinearALC(d, 1)
         d.Add(Of ProblemReviewal)(Sub(f)
-                                      Problem.Outfile = out
-                                      f.lbloutfile.Text = out
-                                      f.Register.PerformClick()
-                                  End Sub)
+            Problem.Outfile = out
+            f.lbloutfile.Text = out
+            f.Register.PerformClick()
+        End Sub)
         If refused IsNot Nothing Then
             d.Add(Of ProblemLabel)(Sub(f)
-                                       f.lbl.Text = refused
-                                       f.ok.PerformClick()
-                                   End Sub)
+                f.lbl.Text = refused
+                f.ok.PerformClick()
+            End Sub)
             d.AddMessageBox()
         End If
         d.Add(Of ProblemLabel)(Sub(f)
-                                   f.lbl.Text = label
-                                   f.ok.PerformClick()
-                               End Sub)
-        d.Run(AddressOf Dispatch)
-        If refused IsNot Nothing Then Assert.Contains("Problem label", d.Seen)
-        ReadScriptsList()
+            f.lbl.Text = label
+            f.ok.PerformClick()
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub RegisteredProblemsAreListedAndRunInTurn()
         DefineTests.NewProblem(PgmOption.SSizeDetermination)
         WinBUGSPath = RunTests.Stub
-        Register("first", Path.Combine(AppDir, "one.html"))
+        Dim one As String = Path.Combine(AppDir, "one.html")
+        Dim two As String = Path.Combine(AppDir, "two.html")
+        Dim d As New FormDriver
+        AnswerRegister(d, "first", one)
+        d.Run(AddressOf Dispatch)
+        ReadScriptsList()
         Assert.Equal(1, nScripts)
         Assert.Equal("first", script(0).lbl)
-        Assert.Equal(Path.Combine(AppDir, "one.html"), script(0).HtmlOutfile)
+        Assert.Equal(one, script(0).HtmlOutfile)
         Assert.True((Now - script(0).EntryDate).TotalMinutes < 5)
-        Assert.True(IsTemplate(script(0).HtmlOutfile))
+        Assert.True(IsTemplate(one))
 
-        userSelection = PgmOption.SSizeDetermination
-        Register("second", Path.Combine(AppDir, "two.html"), "FIRST")
-        Assert.Equal(2, nScripts)
+        ' Run asks before it overwrites an output file. Declined, with no other file chosen,
+        ' nothing runs, and the option chosen next on Welcome goes on.
+        File.WriteAllText(one, "<html>earlier results</html>")
+        Dim d2 As New FormDriver
+        d2.Add(Of Welcome)(Sub(f) f.RunFromScript.PerformClick())
+        d2.Add(Of ScriptsList)(Sub(f)
+            f.SelectAll.PerformClick()
+            f.Run.PerformClick()
+        End Sub)
+        d2.AddMessageBox()
+        d2.AddMessageBox("No")
+        d2.AddFileDialog(Nothing)
+        d2.AddMessageBox()
+        d2.Add(Of ScriptsList)(Sub(f) f.Close())
+        d2.Add(Of Welcome)(Sub(f) f.SSize.PerformClick())
+        AnswerRegister(d2, "second", two, "FIRST")
+        d2.Run(AddressOf DefineTests.FromWelcome)
+        Assert.Contains("Sorry", d2.Seen)
+        Assert.Contains("Problem label", d2.Seen)
+        Assert.Equal("<html>earlier results</html>", File.ReadAllText(one))
 
-        frmWelcome = New Welcome
-        Dim d As New FormDriver
-        d.Add(Of ScriptsList)(Sub(f)
-                                  Assert.Equal({"first", "second"}, f.ScriptsListBox.Items.Cast(Of String))
-                                  f.SelectAll.PerformClick()
-                                  f.DeleteAfterSubmission.Checked = True
-                                  f.Run.PerformClick()
-                              End Sub)
-        d.Add(Of ViewOutputFiles)(Sub(f) f.Close())
-        d.Run(Sub()
-                  frmWelcome.ScriptsList.ShowDialog()
-                  Dispatch()
-              End Sub)
-        For Each out As String In {"one.html", "two.html"}
-            Assert.Contains("Complete=True", File.ReadAllText(Path.Combine(AppDir, out)))
-            Assert.False(IsTemplate(Path.Combine(AppDir, out)))
-        Next
+        ' The first script fails (its X covariance matrix is not positive definite): the second
+        ' runs all the same, and then ErrorMsg names the first.
         ReadScriptsList()
-        Assert.Equal(0, nScripts)
+        Dim k As Integer = IIf(script(0).lbl = "first", 0, 1)
+        File.WriteAllText(script(k).fname, File.ReadAllText(script(k).fname).Replace("XCov(0)=1 0.5", "XCov(0)=1 5"))
+        Dim listed As String = Nothing
+        Dim failure As String = Nothing
+        Dim d3 As New FormDriver
+        d3.Add(Of Welcome)(Sub(f) f.RunFromScript.PerformClick())
+        d3.Add(Of ScriptsList)(Sub(f)
+            listed = String.Join(" ", f.ScriptsListBox.Items.Cast(Of String))
+            f.SelectAll.PerformClick()
+            f.DeleteAfterSubmission.Checked = True
+            f.Run.PerformClick()
+        End Sub)
+        d3.AddMessageBox()
+        d3.AddMessageBox("Yes")
+        d3.Add(Of ErrorMsg)(Sub(f)
+            failure = f.lblFromScript.Text & " " & IsTemplate(two)
+            f.Close()
+        End Sub)
+        d3.Run(AddressOf DefineTests.FromWelcome)
+        Assert.Equal("first second", listed)
+        Assert.Equal("(launched from script first) False", failure)
+        Assert.Contains("Complete=True", File.ReadAllText(two))
+        Assert.Contains("Complete=False", File.ReadAllText(one))
+        ReadScriptsList()
+        Assert.Equal(1, nScripts)
+        Assert.Equal("first", script(0).lbl)
     End Sub
 
     <Fact>
@@ -82,15 +111,15 @@ Public Class ScriptTests
         Dim order As New List(Of String)
         Dim d As New FormDriver
         d.Add(Of ScriptsList)(Sub(f)
-                                  order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
-                                  f.MenuItem4.PerformClick()
-                                  order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
-                                  f.Sort.PerformClick()
-                                  order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
-                                  f.MenuItem3.PerformClick()
-                                  order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
-                                  f.Close()
-                              End Sub)
+            order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
+            f.MenuItem4.PerformClick()
+            order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
+            f.Sort.PerformClick()
+            order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
+            f.MenuItem3.PerformClick()
+            order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
+            f.Close()
+        End Sub)
         d.Run(Sub() Call (New ScriptsList).ShowDialog())
         Assert.Equal({"run10 run9 Run1", "Run1 run9 run10", "run10 run9 Run1", "run10 run9 Run1"}, order)
     End Sub

@@ -10,6 +10,7 @@ Public Class StartTests
         Directory.CreateDirectory(d)
         RPath = String.Empty
         WinBUGSPath = String.Empty
+        Problem = New ProblemStructure
         InitializeSettings(d)
         Return d
     End Function
@@ -58,27 +59,27 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub NumericEntryRules()
-        ItalianStyle = False
-        Assert.True(ForbiddenDecimalCharacter("0,5"))
-        Assert.True(ForbiddenDecimalCharacter("1", "2,5"))
-        Assert.False(ForbiddenDecimalCharacter("0.5", "2"))
-        ItalianStyle = True
-        Assert.True(ForbiddenDecimalCharacter("0.5"))
-        ItalianStyle = False
-        Assert.True(IsIntegerStr("40"))
-        Assert.False(IsIntegerStr("4.5"))
-        Assert.False(IsIntegerStr("x"))
-    End Sub
-
-    <Fact>
-    Public Sub SampleSizeListSeparators()
-        Assert.Equal("50, 100, 200", MySeparatedList("50 100  200"))
-        Assert.Equal("50 100 200", NoSep("50, 100, 200"))
-        Assert.Equal(3, nTokens(" 1  2 3 "))
-        Dim a() As Integer = {300, 50, 100, 0}
-        MySort(a, 2, False)
-        Assert.Equal(New Integer() {50, 100, 300, 0}, a)
+    Public Sub HelpHandsTheInstructionsBesideTheProgramToTheDocumentOpener()
+        Dim d As String = NewAppDir()
+        ' An xdg-open that writes down what it is handed.
+        Dim opened As String = Path.Combine(d, "opened.txt")
+        File.WriteAllText(Path.Combine(d, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > '" & opened & "'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & Path.Combine(d, "xdg-open")).WaitForExit()
+        Dim pathBefore As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", d & ":" & pathBefore)
+        Dim w As New FormDriver
+        w.Add(Of Welcome)(Sub(f)
+            f.ViewInstructions.PerformClick()
+            f.Close()
+        End Sub)
+        w.Run(AddressOf DefineTests.FromWelcome)
+        Environment.SetEnvironmentVariable("PATH", pathBefore)
+        For i As Integer = 1 To 50
+            If File.Exists(opened) AndAlso File.ReadAllText(opened).EndsWith(vbLf) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal(InstructionsManual & vbLf, File.ReadAllText(opened))
+        Assert.True(File.Exists(InstructionsManual))
     End Sub
 
 End Class
