@@ -34,16 +34,15 @@ Partial Module Main
 
     ''' <summary>
     ''' Replaces the sample sizes offered by nvalues with those of the run, the first value of each
-    ''' result (n = 0 aside, at most max.nlen): one line after the header, separated by commas,
+    ''' result (n = 0 aside, each once, at most max.nlen): one line after the header, separated by commas,
     ''' with no line end after them.
     ''' </summary>
     Public Sub SaveNValues(ByVal results As IEnumerable(Of String))
         Dim list As String = String.Empty
         For Each r As String In results
             Dim n As String = MySplit(r)(0)
-            If n <> "0" And nTokens(list) < max.nlen Then list &= "," & n
+            If n <> "0" And nTokens(list) < max.nlen And InStr(list & ",", "," & n & ",") = 0 Then list &= "," & n
         Next
-
         FileOpen(1, Previous.NValues, OpenMode.Output)
         PrintLine(1, "Sample sizes of the last run")
         Print(1, Mid(list, 2))

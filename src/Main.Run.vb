@@ -77,7 +77,6 @@ Partial Module Main
     ''' <summary>
     ''' The end of a run: the result window with its links, or ErrorMsg (naming the script it was
     ''' run from).
-
     ''' </summary>
     Public Sub ShowRunEnd(ByVal ok As Boolean, ByVal scriptLabel As String)
         If ok Then
@@ -97,7 +96,6 @@ Partial Module Main
             For Each c As Control In v.panelMySSizes.Controls
                 c.Visible = True
             Next
-
             v.ShowDialog()
         Else
             If WinBUGSLogSays("educational version") Then
@@ -136,7 +134,6 @@ Partial Module Main
             Return False
         End If
         SaveNValues(RunResults)
-
         If validation Then Return True
         If userSelection = PgmOption.SSizeDetermination Then
             Dim opt() As String = ReadTextLines(Path.Combine(RunDir, "opt.txt"))

@@ -363,7 +363,7 @@ Public Module Main
     ''' </summary>
     Public Function ReadTextLines(ByVal file As String) As String()
         Dim lines(-1) As String
-        FileOpen(1, file, OpenMode.Input)
+        FileOpen(1, file, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
         Do While Not EOF(1)
             ReDim Preserve lines(lines.Length)
             lines(lines.Length - 1) = LineInput(1)

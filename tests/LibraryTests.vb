@@ -75,7 +75,6 @@ Public Class LibraryTests
         End Sub)
         Assert.Contains("Invalid entry", d2.Seen)
         Assert.Equal(1.0, Problem.XMeans(1))
-
         Assert.Equal(0.5, Problem.DesignPrior.PriorMean(1))
 
         ' The defaults saved are those of the next start.

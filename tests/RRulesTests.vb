@@ -42,7 +42,6 @@ Public Class RRulesTests
     Public Sub StatisticFollowsTheCriterion()
         LinearProblem()
         For Each c As String() In {({"ALC", "mean"}), ({"MCC", "median"}), ({"MWOC", "quantile"})}
-
             Problem.Criterion = c(0)
             Assert.Equal(c(1), StatisticName())
         Next
@@ -76,7 +75,6 @@ Public Class RRulesTests
         Problem.hpdlen = "2.65"
         fake = fake.Replace("/ sqrt(n)", "/ sqrt(n) * (1 + 0.02 * sin(n))")
         Assert.Equal("FALSE TRUE", InScript(fake & "opt <- search()[1]; out <- c(grepl('>', opt), mets[[sub('.*-', '', opt)]])"))
-
     End Sub
 
     <Fact>

@@ -132,18 +132,18 @@ Public Class ResumeTests
         DefineTests.AnswerLogisticSeries(d)
         DefineTests.AnswerReviewOk(d, out)
         d.Add(Of ViewOutputFiles)(Sub(f) f.Close())
-        ' While R runs, the output file holds each result as soon as R has it: what it holds then
-        ' is what a run stopped at that moment leaves.
+        ' While R runs, the output file holds each result R has: what a run stopped then leaves.
+        ' It is copied by another process, as the program's own file opens are exclusive.
         Dim stopped As String = Nothing
         Dim running As Boolean = True
         Dim watch As New Threading.Thread(Sub()
             Do While running And stopped Is Nothing
                 Threading.Thread.Sleep(100)
-                Try
-                    Dim text As String = File.ReadAllText(out)
+                If File.Exists(out) Then
+                    Diagnostics.Process.Start("cp", out & " " & out & ".copy").WaitForExit()
+                    Dim text As String = File.ReadAllText(out & ".copy")
                     If text.Contains("Result=10 ") And text.Contains("</html>") Then stopped = text
-                Catch ex As IOException
-                End Try
+                End If
             Loop
         End Sub)
         watch.Start()

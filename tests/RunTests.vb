@@ -50,7 +50,7 @@ Public Class RunTests
         Assert.True(r.Any(Function(x) x(0) = nOpt AndAlso x(1) <= 0.8))
         Assert.True(r.Any(Function(x) x(0) = nOpt - 1 AndAlso x(1) > 0.8))
         Assert.Contains("Optimal sample size: n = " & nOpt, html)
-        Assert.Equal(PlotFile("-scatterplot.pdf"), shown.ScatterPlotSSizeSearch.Text)
+        Assert.Contains("criterion met", html)
         Assert.True(visible)
         Assert.True(File.Exists(shown.ScatterPlotSSizeSearch.Text) And File.Exists(shown.OutcomeHist.Text))
         Assert.Equal("Plot of mean HPD length vs Sample size:", shown.lblScatterPlotSSizeSearch.Text)

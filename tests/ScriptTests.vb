@@ -43,8 +43,7 @@ Public Class ScriptTests
         Assert.True((Now - script(0).EntryDate).TotalMinutes < 5)
         Assert.True(IsTemplate(one))
 
-        ' Run asks before it overwrites an output file. Declined, with no other file chosen,
-        ' nothing runs, and the option chosen next on Welcome goes on.
+        ' Overwrite declined, no other file: nothing runs, and the next Welcome option goes on.
         File.WriteAllText(one, "<html>earlier results</html>")
         Dim d2 As New FormDriver
         d2.Add(Of Welcome)(Sub(f) f.RunFromScript.PerformClick())
@@ -64,8 +63,7 @@ Public Class ScriptTests
         Assert.Contains("Problem label", d2.Seen)
         Assert.Equal("<html>earlier results</html>", File.ReadAllText(one))
 
-        ' The first script fails (its X covariance matrix is not positive definite): the second
-        ' runs all the same, and then ErrorMsg names the first.
+        ' The first script fails (X covariance not positive definite): the second runs, then ErrorMsg.
         ReadScriptsList()
         Dim k As Integer = IIf(script(0).lbl = "first", 0, 1)
         File.WriteAllText(script(k).fname, File.ReadAllText(script(k).fname).Replace("XCov(0)=1 0.5", "XCov(0)=1 5"))
