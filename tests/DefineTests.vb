@@ -61,11 +61,9 @@ Public Class DefineTests
     End Sub
 
     ''' <summary>
-    ''' Problem (b): logistic, 2 variables from R code (the second 0/1), design prior through
-    ''' odds-ratio intervals, the first variable with measurement error, centering values, MBL
-    ''' with an analysis prior, 3 sample sizes.
+    ''' Logistic model of 2 variables, age and sex, from R code.
     ''' </summary>
-    Public Shared Sub AnswerLogisticSeries(ByVal d As FormDriver, Optional ByVal codeStart As String = "", Optional ByVal median As Boolean = False)
+    Public Shared Sub AnswerLogisticAgeSex(ByVal d As FormDriver)
         d.Add(Of RegressionModel)(Sub(f)
             f.rbLogistic.Checked = True
             f.nXVars.Text = "2"
@@ -77,6 +75,15 @@ Public Class DefineTests
             dtXVarnames.Rows(1)(1) = "sex"
             f.btnOk.PerformClick()
         End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Problem (b): logistic, 2 variables from R code (the second 0/1), design prior through
+    ''' odds-ratio intervals, the first variable with measurement error, centering values, MBL
+    ''' with an analysis prior, 3 sample sizes.
+    ''' </summary>
+    Public Shared Sub AnswerLogisticSeries(ByVal d As FormDriver, Optional ByVal codeStart As String = "", Optional ByVal median As Boolean = False)
+        AnswerLogisticAgeSex(d)
         d.Add(Of MyGenRCode)(Sub(f)
             f.RCode.Text = codeStart & "X <- cbind(rnorm(N, 50, 10), rbinom(N, 1, 0.5))" & vbCrLf & "X"
             f.Button1.PerformClick()

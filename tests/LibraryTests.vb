@@ -96,17 +96,7 @@ Public Class LibraryTests
         Problem.NList = String.Empty
 
         Dim d As New FormDriver
-        d.Add(Of RegressionModel)(Sub(f)
-            f.rbLogistic.Checked = True
-            f.nXVars.Text = "2"
-            f.rbMyRCode.Checked = True
-            f.NextForm.PerformClick()
-        End Sub)
-        d.Add(Of XVarnames)(Sub(f)
-            dtXVarnames.Rows(0)(1) = "age"
-            dtXVarnames.Rows(1)(1) = "sex"
-            f.btnOk.PerformClick()
-        End Sub)
+        DefineTests.AnswerLogisticAgeSex(d)
         d.Add(Of MyGenRCode)(Sub(f)
             Assert.Equal({"ages and sexes"}, f.MyPreviousRCodeListBox.Items.Cast(Of String))
             f.MyPreviousRCodeListBox.SelectedIndex = 0
