@@ -99,7 +99,9 @@ Partial Public Class CenteringValues
 
     Private Sub tbCenteringValue_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbCenteringValue.TextChanged
         Dim V As String = tbCenteringValue.Text.Trim
-        ' Blank text leaves the stored value and the list entry unchanged.
+        ' Blank text clears the stored value, so Ok_Click blocks until a value is entered. The list
+        ' entry is rebuilt only for non-blank text.
+        If V.Length = 0 Then Main.Problem.XVar(Selected.v).CenteringValue = String.Empty
         If V.Length > 0 Then
             If IsNumeric(V) Then
                 Main.Problem.XVar(Selected.v).CenteringValue = V

@@ -272,7 +272,7 @@ Partial Public Class Criterion
             Next
             ' At least one nonzero weight is required; MonitoredParm -1 is what marks the
             ' combination in Problem.
-            If NonNullWt < 1 Then
+            If ErrorFree And NonNullWt < 1 Then
                 ErrorFree = False
                 msg = "You must specify at least one non null weight in the regression parameters linear combination."
             Else
@@ -363,8 +363,14 @@ Partial Public Class Criterion
                     ThetaWeight(ThetaWeightsLastSelectedIndex) = CDbl(tbLinearCombinationWt.Text)
                 Else
                     Dim word As String = ThetaWeightText(CStr(ThetaWeight(ThetaWeightsLastSelectedIndex)), ThetaWeightsLastSelectedIndex)
+                    ' RemoveAt and Insert move the selection and raise this handler again, so it is
+                    ' muted while the entry is rebuilt and the new term is selected again after.
+                    ix = lbVarsList.SelectedIndex
+                    MonitoringLinearCombinationSelectedTerm = False
                     lbVarsList.Items.RemoveAt(ThetaWeightsLastSelectedIndex)
                     lbVarsList.Items.Insert(ThetaWeightsLastSelectedIndex, word)
+                    lbVarsList.SetSelected(ix, True)
+                    MonitoringLinearCombinationSelectedTerm = True
                 End If
             End If
 

@@ -76,6 +76,7 @@ Public Class MeasurementError
                         j = j + 1
                     End If
                 Next i
+                VariablesList.SetSelected(0, True)
 
                 If firstFlagged Then
                     Me.gbME.Visible = True

@@ -97,24 +97,22 @@ Public Class MyGenRCode
         'load R Code from a txt file
         Dim RFunction As String = String.Empty
         OpenFileDialog1.Filter = "R Code file (*.R, *.txt)|*.R;*.txt"
-        OpenFileDialog1.ShowDialog()
-        If OpenFileDialog1.FileName <> String.Empty Then
+        ' If no file was chosen, the editor keeps its code.
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             FileOpen(1, OpenFileDialog1.FileName, OpenMode.Input)
             Do While Not EOF(1)
                 RFunction += (LineInput(1) + vbCrLf)
             Loop
             FileClose(1)
+            RCode.Text = RFunction
         End If
-        ' If no file was chosen, RFunction is still empty and the editor is cleared.
-        RCode.Text = RFunction
     End Sub
 
     Private Sub mnuSaveRCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSaveRCode.Click
         'write the RCode to file
         SaveFileDialog1.Filter = "R Code file (*.R, *.txt)|*.R;*.txt"
         SaveFileDialog1.Title = "Save R Code to file..."
-        SaveFileDialog1.ShowDialog()
-        If SaveFileDialog1.FileName <> String.Empty Then
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
             FileOpen(1, SaveFileDialog1.FileName, OpenMode.Output)
             Print(1, RCode.Text)
             FileClose(1)

@@ -16,8 +16,7 @@ Public Class PosteriorApproxValidation
             System.Text.RegularExpressions.Regex.Replace(OutputFile.Text, "(.*)\.html?", _
             "$1-PosteriorApproxValidation.pdf")
         End If
-        SaveFileDialog1.ShowDialog()
-        If SaveFileDialog1.FileName <> String.Empty Then
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
             Dim FolderPath As String = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
             If Main.IsWritableDirectory(FolderPath) Then
                 Dim ext As String = System.IO.Path.GetExtension(SaveFileDialog1.FileName).ToLower
@@ -169,12 +168,13 @@ Public Class PosteriorApproxValidation
     End Function
     ''' <summary>
     ''' IsNumeric runs first so that CDbl never sees non-numeric text. For example, "2e1" gives 20
-    ''' Mod 1 = 0 and counts as an integer, while "2.5" gives 0.5 and does not.
+    ''' Mod 1 = 0 and counts as an integer, while "2.5" gives 0.5 and does not, nor does a number
+    ''' past the Integer range, which CInt could not convert.
     ''' </summary>
     Function IsIntegerStr(ByVal xtxt As String) As Boolean
         Dim xinteger As Boolean = False
         If IsNumeric(xtxt) Then
-            xinteger = CDbl(xtxt) Mod 1 = 0
+            xinteger = CDbl(xtxt) Mod 1 = 0 And Math.Abs(CDbl(xtxt)) <= Integer.MaxValue
         End If
 
         IsIntegerStr = xinteger

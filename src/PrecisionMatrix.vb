@@ -264,10 +264,14 @@ Partial Public Class PrecisionMatrix
                             Main.Problem.DesignPrior.LogisticBetaPriorInterval(i - 1).LowerLimit = String.Empty
                             Main.Problem.DesignPrior.LogisticBetaPriorInterval(i - 1).UpperLimit = String.Empty
                         Next i
+                    Else
+                        ' A revisited prior shows its intercept interval again.
+                        p00.Text = Main.Problem.DesignPrior.LogisticBeta0PriorInterval.LowerLimit
+                        p01.Text = Main.Problem.DesignPrior.LogisticBeta0PriorInterval.UpperLimit
                     End If
 
                     UpdateOddsRatioSummary()
-                    If Main.RevisitingProblem = False Then OddsRatioSummary.SelectedIndex = 0
+                    OddsRatioSummary.SelectedIndex = 0
                 End If
 
 
@@ -365,6 +369,9 @@ Partial Public Class PrecisionMatrix
                             Main.Problem.AnalysisPrior.LogisticBetaPriorInterval(i - 1).LowerLimit = String.Empty
                             Main.Problem.AnalysisPrior.LogisticBetaPriorInterval(i - 1).UpperLimit = String.Empty
                         Next i
+                    Else
+                        p00.Text = Main.Problem.AnalysisPrior.LogisticBeta0PriorInterval.LowerLimit
+                        p01.Text = Main.Problem.AnalysisPrior.LogisticBeta0PriorInterval.UpperLimit
                     End If
 
                     UpdateOddsRatioSummary()
@@ -723,6 +730,10 @@ Partial Public Class PrecisionMatrix
                     For i = 0 To K - 1
                         For j = 0 To K - 1 : Main.Problem.XCov.x(i, j) = A(1).mat.x(i, j) : Next j
                     Next i
+                    covric = InverseMatrix(A(EntryModeWithLastChange).mat)
+                    For i = 0 To K - 1
+                        For j = 0 To K - 1 : Main.Problem.XPrec.x(i, j) = covric.x(i, j) : Next j
+                    Next i
                 End If
             End If
 
@@ -808,11 +819,9 @@ Partial Public Class PrecisionMatrix
             For i = 0 To K - 1
                 dtPrec.Rows(i)(i + 1) = A(EntryMode).mat.x(i, i)
 
-                If Topic <> PriorType.Analysis Then 'analysis only defined diagonal elements
-                    For j = 0 To K - 1
-                        dtPrec.Rows(i)(j + 1) = A(EntryMode).mat.x(i, j)
-                    Next j
-                End If
+                For j = 0 To K - 1
+                    dtPrec.Rows(i)(j + 1) = A(EntryMode).mat.x(i, j)
+                Next j
             Next i
         End If
 
@@ -1660,7 +1669,7 @@ Partial Public Class PrecisionMatrix
             ' goes to column 1 of that row.
             If NewCell.col = 0 Then
                 If NewCell.row = LastClicked.dgPrec.row And NewCell.col = LastClicked.dgPrec.col Then
-                    If PreviousCell.row > 0 Or PreviousCell.row > 0 Then dgPrec.CurrentCell = New DataGridCell(PreviousCell.row, PreviousCell.col)
+                    If PreviousCell.row > 0 Or PreviousCell.col > 0 Then dgPrec.CurrentCell = New DataGridCell(PreviousCell.row, PreviousCell.col)
                 Else
                     dgPrec.CurrentCell = New DataGridCell(NewCell.row, 1)
                 End If
@@ -2015,7 +2024,9 @@ Partial Public Class PrecisionMatrix
                     ' The record is kept only if every one of its lines named a current variable.
                     If counter = nLevels Then validate = True
 
-                    If validate Then
+                    ' Sets past Main.max.nprevious are skipped, since CandidateLogitPrior was sized for
+                    ' that many at load.
+                    If validate And Main.nCandidatePriorThroughIntervals < Main.max.nprevious Then
                         AddCandidatePriorThroughIntervals(lbl, distrn, index)
                     End If
 
@@ -2195,7 +2206,7 @@ Partial Public Class PrecisionMatrix
     Private Sub mnuSetMeansTo0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSetMeansTo0.Click
         ' The row count includes the intercept row only when the topic is not preposterior.
         For i As Integer = 0 To Main.Problem.nXVars - 1 _
-            + IIf(Main.Problem.ModelWithIntercept = True And Topic <> PriorType.Preposterior, 1, 0)
+            + IIf(ModelWithIntercept = True And Topic <> PriorType.Preposterior, 1, 0)
             dtMeans.Rows(i)(1) = 0
         Next
     End Sub

@@ -135,6 +135,8 @@ Partial Public Class ProblemReviewal
         ' MaxWidth. The decimal separator is "," when ItalianStyle is set.
         Dim decPoint As String = IIf(ItalianStyle, ",", ".")
         Dim TrimmedNumber As String = StrNumber.Trim
+        ' A minus sign is set before the digits, which then get one character less.
+        If TrimmedNumber.StartsWith("-") Then Return "-" & AsScientificWhenNecessary(TrimmedNumber.Substring(1), MaxWidth - 1)
 
         Dim n As Integer = TrimmedNumber.Length
         If n > MaxWidth Then

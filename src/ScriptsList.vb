@@ -166,9 +166,9 @@ Partial Public Class ScriptsList
 
         For i = 0 To nScripts - 1
             ' Each sorted position takes the first script whose lower-cased label equals the
-            ' sorted label.
+            ' sorted label and that no earlier position took.
             For j = 0 To nScripts - 1
-                If script(j).lbl.ToLower = lbl(i) Then scriptindex(i) = j : GoTo denext
+                If script(j).lbl.ToLower = lbl(i) And Array.IndexOf(scriptindex, j, 0, i) < 0 Then scriptindex(i) = j : GoTo denext
             Next
 denext:
         Next
@@ -190,7 +190,7 @@ denext:
         m2 = System.Text.RegularExpressions.Regex.Match(lbl2, "\d+")    'label2 may contain at least one digit
         If (m1.Success And m2.Success) Then 'labels contain at least one digit within them
             Dim nonDigi1, nonDigi2 As String
-            Dim digi1, digi2 As Integer
+            Dim digi1, digi2 As Double
             nonDigi1 = lbl1.Substring(0, m1.Index)
             nonDigi2 = lbl2.Substring(0, m2.Index)
             If nonDigi1 = nonDigi2 Then 'the two labels are identical before first digit
@@ -325,6 +325,13 @@ denext:
         Dim isOK As Boolean
         Dim lbl2match As String
 
+        ' A text that is no regular expression is refused, and the filter stays open.
+        Try
+            System.Text.RegularExpressions.Regex.Match(String.Empty, String2Match.Text)
+        Catch ex As ArgumentException
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Invalid filter")
+            Exit Sub
+        End Try
         For ns = 0 To nScripts - 1
             lbl2match = script(scriptindex(ns)).lbl
             ' The text is used as a regular expression, not as a literal. Xor inverts the result,

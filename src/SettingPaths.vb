@@ -103,7 +103,7 @@ Public Class SettingPaths
                 Dim f As Regex
                 Dim match As Match
 
-                f = New Regex("winbugs", RegexOptions.IgnoreCase)
+                f = New Regex("winbugs[^\\/]*\.exe$", RegexOptions.IgnoreCase)
                 match = f.Match(mystring0)
                 If match.Success Then
                     WinBugs.Text = mystring0

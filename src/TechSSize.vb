@@ -134,7 +134,7 @@ Public Class TechSSize
             '----------------------------------------------------------------------------
             '   Data thrashing
             '----------------------------------------------------------------------------
-            Problem.BisectionalSearch = Bisectional.Checked
+            If userSelection = PgmOption.SSizeDetermination Then Problem.BisectionalSearch = Bisectional.Checked
             Problem.BurnIn = CInt(BurnIn.Text)
             Problem.Gibbs = CInt(gibbs.Text)
             Problem.InitialStep = CInt(InitialStep.Text)
@@ -238,7 +238,7 @@ Public Class TechSSize
         Me.Size = New Drawing.Size(Me.Width - WidthIncrease, Me.Height)
     End Sub
 
-    Private Sub ModelBased_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModelBased.CheckedChanged, XSize.TextChanged, BurnIn.TextChanged, gibbs.TextChanged, InitialStep.TextChanged, n0.TextChanged, maxss.TextChanged
+    Private Sub ModelBased_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModelBased.CheckedChanged, XSize.TextChanged, BurnIn.TextChanged, gibbs.TextChanged, InitialStep.TextChanged, n0.TextChanged, maxss.TextChanged, WBMemoryClear.TextChanged, NLower.TextChanged
         ' Any edit or search change shows the save-as-default box again. The condition keeps
         ' it hidden for ValidatePosteriorApproximation, where Load hid it and its own text
         ' assignments then raise this handler.

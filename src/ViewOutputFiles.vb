@@ -46,17 +46,18 @@ Public Class ViewOutputFiles
         If ShowTrap060Msg Then
 
             panelTrap060.Visible = True
-            ' The notice shares the Exit button's top-left corner. The 110 extra pixels in the
-            ' form height below make room for it.
+            ' The notice takes the Exit button's place, and the button moves half a ULCY gap
+            ' below it. The notice's height and that gap are added to the form height below.
             panelTrap060.Location = New System.Drawing.Point(Ok.Location.X, Ok.Location.Y)
+            Ok.Location = New System.Drawing.Point(ULCX, Ok.Location.Y + panelTrap060.Height + ULCY / 2)
 
             lblThisPkg.Text = Pkg.name
         End If
 
-        ' Height = 3.5*48 + panel height + Exit button height, plus 110 when the notice is shown.
-        ' For panelMySSizes (816x208) with the 56-high button and no notice: 912 wide, 168+208+56
-        ' = 432 high.
-        Me.Size = New System.Drawing.Size(2 * ULCX + panelToDisplay.Width, 3.5 * ULCY + panelToDisplay.Height + Ok.Height + IIf(ShowTrap060Msg, 1, 0) * 110)
+        ' Height = 3.5*48 + panel height + Exit button height, plus the notice's height and 24 when
+        ' it is shown. For panelMySSizes (816x208) with the 56-high button and no notice: 912 wide,
+        ' 168+208+56 = 432 high.
+        Me.Size = New System.Drawing.Size(2 * ULCX + panelToDisplay.Width, 3.5 * ULCY + panelToDisplay.Height + Ok.Height + IIf(ShowTrap060Msg, 1, 0) * (panelTrap060.Height + ULCY / 2))
         If Problem.MinPromptWhenDone Then Me.WindowState = FormWindowState.Minimized
 
     End Sub

@@ -102,6 +102,8 @@ Public Class nvalues
                     nvalues2drop.Items.Add(GivenN(i).ToString)
                 Next i
                 drop.Visible = True
+                NAvailableSSizes = max.nlen - nGivenN - 1
+                If NAvailableSSizes = 0 Then reachedmaxnn.Visible = True : nboxlbl.Visible = False : nbox.Visible = False
 
             End If
 
@@ -163,7 +165,7 @@ Public Class nvalues
             lblMaxLen.Text = "Max: " & NAvailableSSizes
 
         Else
-            drop.Visible = True
+            drop.Visible = nGivenN >= 0
         End If
 
     End Sub

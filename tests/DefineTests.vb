@@ -3,6 +3,11 @@
 ''' </summary>
 Public Class DefineTests
 
+    ''' <summary>
+    ''' The off-diagonal cell of the analysis prior's precision matrix shown by Invert matrix.
+    ''' </summary>
+    Public Shared InvertedAnalysisCell As Double
+
     Public Shared Sub NewProblem(ByVal opt As PgmOption)
         StartTests.NewAppDir()
         RPath = "/usr/bin/R"
@@ -124,7 +129,9 @@ Public Class DefineTests
             f.Ok.PerformClick()
         End Sub)
         d.Add(Of PrecisionMatrix)(Sub(f)
-            Fill(dtBetaAnalysisMeans, dtBetaAnalysisPrec, {0, 0, 0}, {{1, 0, 0}, {0, 1, 0}, {0, 0, 1}})
+            Fill(dtBetaAnalysisMeans, dtBetaAnalysisPrec, {0, 0, 0}, {{1, 0.5, 0}, {0.5, 1, 0}, {0, 0, 1}})
+            f.mnuInvertMatrix.PerformClick()
+            InvertedAnalysisCell = CDbl(dtBetaAnalysisPrec.Rows(0)(2))
             f.Compute.PerformClick()
         End Sub)
         d.Add(Of TechSSize)(AddressOf RunTests.AnswerTechSSize)

@@ -94,6 +94,13 @@ Public Class LibraryTests
         SaveLibraries()
         SaveNValues(MySplit(Problem.NList))
         Problem.NList = String.Empty
+        ' More interval sets than the form lists.
+        Dim record As String() = File.ReadAllLines(Previous.LogitIntervals).Skip(1).ToArray()
+        For k As Integer = 1 To max.nprevious
+            File.AppendAllLines(Previous.LogitIntervals, record)
+        Next
+        Dim kept As String = Path.Combine(AppDir, "kept.R")
+        Dim savedAfterCancel, codeAfterCancel, code As String
 
         Dim d As New FormDriver
         DefineTests.AnswerLogisticAgeSex(d)
@@ -101,10 +108,26 @@ Public Class LibraryTests
             Assert.Equal({"ages and sexes"}, f.MyPreviousRCodeListBox.Items.Cast(Of String))
             f.MyPreviousRCodeListBox.SelectedIndex = 0
             Assert.Contains("rbinom(N, 1, 0.5)", f.RCode.Text)
+            ' Saved, then loaded; a cancelled save or load leaves the file and the code as they are.
+            code = f.RCode.Text
+            f.RCode.Text = "X <- 1"
+            f.mnuSaveRCode.PerformClick()
+            f.RCode.Text = code
+            f.mnuSaveRCode.PerformClick()
+            savedAfterCancel = File.ReadAllText(kept).Trim
+            f.mnuLoadRCode.PerformClick()
+            f.RCode.Text = code
+            f.mnuLoadRCode.PerformClick()
+            codeAfterCancel = f.RCode.Text
+            f.RCode.Text = code
             f.Button1.PerformClick()
         End Sub)
+        d.AddFileDialog(kept)
+        d.AddFileDialog(Nothing)
+        d.AddFileDialog(kept)
+        d.AddFileDialog(Nothing)
         d.Add(Of PrecisionMatrix)(Sub(f)
-            Assert.Equal(1, f.lbPreviousLogitIntervals.Items.Count)
+            Assert.Equal(max.nprevious, f.lbPreviousLogitIntervals.Items.Count)
             f.lbPreviousLogitIntervals.SelectedIndex = 0
             Assert.Equal("0.6", f.p01.Text)
             f.btnOkThroughOddsRatioIntervals.PerformClick()
@@ -129,6 +152,8 @@ Public Class LibraryTests
         End Sub)
         Assert.Equal("1.25", Problem.DesignPrior.LogisticBetaPriorInterval(0).UpperLimit)
         Assert.Equal("40", Problem.NList)
+        Assert.Equal("X <- 1", savedAfterCancel)
+        Assert.Equal(code, codeAfterCancel)
     End Sub
 
 End Class

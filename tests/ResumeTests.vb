@@ -52,16 +52,33 @@ Public Class ResumeTests
             f.MenuIndexDropDownList.Text = "Sample size criterion"
             f.Button4.PerformClick()
         End Sub)
+        Dim terms As String = Nothing
         r.Add(Of Criterion)(Sub(f)
             shownTarget = IIf(f.ALC.Checked, f.hpdlen.Text, "")
+            ' A weight that is not a number, left for the next term: each term stays listed once.
+            f.cbMonitorLinearCombination.Checked = True
+            f.tbLinearCombinationWt.Text = "a"
+            f.lbVarsList.SelectedIndex = 1
+            terms = String.Join(" | ", f.lbVarsList.Items.Cast(Of String)) & " | " & f.lbVarsList.SelectedIndex
+            f.cbMonitorLinearCombination.Checked = False
             f.hpdlen.Text = "1.2"
             f.Compute.PerformClick()
+        End Sub)
+        r.Add(Of ProblemReviewal)(Sub(f)
+            f.MenuIndexDropDownList.Text = "Measurement error"
+            f.btnChangeMeasurementError.PerformClick()
+        End Sub)
+        r.Add(Of MeasurementError)(Sub(f)
+            f.rbWithMeasError.Checked = True
+            f.rbExactly.Checked = True
+            f.Ok.PerformClick()
         End Sub)
         DefineTests.AnswerReviewOk(r, Path.Combine(AppDir, "a2.html"), Sub(f) shownTarget &= " " & f.lblhpdf.Text)
         r.Add(Of ViewOutputFiles)(Sub(f) f.Close())
         r.Run(AddressOf DefineTests.FromWelcome)
         Assert.Equal(written, back)
         Assert.Equal("0.8 HPD average length: 1.2", shownTarget)
+        Assert.Equal("+ 0*b(x.1) | + 0*b(x.2) | 1", terms)
         Dim html As String = File.ReadAllText(Path.Combine(AppDir, "a2.html"))
         Assert.Contains("target length 1.2", html)
         Assert.Contains("Complete=True", html)
@@ -90,6 +107,14 @@ Public Class ResumeTests
             f.acceptnewnvalue.PerformClick()
             f.Ok.PerformClick()
         End Sub)
+        r.Add(Of ProblemReviewal)(Sub(f)
+            f.MenuIndexDropDownList.Text = "Regression parameters / Design prior"
+            f.btnChangeDesignPriorThroughIntervals.PerformClick()
+        End Sub)
+        r.Add(Of PrecisionMatrix)(Sub(f)
+            f.OddsRatio0.Text = "0.75"
+            f.btnOkThroughOddsRatioIntervals.PerformClick()
+        End Sub)
         DefineTests.AnswerReviewOk(r, Path.Combine(AppDir, "p2.html"), Sub(f) shownSizes = f.lblForMySSizes.Text)
         r.Add(Of ViewOutputFiles)(Sub(f) f.Close())
         r.Run(AddressOf DefineTests.FromWelcome)
@@ -97,6 +122,7 @@ Public Class ResumeTests
         Assert.True(median)
         Assert.Equal("for sample size(s): 10, 20, 40, 160", shownSizes)
         Assert.Equal(4, RunResults.Count)
+        Assert.Equal("0.75", Problem.DesignPrior.LogisticBetaPriorInterval(0).LowerLimit)
     End Sub
 
     <Fact>

@@ -54,6 +54,19 @@ Public Class RunTests
         Assert.True(visible)
         Assert.True(File.Exists(shown.ScatterPlotSSizeSearch.Text) And File.Exists(shown.OutcomeHist.Text))
         Assert.Equal("Plot of mean HPD length vs Sample size:", shown.lblScatterPlotSSizeSearch.Text)
+        ' X was given by its covariance matrix: its precision is the inverse.
+        Assert.Equal(-0.5 / 1.75, Problem.XPrec.x(0, 1), 10)
+
+        ' WinBUGS's trap 060 notice stands between the links and the Exit button.
+        File.WriteAllText(Path.Combine(RunDir, "wblog9.txt"), "trap 060")
+        Dim apart As Boolean
+        Dim e As New FormDriver
+        e.Add(Of ViewOutputFiles)(Sub(f)
+            apart = f.panelTrap060.Visible And f.panelTrap060.Bottom <= f.Ok.Top And f.Ok.Bottom <= f.ClientSize.Height
+            f.Close()
+        End Sub)
+        e.Run(Sub() ShowRunEnd(True, String.Empty))
+        Assert.True(apart)
     End Sub
 
     <Fact>
@@ -75,6 +88,7 @@ Public Class RunTests
         Assert.True(Problem.XVar(0).WithMeasurementError)
         Assert.Equal("50", Problem.XVar(0).CenteringValue)
         Assert.True(Problem.AnalysisPrior.Defined)
+        Assert.Equal(-2 / 3, DefineTests.InvertedAnalysisCell, 10)
         Dim r As List(Of Double()) = Results()
         Assert.Equal({10.0, 40.0, 160.0}, r.Select(Function(x) x(0)))
         Assert.True(r(0)(1) > r(2)(1), String.Join(vbLf, RunResults))

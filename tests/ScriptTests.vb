@@ -99,7 +99,7 @@ Public Class ScriptTests
         Problem.nXVars = 1
         AllocateProblem()
         Problem.XVar(0).name = "x"
-        For Each label As String In {"run10", "run9", "Run1"}
+        For Each label As String In {"run10", "run9", "Run1", "RUN9", "run20261216153045"}
             Problem.ScriptLabel = label
             Problem.OutputFile = Path.Combine(AppDir, label & ".html")
             RegisterProblem()
@@ -107,19 +107,28 @@ Public Class ScriptTests
         Next
         ReadScriptsList()
         Dim order As New List(Of String)
+        Dim alphabetical As Integer
         Dim d As New FormDriver
         d.Add(Of ScriptsList)(Sub(f)
             order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
+            ' Labels equal but for case are both listed, in either order.
             f.MenuItem4.PerformClick()
-            order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
+            alphabetical = f.ScriptsListBox.Items.Cast(Of String).Distinct().Count()
+            order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)).ToLower)
             f.Sort.PerformClick()
-            order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
+            order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)).ToLower)
             f.MenuItem3.PerformClick()
             order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
+            ' A filter that is no regular expression is refused.
+            f.MenuItem6.PerformClick()
+            f.String2Match.Text = "run("
+            f.btnScriptsFilter.PerformClick()
             f.Close()
         End Sub)
+        d.AddMessageBox()
         d.Run(Sub() Call (New ScriptsList).ShowDialog())
-        Assert.Equal({"run10 run9 Run1", "Run1 run9 run10", "run10 run9 Run1", "run10 run9 Run1"}, order)
+        Assert.Equal({"run10 run9 Run1 RUN9 run20261216153045", "run1 run9 run9 run10 run20261216153045", "run20261216153045 run10 run9 run9 run1", "run10 run9 Run1 RUN9 run20261216153045"}, order)
+        Assert.Equal(5, alphabetical)
     End Sub
 
 End Class
