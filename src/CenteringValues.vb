@@ -99,9 +99,7 @@ Partial Public Class CenteringValues
 
     Private Sub tbCenteringValue_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbCenteringValue.TextChanged
         Dim V As String = tbCenteringValue.Text.Trim
-        ' Blank text clears the stored value, so Ok_Click blocks until a value is entered. The list
-        ' entry is rebuilt only for non-blank text.
-        If V.Length = 0 Then Main.Problem.XVar(Selected.v).CenteringValue = String.Empty
+        ' The list entry is rebuilt only for non-blank text.
         If V.Length > 0 Then
             If IsNumeric(V) Then
                 Main.Problem.XVar(Selected.v).CenteringValue = V
@@ -120,6 +118,9 @@ Partial Public Class CenteringValues
             lbContvars.Items.RemoveAt(Selected.j + 1)
             lbContvars.SetSelected(Selected.j, True)
             MonitoringChange = True
+        Else
+            ' Blank text clears the stored value, so Ok_Click blocks until a value is entered.
+            Main.Problem.XVar(Selected.v).CenteringValue = String.Empty
         End If
     End Sub
 End Class
