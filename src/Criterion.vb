@@ -84,10 +84,7 @@ Partial Public Class Criterion
         End If
     End Sub
 
-    ''' <summary>
-    ''' Runs on every TextChanged, not only on focus loss.
-    ''' </summary>
-    Private Sub hpdgamma_lostfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles hpdgamma.TextChanged
+    Private Sub hpdgamma_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles hpdgamma.TextChanged
         Dim g As Double
         If hpdgamma.TextLength > 0 And IsNumeric(hpdgamma.Text) Then
             g = CDbl(hpdgamma.Text)
@@ -336,7 +333,7 @@ Partial Public Class Criterion
         End If
     End Sub
 
-    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMBLACC.Click
+    Private Sub lblMBLACC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMBLACC.Click
 
     End Sub
 

@@ -47,7 +47,7 @@ Public Class PosteriorApproxValidation
     ''' The fields are filled from Main.Problem only on the first load. Later loads of the same
     ''' instance keep whatever the user last entered.
     ''' </summary>
-    Private Sub BetaApproxValidation_Load(ByVal sender As System.Object, _
+    Private Sub PosteriorApproxValidation_Load(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles MyBase.Load
         If FirstLoad Then
             FirstLoad = False

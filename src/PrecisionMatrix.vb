@@ -785,7 +785,7 @@ Partial Public Class PrecisionMatrix
         XVars12Panel.Visible = True
     End Sub
 
-    Private Sub MatrixEntriesPanel_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgPrec.Leave
+    Private Sub dgPrec_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgPrec.Leave
         XVars12Panel.Visible = False
     End Sub
 
@@ -1440,13 +1440,13 @@ Partial Public Class PrecisionMatrix
         mnuUpperTriangularNonEditable.Checked = False
     End Sub
 
-    Private Sub mnuUpperTriangularNonEditable_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUpperTriangularNonEditable.Click
+    Private Sub mnuUpperTriangularNonEditable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUpperTriangularNonEditable.Click
         UpperTriangularEditable = False
         mnuUpperTriangularEditable.Checked = False
         mnuUpperTriangularNonEditable.Checked = True
     End Sub
 
-    Private Sub MenuItems_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem2.Select
+    Private Sub MenuItem2_Select(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem2.Select
         UnselectDGPrecCurrentCell()
     End Sub
 

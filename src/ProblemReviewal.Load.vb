@@ -605,7 +605,7 @@ Partial Public Class ProblemReviewal
         Me.DialogResult = DialogResult.OK
     End Sub
 
-    Private Sub Change2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Private Sub btnChangeDesignPrior_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles btnChangeDesignPrior.Click, btnChangeDesignPriorThroughIntervals.Click
         ' revisits the prior distributions for beta and sigma (ReviewPriorsB)
         ChangeParm = 2

@@ -115,7 +115,7 @@ Partial Public Class ProblemReviewal
     ''' Runs when RCode gains focus, not when its text changes, so the read-only notice shows as
     ''' soon as the user enters the box.
     ''' </summary>
-    Private Sub RCode_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RCode.Enter
+    Private Sub RCode_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles RCode.Enter
         RCodeCannotBeModified.Visible = True
     End Sub
 
@@ -206,7 +206,7 @@ Partial Public Class ProblemReviewal
         dtTarget.DefaultView.AllowNew = False
     End Sub
 
-    Private Sub MenuIndexDropDownList_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuIndexDropDownList.TextChanged
+    Private Sub MenuIndexDropDownList_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuIndexDropDownList.TextChanged
         ChangeFocusCall(MenuIndexDropDownList.Text)
     End Sub
 

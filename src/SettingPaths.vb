@@ -40,7 +40,7 @@ Public Class SettingPaths
     End Sub
 
 
-    Private Sub MyLabel_DragEnter( _
+    Private Sub Browse_DragEnter( _
     ByVal sender As System.Object, _
     ByVal e As System.Windows.Forms.DragEventArgs) _
    Handles RBrowse.DragEnter, WinBugsBrowse.DragEnter

@@ -6,7 +6,7 @@ Public Class ViewOutputFiles
     ''' </summary>
     Public ShowTrap060Msg As Boolean
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ViewOutputFiles_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim panelToDisplay As Panel
         Dim ULCY As Integer = 48
         Dim ULCX As Integer = 48
@@ -65,12 +65,12 @@ Public Class ViewOutputFiles
     ''' <summary>
     ''' End stops the whole program, not just this window.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ok.Click
+    Private Sub Ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ok.Click
         End
 
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HtmlOutputFile.LinkClicked
+    Private Sub HtmlOutputFile_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HtmlOutputFile.LinkClicked
         OpenDocument(HtmlOutputFile.Text)
     End Sub
 

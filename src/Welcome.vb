@@ -56,7 +56,7 @@ Public Class Welcome
         Me.Text = Pkg.Title
     End Sub
 
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuValidatePosteriorNormalApproximation.Click
+    Private Sub mnuValidatePosteriorNormalApproximation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuValidatePosteriorNormalApproximation.Click
         OpenFileDialog1.Filter = Pkg.name & " output file (*.html)|*.html"
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' These three fields are saved before the file is read and put back only on success, so

@@ -10,7 +10,7 @@ Public Class nvalues
     ''' </summary>
     Public nGivenN As Integer = -1
 
-    Private Sub nbox_New(ByVal sender As Object, ByVal e As System.EventArgs) Handles nbox.TextChanged
+    Private Sub nbox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nbox.TextChanged
         acceptnewnvalue.Visible = True
     End Sub
 
@@ -286,7 +286,7 @@ Public Class nvalues
         panelSeq.Visible = True
     End Sub
 
-    Private Sub ViewNot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewNote.Click
+    Private Sub ViewNote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewNote.Click
         panelNote.Visible = True
         Panel1.Visible = False
         panelSeq.Visible = False
