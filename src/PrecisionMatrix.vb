@@ -164,7 +164,7 @@ Partial Public Class PrecisionMatrix
             If Not Main.Problem.Linear And Main.Problem.xIsMultivNormal Then lblLogitIntercept.Text = Regex.Replace(lblLogitIntercept.Text, "centering value", "mean")
             Panel1.BringToFront()
 
-            EntryMode = 1
+            EntryMode = Main.MType.SIGMA
             EntryModeWithLastChange = EntryMode
             PreviousCell.col = 0
             PreviousCell.row = 0
@@ -229,8 +229,8 @@ Partial Public Class PrecisionMatrix
             ' For each library record and each current variable, this holds the variable's
             ' position within that record.
             ReDim PreviousMatchingVarnameIndex(Main.max.nprevious, Main.Problem.nXVars - 1)
-            menuPreviousLabels(1) = mnuPreviousLabelsShow
-            menuPreviousLabels(0) = mnuPreviousLabelsHide
+            menuPreviousLabels(MyView.Show) = mnuPreviousLabelsShow
+            menuPreviousLabels(MyView.Hide) = mnuPreviousLabelsHide
 
             If Topic = Main.PriorType.Design Then
                 ReDim Main.CandidateLogitPrior(Main.max.nprevious - 1)
@@ -629,24 +629,24 @@ Partial Public Class PrecisionMatrix
             If Topic = Main.PriorType.Design Then
 
                 Main.Problem.DesignPrior.label = ParametersSetLabel.Text.Trim
-                Main.Problem.DesignPrior.PriorPrecisionCovarianceMatrixDefinedThroughCovariance = (EntryModeWithLastChange = 1)
+                Main.Problem.DesignPrior.PriorPrecisionCovarianceMatrixDefinedThroughCovariance = (EntryModeWithLastChange = Main.MType.SIGMA)
                 For i = 0 To K - 1
                     Main.Problem.DesignPrior.PriorMean(i) = CDbl(dtMeans.Rows(i)(1))
                 Next i
 
                 ' The slot saved as entered follows EntryModeWithLastChange, not EntryMode. After
                 ' inverting only for display, the user's own entries are the ones saved.
-                If EntryModeWithLastChange = 0 Then 'lambda
+                If EntryModeWithLastChange = Main.MType.LAMBDA Then 'lambda
                     For i = 0 To K - 1
                         For j = 0 To K - 1
-                            Main.Problem.DesignPrior.PriorPrecisionMatrix.x(i, j) = A(0).mat.x(i, j)
+                            Main.Problem.DesignPrior.PriorPrecisionMatrix.x(i, j) = A(Main.MType.LAMBDA).mat.x(i, j)
                         Next j
                     Next i
                     Main.Problem.DesignPrior.PriorPrecisionMatrix.dimension = K
                 Else 'sigma
                     For i = 0 To K - 1
                         For j = 0 To K - 1
-                            Main.Problem.DesignPrior.PriorCovarianceMatrix.x(i, j) = A(1).mat.x(i, j)
+                            Main.Problem.DesignPrior.PriorCovarianceMatrix.x(i, j) = A(Main.MType.SIGMA).mat.x(i, j)
                         Next j
                     Next i
                     Main.Problem.DesignPrior.PriorCovarianceMatrix.dimension = K
@@ -654,7 +654,7 @@ Partial Public Class PrecisionMatrix
                 ' The matrix that was not entered is the inverse of the one that was. For example,
                 ' covariance diag(4, 0.25) gives precision diag(0.25, 4).
                 covric = InverseMatrix(A(EntryModeWithLastChange).mat)
-                If EntryModeWithLastChange = 1 Then
+                If EntryModeWithLastChange = Main.MType.SIGMA Then
                     Main.Problem.DesignPrior.PriorPrecisionMatrix.dimension = K
                     For i = 0 To K - 1
                         For j = 0 To K - 1
@@ -673,28 +673,28 @@ Partial Public Class PrecisionMatrix
             ElseIf Topic = Main.PriorType.Analysis Then
 
                 Main.Problem.AnalysisPrior.label = ParametersSetLabel.Text.Trim
-                Main.Problem.AnalysisPrior.PriorPrecisionCovarianceMatrixDefinedThroughCovariance = (EntryModeWithLastChange = 1)
+                Main.Problem.AnalysisPrior.PriorPrecisionCovarianceMatrixDefinedThroughCovariance = (EntryModeWithLastChange = Main.MType.SIGMA)
                 For i = 0 To K - 1
                     Main.Problem.AnalysisPrior.PriorMean(i) = CDbl(dtMeans.Rows(i)(1))
                 Next i
 
-                If EntryModeWithLastChange = 0 Then 'precision
+                If EntryModeWithLastChange = Main.MType.LAMBDA Then 'precision
                     For i = 0 To K - 1
                         For j = 0 To K - 1
-                            Main.Problem.AnalysisPrior.PriorPrecisionMatrix.x(i, j) = A(0).mat.x(i, j)
+                            Main.Problem.AnalysisPrior.PriorPrecisionMatrix.x(i, j) = A(Main.MType.LAMBDA).mat.x(i, j)
                         Next j
                     Next i
                     Main.Problem.AnalysisPrior.PriorPrecisionMatrix.dimension = K
                 Else 'covariance
                     For i = 0 To K - 1
                         For j = 0 To K - 1
-                            Main.Problem.AnalysisPrior.PriorCovarianceMatrix.x(i, j) = A(1).mat.x(i, j)
+                            Main.Problem.AnalysisPrior.PriorCovarianceMatrix.x(i, j) = A(Main.MType.SIGMA).mat.x(i, j)
                         Next j
                     Next i
                     Main.Problem.AnalysisPrior.PriorCovarianceMatrix.dimension = K
                 End If
                 covric = InverseMatrix(A(EntryModeWithLastChange).mat)
-                If EntryModeWithLastChange = 1 Then
+                If EntryModeWithLastChange = Main.MType.SIGMA Then
                     Main.Problem.AnalysisPrior.PriorPrecisionMatrix.dimension = K
                     For i = 0 To K - 1
                         For j = 0 To K - 1
@@ -715,12 +715,12 @@ Partial Public Class PrecisionMatrix
                 For i = 0 To K - 1 : Main.Problem.XMeans(i) = CDbl(dtMeans.Rows(i)(1)) : Next i
                 ' Records whether covariance was the matrix entered, which Load uses to pick the
                 ' entry mode on a revisit.
-                Main.Problem.XCovMatrixDefinedThroughCovariance = (EntryModeWithLastChange = 1)
+                Main.Problem.XCovMatrixDefinedThroughCovariance = (EntryModeWithLastChange = Main.MType.SIGMA)
                 Main.Problem.XCov.dimension = K
                 Main.Problem.XPrec.dimension = K
-                If EntryModeWithLastChange = 0 Then
+                If EntryModeWithLastChange = Main.MType.LAMBDA Then
                     For i = 0 To K - 1
-                        For j = 0 To K - 1 : Main.Problem.XPrec.x(i, j) = A(0).mat.x(i, j) : Next j
+                        For j = 0 To K - 1 : Main.Problem.XPrec.x(i, j) = A(Main.MType.LAMBDA).mat.x(i, j) : Next j
                     Next i
                     covric = InverseMatrix(A(EntryModeWithLastChange).mat)
                     For i = 0 To K - 1
@@ -728,7 +728,7 @@ Partial Public Class PrecisionMatrix
                     Next i
                 Else
                     For i = 0 To K - 1
-                        For j = 0 To K - 1 : Main.Problem.XCov.x(i, j) = A(1).mat.x(i, j) : Next j
+                        For j = 0 To K - 1 : Main.Problem.XCov.x(i, j) = A(Main.MType.SIGMA).mat.x(i, j) : Next j
                     Next i
                     covric = InverseMatrix(A(EntryModeWithLastChange).mat)
                     For i = 0 To K - 1
@@ -764,7 +764,7 @@ Partial Public Class PrecisionMatrix
         lblAnd.Visible = Not IsDiagonalElement
         lblXVar2.Visible = Not IsDiagonalElement
         If IsDiagonalElement Then
-            If EntryMode = 1 Then
+            If EntryMode = Main.MType.SIGMA Then
                 lblPrecisionXVars.Text = "Variance of"
             Else
                 lblPrecisionXVars.Text = "Precision of"

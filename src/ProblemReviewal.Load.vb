@@ -87,7 +87,7 @@ Partial Public Class ProblemReviewal
 
 
         'if revisiting the problem, the next part is redundant
-        If FirstLoad Or ChangeParm = 3 Or ChangeParm = 0 Or ChangeParm = 2 Then
+        If FirstLoad Or ChangeParm = ChangeRegParm.HPDCriterion Or ChangeParm = ChangeRegParm.AnalysisBetaPriors Or ChangeParm = ChangeRegParm.DesignBetaPriors Then
             ' Rebuilt on first load and after changes to the analysis prior (0), design prior
             ' (2) or sample size criterion (3).
             PopulateScrollDownMenu()
@@ -100,10 +100,10 @@ Partial Public Class ProblemReviewal
         'initial settings for all parts of the review
         If FirstLoad Then
 
-            DefineDataTableColumns(1, dgMeansD, dgPrecD, dtMD, dtPD, True)
-            DefineDataTableColumns(0, dgMeansA, dgPrecA, dtMA, dtPA, True)
+            DefineDataTableColumns(PriorType.Design, dgMeansD, dgPrecD, dtMD, dtPD, True)
+            DefineDataTableColumns(PriorType.Analysis, dgMeansA, dgPrecA, dtMA, dtPA, True)
             If Problem.xIsMultivNormal Then
-                DefineDataTableColumns(2, dgMeansX, dgPrecX, dtMX, dtPX, True)
+                DefineDataTableColumns(PriorType.Preposterior, dgMeansX, dgPrecX, dtMX, dtPX, True)
             End If
 
             'priors
@@ -338,7 +338,7 @@ Partial Public Class ProblemReviewal
             End If
 
             'sample size
-            If FirstLoad Or ChangeParm = 3 Then
+            If FirstLoad Or ChangeParm = ChangeRegParm.HPDCriterion Then
                 If userSelection = PgmOption.SSizeDetermination Then
 
                     ' A criterion not listed here leaves hpdtext and outquantile empty, and
@@ -427,7 +427,7 @@ Partial Public Class ProblemReviewal
             End If
 
             'betas
-            If FirstLoad Or ChangeParm = 2 Then
+            If FirstLoad Or ChangeParm = ChangeRegParm.DesignBetaPriors Then
 
                 'design
                 If Problem.Linear Or Not Problem.DesignPrior.LogisticBetaPriorDefinedThroughInterval Then
@@ -471,7 +471,7 @@ Partial Public Class ProblemReviewal
 
                 ' Points MyPanel(2) at the design panel that matches the current prior form,
                 ' so ChangeFocus shows that one.
-                If ChangeParm = 2 Then
+                If ChangeParm = ChangeRegParm.DesignBetaPriors Then
                     If Problem.DesignPrior.LogisticBetaPriorDefinedThroughInterval Then
                         MyPanel(ChangeParm) = panelDesignBetaPriorsThroughIntervals
                         panelDesignBetaPriorsThroughIntervals.Visible = True
@@ -485,7 +485,7 @@ Partial Public Class ProblemReviewal
             End If
 
             'analysis
-            If (FirstLoad Or ChangeParm = 0 Or ChangeParm = 3) And Problem.MBL Then
+            If (FirstLoad Or ChangeParm = ChangeRegParm.AnalysisBetaPriors Or ChangeParm = ChangeRegParm.HPDCriterion) And Problem.MBL Then
                 ' The analysis prior is shown only when Problem.MBL is set. It is also
                 ' refreshed after a criterion change (ChangeParm 3).
                 If Problem.Linear Or Not Problem.AnalysisPrior.LogisticBetaPriorDefinedThroughInterval Then
@@ -522,7 +522,7 @@ Partial Public Class ProblemReviewal
                 End If
 
                 ' Points MyPanel(0) at the analysis panel that matches the current prior form.
-                If ChangeParm = 0 Then
+                If ChangeParm = ChangeRegParm.AnalysisBetaPriors Then
                     If Problem.AnalysisPrior.LogisticBetaPriorDefinedThroughInterval Then
                         MyPanel(ChangeParm) = panelAnalysisBetaPriorsThroughIntervals
                         panelAnalysisBetaPriorsThroughIntervals.Visible = True
@@ -535,7 +535,7 @@ Partial Public Class ProblemReviewal
                 End If
             End If
 
-            If (FirstLoad And userSelection = PgmOption.MySSizes) Or ChangeParm = 5 Then
+            If (FirstLoad And userSelection = PgmOption.MySSizes) Or ChangeParm = ChangeRegParm.SampleSizes Then
                 ' NList is space separated: "50 100 200" shows as "50, 100, 200". Each extra
                 ' space adds another ", ".
                 lblForMySSizes.Text = "for sample size(s): " + Regex.Replace(Problem.NList, " ", ", ")
@@ -543,7 +543,7 @@ Partial Public Class ProblemReviewal
 
             ' Centering values are listed only when X is not multivariate normal, and only for
             ' continuous variables.
-            If (FirstLoad And Not Problem.xIsMultivNormal) Or ChangeParm = 1 Then
+            If (FirstLoad And Not Problem.xIsMultivNormal) Or ChangeParm = ChangeRegParm.XMeans Then
                 lbContvars.Items.Clear()
                 For i = 0 To Problem.nXVars - 1
                     If Problem.XVar(i).IsCont Then
@@ -568,7 +568,7 @@ Partial Public Class ProblemReviewal
             End If
         End If
 
-        If FirstLoad Or ChangeParm = 9 Then
+        If FirstLoad Or ChangeParm = ChangeRegParm.MCMCChainLength Then
 
             lblGibbs.Text = CStr(Problem.Gibbs) + " iterations will be monitored after a" + _
                 " burn-in of " + CType(Problem.BurnIn, String) + " iterations"
@@ -601,14 +601,14 @@ Partial Public Class ProblemReviewal
         Handles Change1.Click
         ' Setting DialogResult closes the modal form. Code 9 makes the next Load refresh the
         ' MCMC and search settings.
-        ChangeParm = 9
+        ChangeParm = ChangeRegParm.MCMCChainLength
         Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub btnChangeDesignPrior_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles btnChangeDesignPrior.Click, btnChangeDesignPriorThroughIntervals.Click
         ' revisits the prior distributions for beta and sigma (ReviewPriorsB)
-        ChangeParm = 2
+        ChangeParm = ChangeRegParm.DesignBetaPriors
         ' Code 2 also makes the next Load rebuild the menu and the beta prior panels.
         Me.DialogResult = DialogResult.OK
     End Sub

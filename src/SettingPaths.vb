@@ -70,7 +70,7 @@ Public Class SettingPaths
             item = System.IO.Path.GetExtension(mystring0).ToLower
             If item = ".lnk" Then
                 Dim message As String
-                message = "Sorry, shortcuts are not allowed." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Please drag-and-drop the relevant .exe file onto button or click it to browse to .exe file."
+                message = "Sorry, shortcuts are not allowed." & vbCrLf & vbCrLf & "Please drag-and-drop the relevant .exe file onto button or click it to browse to .exe file."
                 MsgBox(message, MsgBoxStyle.Exclamation, "Shortcuts not allowed")
             ElseIf System.IO.Path.GetFileName(mystring0).ToLower = "r.exe" Then
                 R.Text = mystring0
@@ -97,7 +97,7 @@ Public Class SettingPaths
             item = System.IO.Path.GetExtension(mystring0).ToLower
             If item = ".lnk" Then
                 Dim message As String
-                message = "Sorry, shortcuts are not allowed." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Please drag-and-drop the relevant .exe file onto button or click it to browse to .exe file."
+                message = "Sorry, shortcuts are not allowed." & vbCrLf & vbCrLf & "Please drag-and-drop the relevant .exe file onto button or click it to browse to .exe file."
                 MsgBox(message, MsgBoxStyle.Exclamation, "Shortcuts not allowed")
             Else
                 Dim f As Regex

@@ -80,7 +80,7 @@ Public Class XVarnames
             ' replaced when a later one is blank.
             s = CleanString(CType(dtXVarnames.Rows(VarIndex).Item(1), String))
             If s.Length = 0 Then
-                Valid = 0
+                Valid = False
                 xVarnameError = "Please provide a variable name for EACH variable."
                 Exit For
             Else
