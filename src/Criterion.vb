@@ -123,8 +123,8 @@ Partial Public Class Criterion
             cbMonitoredParm.SelectedIndex = 0
 
             If RevisitingProblem Then
-                hpdlen.Text = CStr(Problem.hpdlen)
-                hpdcovg.Text = CStr(Problem.hpdcovg)
+                hpdlen.Text = Problem.hpdlen
+                hpdcovg.Text = Problem.hpdcovg
 
                 ' Substring match, since a stored criterion may carry the "MBL" prefix.
                 If System.Text.RegularExpressions.Regex.IsMatch(Problem.Criterion, "MWOC") Then

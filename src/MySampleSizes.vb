@@ -18,7 +18,7 @@ Public Class MySampleSizes
 
 
     Private Sub Ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ok.Click
-        Dim allOk As Boolean = True, value As Double, numerical_entry As String, Type As String
+        Dim allOk As Boolean = True, value As Double, numerical_entry As String
         Dim InfOutQtile As Boolean
         Dim DisplayForbiddenCommaMsg As Boolean = False
         Dim ErrMsg As String = String.Empty
@@ -46,8 +46,7 @@ Public Class MySampleSizes
             End If
         Else
             allOk = False
-            Type = CStr(IIf(CovgIsFixed, "coverage", "length"))
-            ErrMsg = "Fixed HPD " & Type & " must be numeric."
+            ErrMsg = "Fixed HPD " & CStr(IIf(CovgIsFixed, "coverage", "length")) & " must be numeric."
         End If
 
         ' The percentage is checked only when a percentile criterion is selected, and only if the
@@ -432,7 +431,7 @@ Public Class MySampleSizes
                     ElseIf CDbl(x) = -1 Then
                         LinCombText += "-b(" + Problem.XVar(j).name + ")"
                     Else
-                        LinCombText += CStr(x) + "*b(" + Problem.XVar(j).name + ")"
+                        LinCombText += x + "*b(" + Problem.XVar(j).name + ")"
                     End If
                 End If
             Next

@@ -526,8 +526,7 @@ Partial Public Class PrecisionMatrix
 
                 If Main.nCandidatePriorThroughIntervals > 0 Then
                     For i = 0 To Main.nCandidatePriorThroughIntervals - 1
-                        Dim prior As String = Main.CandidateLogitPrior(i).lbl
-                        lbPreviousLogitIntervals.Items.Add(prior)
+                        lbPreviousLogitIntervals.Items.Add(Main.CandidateLogitPrior(i).lbl)
                     Next i
                 End If
 
@@ -1163,7 +1162,6 @@ Partial Public Class PrecisionMatrix
 
         Dim xnames(Main.Problem.nXVars - 1) As String
         Dim xnameIsMember(Main.Problem.nXVars - 1) As Integer
-        Dim MatchingVariableNames As Boolean
 
 
         Dim InterceptIncludedInModel As Boolean = IIf(Topic = Main.PriorType.Preposterior, False, ModelWithIntercept)
@@ -1199,9 +1197,7 @@ Partial Public Class PrecisionMatrix
 
                     'check 1: that the distributions on X is has as many variables as current problem
 
-                    MatchingVariableNames = Main.MatchingVariableNames(xnames)
-
-                    If MatchingVariableNames Then
+                    If Main.MatchingVariableNames(xnames) Then
 
                         'read ok:
                         'assign values
@@ -2082,7 +2078,7 @@ Partial Public Class PrecisionMatrix
 
         Dim i As Integer
         Dim lbln As Integer = lbPreviousLogitIntervals.SelectedIndex
-        Dim lowerlimit, upperlimit, txt As String
+        Dim lowerlimit, upperlimit As String
         Dim dp As Main.RegressionParmsPriorStructure
 
         If Topic = Main.PriorType.Design Then
@@ -2100,9 +2096,8 @@ Partial Public Class PrecisionMatrix
         For i = 1 To Main.Problem.nXVars
             lowerlimit = Main.CandidateLogitPrior(lbln).lower(i)
             upperlimit = Main.CandidateLogitPrior(lbln).upper(i)
-            txt = "exp(b(" & Main.Problem.XVar(i - 1).name & ")) from " _
-                & lowerlimit & " to " & upperlimit
-            OddsRatioSummary.Items.Add(txt)
+            OddsRatioSummary.Items.Add("exp(b(" & Main.Problem.XVar(i - 1).name & ")) from " _
+                & lowerlimit & " to " & upperlimit)
             ' The chosen set also replaces the working intervals that
             ' btnOkThroughOddsRatioIntervals validates.
             dp.LogisticBetaPriorInterval(i - 1).LowerLimit = lowerlimit
@@ -2153,18 +2148,15 @@ Partial Public Class PrecisionMatrix
                     Scale = System.Text.RegularExpressions.Regex.Replace(LineInput(1).Trim, "\s+", " ")
                     'check that all use same variable names
                     'and assign relationship index
-                    Dim MatchingVariableNames As Boolean
                     ' The names are read even when the record will not be kept, so the next read
                     ' starts on a label line.
                     For j = 1 To Main.Problem.nXVars
                         xnames(j - 1) = LineInput(1)
                     Next j
 
-                    MatchingVariableNames = Main.MatchingVariableNames(xnames)
-
                     'check 1: that the distributions on X is has as many variables as current problem
 
-                    If MatchingVariableNames And countPrevious < Main.max.nprevious Then
+                    If Main.MatchingVariableNames(xnames) And countPrevious < Main.max.nprevious Then
                         ' Records past Main.max.nprevious are dropped, since the arrays were sized
                         ' for that many at load.
                         PreviousDistrns.Items.Add(lbl)

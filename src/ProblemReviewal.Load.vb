@@ -556,8 +556,8 @@ Partial Public Class ProblemReviewal
             htmlOut.Text = Problem.OutputFile
             nListInPosteriorApproxValidation.Text = Problem.NList
             PlotOutputFile.Text = Problem.PlotOutputFile
-            PosteriorApproxValidationNote.Text = "over a randomly selected set of " + CType(Problem.PosteriorApproxXSize, String) + " possible outcomes." + vbCrLf + _
-                "Approximating normal densities will be overimposed on histograms (" + Problem.PosteriorApproxMFRow + " x " + CType(Problem.PosteriorApproxMFCol, String) + " plots per page) and saved to output file"
+            PosteriorApproxValidationNote.Text = "over a randomly selected set of " + Problem.PosteriorApproxXSize + " possible outcomes." + vbCrLf + _
+                "Approximating normal densities will be overimposed on histograms (" + Problem.PosteriorApproxMFRow + " x " + Problem.PosteriorApproxMFCol + " plots per page) and saved to output file"
 
             ' A negative MonitoredParm names a derived parameter; otherwise it is an index
             ' into XVar.

@@ -133,10 +133,9 @@ Partial Public Class ScriptsList
 
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
 
-        Dim i, j, kup As Integer
+        Dim i, j As Integer
         Dim swap As String
         Dim lbl(nScripts - 1) As String
-        Dim comp As Integer 'holds result of alphanumeric comparison of labels
 
         If SortKey = 0 Then Exit Sub
         MenuItem3.Checked = False
@@ -150,10 +149,8 @@ Partial Public Class ScriptsList
         Next
 
         For i = 0 To nScripts - 2   'lower-cased script labels are bubble order sorted alpha-numerically
-            kup = i + 1
-            For j = kup To nScripts - 1
-                comp = StringsAlphaNumComparison(lbl(i), lbl(j))
-                If comp > 0 Then
+            For j = i + 1 To nScripts - 1
+                If StringsAlphaNumComparison(lbl(i), lbl(j)) > 0 Then
                     swap = lbl(i)
                     lbl(i) = lbl(j)
                     lbl(j) = swap
@@ -237,7 +234,6 @@ denext:
         Dim ns, nSelected, overwrite As Integer
         Dim msge As String
         Dim response As MsgBoxResult
-        Dim confirm As Boolean
 
         overwrite = 0
         SuccessfulOutputfileLocationConfirmation = True
@@ -251,8 +247,7 @@ denext:
             If script(scriptindex(ns)).IsForPosteriorApproxValidation Then Continue For
             ' Skips scripts with no existing output file, posterior validation scripts, and files
             ' for which IsTemplate returns True.
-            confirm = IsTemplate(script(scriptindex(ns)).HtmlOutfile)
-            If confirm Then Continue For
+            If IsTemplate(script(scriptindex(ns)).HtmlOutfile) Then Continue For
             script(scriptindex(ns)).AskOverwritePermission = True
             overwrite += 1
         Next
