@@ -62,14 +62,14 @@ Public Class MeasurementError
             ReDim VariableKnownExactly(Problem.nXVars - 1)
             If RevisitingProblem Then
                 j = 0
-                Dim firstFlagged As Boolean = False
+                Dim anyFlagged As Boolean = False
                 For i = 0 To Problem.nXVars - 1
                     VariableKnownExactly(i) = Not (Problem.XVar(i).WithMeasurementError)
                     If Problem.XVar(i).IsCont Then
                         If Not VariableKnownExactly(i) Then
                             ua(j) = Problem.XVar(i).LowerLimit
                             ub(j) = Problem.XVar(i).UpperLimit
-                            firstFlagged = True
+                            anyFlagged = True
                         End If
                         ' j advances for every continuous variable, not just flagged ones, so
                         ' ua(j) and ub(j) stay aligned with list positions.
@@ -78,7 +78,7 @@ Public Class MeasurementError
                 Next i
                 VariablesList.SetSelected(0, True)
 
-                If firstFlagged Then
+                If anyFlagged Then
                     Me.gbME.Visible = True
                     If (Problem.xIsMultivNormal) Then
                         If (Problem.ClassicalME) Then Me.rbClassical.Checked = True Else Me.rbBerkson.Checked = True

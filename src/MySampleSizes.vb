@@ -52,17 +52,17 @@ Public Class MySampleSizes
         ' The percentage is checked only when a percentile criterion is selected, and only if the
         ' target already passed.
         If allOk And InfOutQtile Then
-            Dim MedianFixedOrWorstCase As String
+            Dim WorstCaseQuantity As String
             If WorstCovg.Checked Then
                 numerical_entry = WorstCovgGamma.Text
-                MedianFixedOrWorstCase = "coverage"
+                WorstCaseQuantity = "coverage"
             Else
                 numerical_entry = WorstLenGamma.Text
-                MedianFixedOrWorstCase = "length"
+                WorstCaseQuantity = "length"
             End If
             If Not IsNumeric(numerical_entry) Then
                 allOk = False
-                ErrMsg = "Worst-" & MedianFixedOrWorstCase & " percentage must be numeric."
+                ErrMsg = "Worst-" & WorstCaseQuantity & " percentage must be numeric."
             Else
                 If ForbiddenDecimalCharacter(numerical_entry, "") Then
                     DisplayForbiddenCommaMsg = True
@@ -71,7 +71,7 @@ Public Class MySampleSizes
                     value = CDbl(numerical_entry)
                     If value <= 0 Or value >= 100 Then
                         allOk = False
-                        ErrMsg = "Worst-" & MedianFixedOrWorstCase & " percentage must lie between 0 and 100."
+                        ErrMsg = "Worst-" & WorstCaseQuantity & " percentage must lie between 0 and 100."
                     End If
                     ' A value of 1 or less is rejected once with a warning. PcntWarned makes the
                     ' next click accept it, e.g. 0.5 is refused, then taken as 0.5% on the second

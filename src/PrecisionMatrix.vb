@@ -557,9 +557,9 @@ Partial Public Class PrecisionMatrix
         Dim i As Integer
         Dim j As Integer
         Dim nMatrixCells As Integer = K * (K + 1) / 2
-        Dim prec, covric As MatrixStructure
+        Dim prec, inverse As MatrixStructure
         Dim AnyCommaInNumericEntry As Boolean = False
-        Dim AnyEmptyCellsExceptCells_above_diagonal As Boolean = False
+        Dim AnyEmptyMatrixCell As Boolean = False
 
         ' Moving the current cell commits the pending edit and mirrors the last edited cell across
         ' the diagonal before the table is read.
@@ -579,15 +579,15 @@ Partial Public Class PrecisionMatrix
             For i = 0 To dtPrec.Rows.Count - 1
                 For j = 1 To dtPrec.Columns.Count - 1
                     If IsDBNull(dtPrec.Rows(i)(j)) Then
-                        AnyEmptyCellsExceptCells_above_diagonal = True
+                        AnyEmptyMatrixCell = True
                         Exit For
                     End If
                 Next j
-                If AnyEmptyCellsExceptCells_above_diagonal Then Exit For
+                If AnyEmptyMatrixCell Then Exit For
             Next i
         End If
 
-        If AnyEmptyCellsExceptCells_above_diagonal = True Then
+        If AnyEmptyMatrixCell = True Then
             PriorDetails = "One or more cells of " & MatrixType(EntryMode) & " matrix was left empty."
             ValidatePrior = False
         End If
@@ -652,19 +652,19 @@ Partial Public Class PrecisionMatrix
                 End If
                 ' The matrix that was not entered is the inverse of the one that was. For example,
                 ' covariance diag(4, 0.25) gives precision diag(0.25, 4).
-                covric = InverseMatrix(A(EntryModeWithLastChange).mat)
+                inverse = InverseMatrix(A(EntryModeWithLastChange).mat)
                 If EntryModeWithLastChange = Main.MType.SIGMA Then
                     Main.Problem.DesignPrior.PriorPrecisionMatrix.dimension = K
                     For i = 0 To K - 1
                         For j = 0 To K - 1
-                            Main.Problem.DesignPrior.PriorPrecisionMatrix.x(i, j) = covric.x(i, j)
+                            Main.Problem.DesignPrior.PriorPrecisionMatrix.x(i, j) = inverse.x(i, j)
                         Next j
                     Next i
                 Else
                     Main.Problem.DesignPrior.PriorCovarianceMatrix.dimension = K
                     For i = 0 To K - 1
                         For j = 0 To K - 1
-                            Main.Problem.DesignPrior.PriorCovarianceMatrix.x(i, j) = covric.x(i, j)
+                            Main.Problem.DesignPrior.PriorCovarianceMatrix.x(i, j) = inverse.x(i, j)
                         Next j
                     Next i
                 End If
@@ -692,19 +692,19 @@ Partial Public Class PrecisionMatrix
                     Next i
                     Main.Problem.AnalysisPrior.PriorCovarianceMatrix.dimension = K
                 End If
-                covric = InverseMatrix(A(EntryModeWithLastChange).mat)
+                inverse = InverseMatrix(A(EntryModeWithLastChange).mat)
                 If EntryModeWithLastChange = Main.MType.SIGMA Then
                     Main.Problem.AnalysisPrior.PriorPrecisionMatrix.dimension = K
                     For i = 0 To K - 1
                         For j = 0 To K - 1
-                            Main.Problem.AnalysisPrior.PriorPrecisionMatrix.x(i, j) = covric.x(i, j)
+                            Main.Problem.AnalysisPrior.PriorPrecisionMatrix.x(i, j) = inverse.x(i, j)
                         Next j
                     Next i
                 Else
                     Main.Problem.AnalysisPrior.PriorCovarianceMatrix.dimension = K
                     For i = 0 To K - 1
                         For j = 0 To K - 1
-                            Main.Problem.AnalysisPrior.PriorCovarianceMatrix.x(i, j) = covric.x(i, j)
+                            Main.Problem.AnalysisPrior.PriorCovarianceMatrix.x(i, j) = inverse.x(i, j)
                         Next j
                     Next i
                 End If
@@ -721,17 +721,17 @@ Partial Public Class PrecisionMatrix
                     For i = 0 To K - 1
                         For j = 0 To K - 1 : Main.Problem.XPrec.x(i, j) = A(Main.MType.LAMBDA).mat.x(i, j) : Next j
                     Next i
-                    covric = InverseMatrix(A(EntryModeWithLastChange).mat)
+                    inverse = InverseMatrix(A(EntryModeWithLastChange).mat)
                     For i = 0 To K - 1
-                        For j = 0 To K - 1 : Main.Problem.XCov.x(i, j) = covric.x(i, j) : Next j
+                        For j = 0 To K - 1 : Main.Problem.XCov.x(i, j) = inverse.x(i, j) : Next j
                     Next i
                 Else
                     For i = 0 To K - 1
                         For j = 0 To K - 1 : Main.Problem.XCov.x(i, j) = A(Main.MType.SIGMA).mat.x(i, j) : Next j
                     Next i
-                    covric = InverseMatrix(A(EntryModeWithLastChange).mat)
+                    inverse = InverseMatrix(A(EntryModeWithLastChange).mat)
                     For i = 0 To K - 1
-                        For j = 0 To K - 1 : Main.Problem.XPrec.x(i, j) = covric.x(i, j) : Next j
+                        For j = 0 To K - 1 : Main.Problem.XPrec.x(i, j) = inverse.x(i, j) : Next j
                     Next i
                 End If
             End If
@@ -1161,7 +1161,7 @@ Partial Public Class PrecisionMatrix
         Dim countPrevious As Integer = 0
 
         Dim xnames(Main.Problem.nXVars - 1) As String
-        Dim xnameIsMember(Main.Problem.nXVars - 1) As Integer
+        Dim xnameIndex(Main.Problem.nXVars - 1) As Integer
 
 
         Dim InterceptIncludedInModel As Boolean = IIf(Topic = Main.PriorType.Preposterior, False, ModelWithIntercept)
@@ -1207,11 +1207,11 @@ Partial Public Class PrecisionMatrix
                         PreviousMoments(countPrevious).scale = Scale
 
 
-                        xnameIsMember = VarnamesIndices(xnames)
+                        xnameIndex = VarnamesIndices(xnames)
                         'assign index correspondance 
                         'between PreviousDistmr index and Main.Problem.varname
                         For j = 0 To Main.Problem.nXVars - 1
-                            PreviousMatchingVarnameIndex(countPrevious, j) = xnameIsMember(j)
+                            PreviousMatchingVarnameIndex(countPrevious, j) = xnameIndex(j)
                         Next j
                         PreviousDistrns.Items.Add(Distrnlabel)
                         countPrevious += 1
@@ -1248,7 +1248,7 @@ Partial Public Class PrecisionMatrix
         Dim i, j As Integer
         Dim kIndex, ck As Integer
         Dim offset, varindexI, varindexJ As Integer
-        Dim linecount As Integer
+        Dim scaleIndex As Integer
         Dim lamcomponentsAr(nMatrixCells - 1) As String
         Dim means(n - 1) As String
         Dim CurrentLambdaEntryMode As Integer = EntryMode
@@ -1273,15 +1273,15 @@ Partial Public Class PrecisionMatrix
 
 
         'lambda
-        linecount = -1
+        scaleIndex = -1
         lamcomponentsAr = MySplit(PreviousMoments(previousDistrnsRowIndex).scale)
         ' The scale string lists the upper triangle row by row, K(K+1)/2 values. For K = 3 the
         ' order is (0,0), (0,1), (0,2), (1,1), (1,2), (2,2).
         For i = 0 To K - 1
             For j = i To K - 1
-                linecount += 1
-                priorEntries(i, j) = lamcomponentsAr(linecount)
-                priorEntries(j, i) = lamcomponentsAr(linecount)
+                scaleIndex += 1
+                priorEntries(i, j) = lamcomponentsAr(scaleIndex)
+                priorEntries(j, i) = lamcomponentsAr(scaleIndex)
             Next j
         Next i
         'diagonal
@@ -1460,23 +1460,23 @@ Partial Public Class PrecisionMatrix
         UnselectDGPrecCurrentCell()
         AdaptMenuItems()
         Dim RowsInteger As Integer
-        Dim RowsEntries As Integer
-        Dim RowsNoEntries As Integer
+        Dim FilledCells As Integer
+        Dim EmptyCells As Integer
         Dim i, j As Integer
         ' Counts empty and filled cells, and stops once both kinds have been seen.
         For i = 0 To dtPrec.Rows.Count - 1
             For j = 1 To dtPrec.Columns.Count - 1
                 If IsDBNull(dtPrec.Rows(i)(j)) Then
-                    RowsNoEntries += 1
+                    EmptyCells += 1
                 Else
-                    RowsEntries += 1
+                    FilledCells += 1
                 End If
             Next
-            If RowsNoEntries > 0 And RowsEntries > 0 Then Exit For
+            If EmptyCells > 0 And FilledCells > 0 Then Exit For
         Next
         ' Inversion needs a full grid, and switching is allowed only from an empty one.
-        mnuInvertMatrix.Enabled = RowsNoEntries = 0
-        mnuSwitchMatrix.Enabled = RowsEntries = 0
+        mnuInvertMatrix.Enabled = EmptyCells = 0
+        mnuSwitchMatrix.Enabled = FilledCells = 0
     End Sub
 
     ''' <summary>
@@ -1530,7 +1530,7 @@ Partial Public Class PrecisionMatrix
     Private Sub mnuInvertMatrix_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuInvertMatrix.Click
         Dim entriesCheck As Boolean
         Dim errMsg As String = String.Empty
-        Dim covric As MatrixStructure
+        Dim inverse As MatrixStructure
         Dim ErrMsgTitle As String = "Invalid entry"
         Dim i, j As Integer
 
@@ -1550,8 +1550,8 @@ Partial Public Class PrecisionMatrix
             If entriesCheck Then
                 entriesCheck = IsPositiveDefinite(A(EntryMode).mat)
                 If entriesCheck Then
-                    covric = InverseMatrix(A(EntryMode).mat)
-                    If covric.dimension < 0 Then
+                    inverse = InverseMatrix(A(EntryMode).mat)
+                    If inverse.dimension < 0 Then
                         errMsg = MatrixType(EntryMode) & " matrix is not invertible"
                         ErrMsgTitle = "Error"
                         entriesCheck = False
@@ -1572,9 +1572,9 @@ Partial Public Class PrecisionMatrix
 
                 ' The inverse goes into the other slot, which then becomes the displayed mode.
                 EntryMode = TargetMode
-                For i = 0 To covric.dimension - 1
-                    For j = 0 To covric.dimension - 1
-                        A(EntryMode).mat.x(i, j) = covric.x(i, j)
+                For i = 0 To inverse.dimension - 1
+                    For j = 0 To inverse.dimension - 1
+                        A(EntryMode).mat.x(i, j) = inverse.x(i, j)
                     Next j
                 Next
                 A(EntryMode).Defined = True
@@ -1653,7 +1653,7 @@ Partial Public Class PrecisionMatrix
     ''' </summary>
     Private Sub dgPrec_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgPrec.CurrentCellChanged
         Dim NewCell As PreviousCellStructure
-        Dim CellOutOfUpperTriangle As Boolean
+        Dim CellInUpperTriangle As Boolean
         If Not SpecialPermission Then
             ' This must run before PreviousCell is replaced below, or the last edit would not be
             ' mirrored.
@@ -1672,8 +1672,8 @@ Partial Public Class PrecisionMatrix
             Else
                 ' Matrix column col - 1 is to the right of the diagonal. For example, row 0 and
                 ' column 2 is matrix (0,1).
-                CellOutOfUpperTriangle = (NewCell.col - NewCell.row > 1)
-                If CellOutOfUpperTriangle And Not UpperTriangularEditable Then
+                CellInUpperTriangle = (NewCell.col - NewCell.row > 1)
+                If CellInUpperTriangle And Not UpperTriangularEditable Then
                     If NewCell.row = LastClicked.dgPrec.row And NewCell.col = LastClicked.dgPrec.col Then
                         ' A click or vertical move into the upper triangle lands on the transposed
                         ' lower cell. For example, row 0 and column 2 goes to row 1 and column 1.
@@ -2125,7 +2125,7 @@ Partial Public Class PrecisionMatrix
         Dim IsCov As Boolean
         Dim Scale As String
         Dim xnames(Main.Problem.nXVars - 1) As String
-        Dim xnameIsMember(Main.Problem.nXVars - 1) As Integer
+        Dim xnameIndex(Main.Problem.nXVars - 1) As Integer
         Dim countPrevious As Integer = 0
 
 
@@ -2168,13 +2168,13 @@ Partial Public Class PrecisionMatrix
                         PreviousMoments(countPrevious).scale = Scale
 
 
-                        xnameIsMember = VarnamesIndices(xnames)
+                        xnameIndex = VarnamesIndices(xnames)
 
                         'assign index correspondance 
                         'between PreviousDistmr index and Main.Problem.varname
 
                         For j = 0 To Main.Problem.nXVars - 1
-                            PreviousMatchingVarnameIndex(countPrevious, j) = xnameIsMember(j)
+                            PreviousMatchingVarnameIndex(countPrevious, j) = xnameIndex(j)
 
                         Next j
                         countPrevious += 1

@@ -25,7 +25,7 @@ Partial Public Class ProblemReviewal
         ' Populates Review form with corresp. labels/textboxes values
         Dim i As Integer
         Dim j As Integer
-        Dim XMeans As MatrixStructure
+        Dim XMatrix As MatrixStructure
 
         Dim outcome As String
 
@@ -254,9 +254,9 @@ Partial Public Class ProblemReviewal
                         End If
 
                         If Problem.XCovMatrixDefinedThroughCovariance Then
-                            XMeans = Problem.XCov
+                            XMatrix = Problem.XCov
                         Else
-                            XMeans = Problem.XPrec
+                            XMatrix = Problem.XPrec
                         End If
                     End If
                 End If

@@ -87,9 +87,9 @@ Partial Public Class ProblemReviewal
     Private Sub outputFileLocation_change(ByVal sender As Object, ByVal e As EventArgs) Handles lbloutfile.TextChanged
         ' The flag is true when the label is empty or still shows the placeholder; Ok and Register
         ' then stay disabled. The placeholder must match the label's initial text exactly.
-        Dim outfileDefined As Boolean = lbloutfile.Text.Length = 0 Or lbloutfile.Text = "(to be specified)"
-        Ok.Enabled = Not outfileDefined
-        Register.Enabled = Not outfileDefined
+        Dim outfileUndefined As Boolean = lbloutfile.Text.Length = 0 Or lbloutfile.Text = "(to be specified)"
+        Ok.Enabled = Not outfileUndefined
+        Register.Enabled = Not outfileUndefined
     End Sub
 
     Private Sub ViewInstructions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem4.Click

@@ -60,20 +60,20 @@ Public Class SettingPaths
         ' Paste the data into the Label.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             Dim myFiles() As String
-            Dim mystring0 As String
-            Dim item As String
+            Dim droppedFile As String
+            Dim extension As String
 
             ' Assign the files to an array.
             myFiles = e.Data.GetData(DataFormats.FileDrop)
 
-            mystring0 = myFiles(0)
-            item = System.IO.Path.GetExtension(mystring0).ToLower
-            If item = ".lnk" Then
+            droppedFile = myFiles(0)
+            extension = System.IO.Path.GetExtension(droppedFile).ToLower
+            If extension = ".lnk" Then
                 Dim message As String
                 message = "Sorry, shortcuts are not allowed." & vbCrLf & vbCrLf & "Please drag-and-drop the relevant .exe file onto button or click it to browse to .exe file."
                 MsgBox(message, MsgBoxStyle.Exclamation, "Shortcuts not allowed")
-            ElseIf System.IO.Path.GetFileName(mystring0).ToLower = "r.exe" Then
-                R.Text = mystring0
+            ElseIf System.IO.Path.GetFileName(droppedFile).ToLower = "r.exe" Then
+                R.Text = droppedFile
 
 
             End If
@@ -87,15 +87,15 @@ Public Class SettingPaths
         ' Paste the data into the Label.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             Dim myFiles() As String
-            Dim mystring0 As String
-            Dim item As String
+            Dim droppedFile As String
+            Dim extension As String
 
             ' Assign the files to an array.
             myFiles = e.Data.GetData(DataFormats.FileDrop)
 
-            mystring0 = myFiles(0)
-            item = System.IO.Path.GetExtension(mystring0).ToLower
-            If item = ".lnk" Then
+            droppedFile = myFiles(0)
+            extension = System.IO.Path.GetExtension(droppedFile).ToLower
+            If extension = ".lnk" Then
                 Dim message As String
                 message = "Sorry, shortcuts are not allowed." & vbCrLf & vbCrLf & "Please drag-and-drop the relevant .exe file onto button or click it to browse to .exe file."
                 MsgBox(message, MsgBoxStyle.Exclamation, "Shortcuts not allowed")
@@ -104,9 +104,9 @@ Public Class SettingPaths
                 Dim match As Match
 
                 f = New Regex("winbugs[^\\/]*\.exe$", RegexOptions.IgnoreCase)
-                match = f.Match(mystring0)
+                match = f.Match(droppedFile)
                 If match.Success Then
-                    WinBugs.Text = mystring0
+                    WinBugs.Text = droppedFile
                 End If
 
 

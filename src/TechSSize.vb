@@ -9,7 +9,7 @@ Public Class TechSSize
     Public AlreadyHiddenSaveSettings As Boolean = False
     Public WidthIncrease As Integer, EnlargedWidth As Integer = 816
     Private Sub Compute_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Compute.Click
-        Dim ValidForm As Boolean = True, ValueStr As String = String.Empty, ValueInt As Integer, ForbiddenCharacter As Boolean
+        Dim ValidForm As Boolean = True, ErrMsg As String = String.Empty, ValueInt As Integer, ForbiddenCharacter As Boolean
         '----------------------------------------------------------------------------
         '   Data validation
         '----------------------------------------------------------------------------
@@ -29,10 +29,10 @@ Public Class TechSSize
                     End If
                 Else : ValidForm = False
                 End If
-                ' ValueStr is set after every check, even a passing one. Later blocks are
+                ' ErrMsg is set after every check, even a passing one. Later blocks are
                 ' skipped once ValidForm is False, so the message left behind belongs to the
                 ' first field that failed.
-                ValueStr = "Sample Size " & lbln0.Text & " must be a positive integer."
+                ErrMsg = "Sample Size " & lbln0.Text & " must be a positive integer."
             End If
             If ValidForm Then
                 If IsIntegerStr(maxss.Text) Then
@@ -45,7 +45,7 @@ Public Class TechSSize
                     End If
                 Else : ValidForm = False
                 End If
-                ValueStr = "Sample Size " & lblmaxss.Text & " must be a positive integer."
+                ErrMsg = "Sample Size " & lblmaxss.Text & " must be a positive integer."
             End If
 
             If ValidForm Then
@@ -59,7 +59,7 @@ Public Class TechSSize
                     End If
                 Else : ValidForm = False
                 End If
-                ValueStr = lblInitialStep.Text & " must be a positive integer."
+                ErrMsg = lblInitialStep.Text & " must be a positive integer."
             End If
         End If
         If ValidForm Then
@@ -73,7 +73,7 @@ Public Class TechSSize
                 End If
             Else : ValidForm = False
             End If
-            ValueStr = "MCMC " & lblgibbs.Text & " must be a positive integer."
+            ErrMsg = "MCMC " & lblgibbs.Text & " must be a positive integer."
         End If
         If ValidForm Then
             If IsIntegerStr(WBMemoryClear.Text) Then
@@ -86,7 +86,7 @@ Public Class TechSSize
                 End If
             Else : ValidForm = False
             End If
-            ValueStr = lblWBMEMORYCLEAR.Text & " must be a positive integer."
+            ErrMsg = lblWBMEMORYCLEAR.Text & " must be a positive integer."
         End If
         If ValidForm Then
             If IsIntegerStr(XSize.Text) Then
@@ -101,7 +101,7 @@ Public Class TechSSize
                 End If
             Else : ValidForm = False
             End If
-            ValueStr = "MCMC " & lblxsize.Text & " must be a positive integer."
+            ErrMsg = "MCMC " & lblxsize.Text & " must be a positive integer."
         End If
         If ValidForm Then
             If IsIntegerStr(BurnIn.Text) Then
@@ -114,7 +114,7 @@ Public Class TechSSize
                 End If
             Else : ValidForm = False
             End If
-            ValueStr = "MCMC " & lblBurnIn.Text & " must be a non-negative integer (at least " & CStr(MinBurnIn) & ")."
+            ErrMsg = "MCMC " & lblBurnIn.Text & " must be a non-negative integer (at least " & CStr(MinBurnIn) & ")."
         End If
         If ValidForm Then
             If IsIntegerStr(NLower.Text) Then
@@ -127,7 +127,7 @@ Public Class TechSSize
                 End If
             Else : ValidForm = False
             End If
-            ValueStr = "Lowest sample size to estimate must be a non-negative integer."
+            ErrMsg = "Lowest sample size to estimate must be a non-negative integer."
         End If
 
         If ValidForm Then
@@ -149,7 +149,7 @@ Public Class TechSSize
             ' returns OK. On failure the dialog stays open.
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
-        Else : PopUpErrorMsg(ForbiddenCharacter, ValueStr, "Invalid entry", True)
+        Else : PopUpErrorMsg(ForbiddenCharacter, ErrMsg, "Invalid entry", True)
         End If
     End Sub
 

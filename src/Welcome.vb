@@ -72,9 +72,9 @@ Public Class Welcome
         ' An incomplete file is refused here. If it is complete but File2ResumeIsOk is false,
         ' nothing happens and this form stays open.
         If Not Problem.Complete Then
-            Dim response As String = _
+            Dim msg As String = _
             "Calculations involved in " & FileName & " are not complete. Please resume before running Posterior Approximation Validation Check."
-            MsgBox(response, , "Invalid  file")
+            MsgBox(msg, , "Invalid  file")
         ElseIf File2ResumeIsOk Then
             Problem.OutputFile = FileName
             userSelection = PgmOption.ValidatePosteriorApproximation
@@ -94,8 +94,8 @@ Public Class Welcome
         ' case.
         Dim extension As String = Path.GetExtension(OpenFileDialog1.FileName).ToLower
         If extension <> ".html" Then
-            Dim response As String = Pkg.name & " output file extension must be .html."
-            MsgBox(response, , "Invalid  file type")
+            Dim msg As String = Pkg.name & " output file extension must be .html."
+            MsgBox(msg, , "Invalid  file type")
         Else
             Problem.Out2Resume = OpenFileDialog1.FileName
             ReadPreviousOutputFile(Problem.Out2Resume, False)
@@ -110,8 +110,8 @@ Public Class Welcome
                     DialogResult = DialogResult.OK
                 End If
             Else
-                Dim response As String = "Not a " & Pkg.name & " output file; sorry."
-                MsgBox(response, , "Invalid  file")
+                Dim msg As String = "Not a " & Pkg.name & " output file; sorry."
+                MsgBox(msg, , "Invalid  file")
             End If
         End If
     End Sub
