@@ -6,7 +6,7 @@ Partial Public Class ScriptsList
     ''' <summary>
     ''' 1 means entry date and 0 means alphabetical. It also indexes ScriptsOrder.
     ''' </summary>
-    Dim SortKey As Integer = 1 'sort by date of entry in field "selected" by default
+    Dim SortKey As Integer = 1 'sort by date of entry (field EntryDate) by default
     Public SuccessfulOutputfileLocationConfirmation As Boolean
 
     Public Sub New()

@@ -31,7 +31,7 @@ Public Class DefineTests
     End Sub
 
     ''' <summary>
-    ''' Problem (a): linear with intercept, 2 variables, multivariate normal X given by its
+    ''' Linear with intercept, 2 variables, multivariate normal X given by its
     ''' covariance matrix, ALC.
     ''' </summary>
     Public Shared Sub AnswerLinearALC(ByVal d As FormDriver, Optional ByVal priorVariance As Double = 0.01)
@@ -83,7 +83,7 @@ Public Class DefineTests
     End Sub
 
     ''' <summary>
-    ''' Problem (b): logistic, 2 variables from R code (the second 0/1), design prior through
+    ''' Logistic, 2 variables from R code (the second 0/1), design prior through
     ''' odds-ratio intervals, the first variable with measurement error, centering values, MBL
     ''' with an analysis prior, 3 sample sizes.
     ''' </summary>
@@ -169,6 +169,5 @@ Public Class DefineTests
         Problem.MyRCode = "X <- undefinedFunction(N)"
         Assert.Contains("undefinedFunction", CheckUserRCode())
     End Sub
-
 
 End Class

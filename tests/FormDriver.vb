@@ -58,9 +58,9 @@ Public Class FormDriver
         Assert.True(steps.Count = 0, "forms not shown: " & String.Join(", ", steps.Select(Function(s) s.Key.Name)) & "; seen: " & String.Join(", ", Seen))
     End Sub
 
-    Private Sub Closed(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub FormHidden(ByVal sender As Object, ByVal e As EventArgs)
         If Not CType(sender, Form).Visible Then
-            RemoveHandler CType(sender, Form).VisibleChanged, AddressOf Closed
+            RemoveHandler CType(sender, Form).VisibleChanged, AddressOf FormHidden
             If sender Is lastAnswered Then lastAnswered = Nothing
         End If
     End Sub
@@ -82,7 +82,7 @@ Public Class FormDriver
             Dim answer As System.Action(Of Form) = steps.Dequeue().Value
             lastAnswered = top
             lastProgress = Now
-            AddHandler top.VisibleChanged, AddressOf Closed
+            AddHandler top.VisibleChanged, AddressOf FormHidden
             ' A new clock, since a timer does not tick again while its own handler runs.
             Dim running As Timer = clock
             clock = New Timer With {.Interval = running.Interval}

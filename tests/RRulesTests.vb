@@ -59,7 +59,7 @@ Public Class RRulesTests
     <Fact>
     Public Sub SearchBracketsTheTargetOrReportsBeyondTheMaximum()
         LinearProblem()
-        ' Draws whose 95% HPD length is 40/sqrt(n) exactly: the target length 1 is met from n = 1537.
+        ' Draws whose 95% HPD length is 39.9/sqrt(n): the target length 1 is met from n = 1592.
         Dim fake As String = "run.wb <- function(n, S) lapply(1:S, function(s) qnorm(ppoints(2000), 0, 10.2 / sqrt(n)))" & vbLf
         Problem.InitialSSize = 100
         Problem.InitialStep = 100

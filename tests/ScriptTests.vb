@@ -4,7 +4,7 @@
 Public Class ScriptTests
 
     ''' <summary>
-    ''' Problem (a) defined and registered under label (after a refused one, when given) with
+    ''' The problem of AnswerLinearALC defined and registered under label (after a refused one, when given) with
     ''' output file out.
     ''' </summary>
     Private Shared Sub AnswerRegister(ByVal d As FormDriver, ByVal label As String, ByVal out As String, Optional ByVal refused As String = Nothing)
@@ -107,13 +107,13 @@ Public Class ScriptTests
         Next
         ReadScriptsList()
         Dim order As New List(Of String)
-        Dim alphabetical As Integer
+        Dim distinctListed As Integer
         Dim d As New FormDriver
         d.Add(Of ScriptsList)(Sub(f)
             order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)))
             ' Labels equal but for case are both listed, in either order.
             f.MenuItem4.PerformClick()
-            alphabetical = f.ScriptsListBox.Items.Cast(Of String).Distinct().Count()
+            distinctListed = f.ScriptsListBox.Items.Cast(Of String).Distinct().Count()
             order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)).ToLower)
             f.Sort.PerformClick()
             order.Add(String.Join(" ", f.ScriptsListBox.Items.Cast(Of String)).ToLower)
@@ -128,7 +128,7 @@ Public Class ScriptTests
         d.AddMessageBox()
         d.Run(Sub() Call (New ScriptsList).ShowDialog())
         Assert.Equal({"run10 run9 Run1 RUN9 run20261216153045", "run1 run9 run9 run10 run20261216153045", "run20261216153045 run10 run9 run9 run1", "run10 run9 Run1 RUN9 run20261216153045"}, order)
-        Assert.Equal(5, alphabetical)
+        Assert.Equal(5, distinctListed)
     End Sub
 
 End Class
